@@ -1,0 +1,236 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmSLSTARTLISTFIN1MM
+    Inherits System.Windows.Forms.Form
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSLSTARTLISTFIN1MM))
+        Me.prgBarText = New System.Windows.Forms.Label()
+        Me.prgBar = New System.Windows.Forms.ProgressBar()
+        Me.rtfRuns = New System.Windows.Forms.RichTextBox()
+        Me.rtfPreView = New System.Windows.Forms.RichTextBox()
+        Me.lblTitle = New System.Windows.Forms.Label()
+        Me.btnRegisterResultsF1 = New System.Windows.Forms.Button()
+        Me.btnExit = New System.Windows.Forms.Button()
+        Me.ListView1 = New System.Windows.Forms.ListView()
+        Me.chkAlign = New System.Windows.Forms.CheckBox()
+        Me.rbtQuer = New System.Windows.Forms.RadioButton()
+        Me.rbtHoch = New System.Windows.Forms.RadioButton()
+        Me.btnPrintDetail = New System.Windows.Forms.Button()
+        Me.btnPrintHangOut = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'prgBarText
+        '
+        Me.prgBarText.BackColor = System.Drawing.SystemColors.ActiveCaption
+        Me.prgBarText.Font = New System.Drawing.Font("Microsoft Sans Serif", 13.8!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.prgBarText.ForeColor = System.Drawing.Color.Yellow
+        Me.prgBarText.Location = New System.Drawing.Point(501, 252)
+        Me.prgBarText.Name = "prgBarText"
+        Me.prgBarText.Size = New System.Drawing.Size(593, 33)
+        Me.prgBarText.TabIndex = 802
+        Me.prgBarText.Text = "Searching in process - please wait !"
+        Me.prgBarText.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.prgBarText.Visible = False
+        '
+        'prgBar
+        '
+        Me.prgBar.Location = New System.Drawing.Point(501, 289)
+        Me.prgBar.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
+        Me.prgBar.Name = "prgBar"
+        Me.prgBar.Size = New System.Drawing.Size(593, 53)
+        Me.prgBar.TabIndex = 801
+        Me.prgBar.Visible = False
+        '
+        'rtfRuns
+        '
+        Me.rtfRuns.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.rtfRuns.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.rtfRuns.Location = New System.Drawing.Point(16, 95)
+        Me.rtfRuns.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.rtfRuns.Name = "rtfRuns"
+        Me.rtfRuns.Size = New System.Drawing.Size(784, 393)
+        Me.rtfRuns.TabIndex = 800
+        Me.rtfRuns.Text = ""
+        '
+        'rtfPreView
+        '
+        Me.rtfPreView.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.rtfPreView.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.rtfPreView.Location = New System.Drawing.Point(805, 95)
+        Me.rtfPreView.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.rtfPreView.Name = "rtfPreView"
+        Me.rtfPreView.Size = New System.Drawing.Size(784, 393)
+        Me.rtfPreView.TabIndex = 798
+        Me.rtfPreView.Text = ""
+        '
+        'lblTitle
+        '
+        Me.lblTitle.BackColor = System.Drawing.Color.Blue
+        Me.lblTitle.Font = New System.Drawing.Font("Microsoft Sans Serif", 21.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitle.ForeColor = System.Drawing.Color.Yellow
+        Me.lblTitle.Location = New System.Drawing.Point(16, 18)
+        Me.lblTitle.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.Size = New System.Drawing.Size(557, 44)
+        Me.lblTitle.TabIndex = 797
+        Me.lblTitle.Text = "A/B/P FINALE STARTLISTEN"
+        Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'btnRegisterResultsF1
+        '
+        Me.btnRegisterResultsF1.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.btnRegisterResultsF1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnRegisterResultsF1.Location = New System.Drawing.Point(1117, 17)
+        Me.btnRegisterResultsF1.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.btnRegisterResultsF1.Name = "btnRegisterResultsF1"
+        Me.btnRegisterResultsF1.Size = New System.Drawing.Size(315, 44)
+        Me.btnRegisterResultsF1.TabIndex = 796
+        Me.btnRegisterResultsF1.Text = "=> Zielerfassung  Finale"
+        Me.btnRegisterResultsF1.UseVisualStyleBackColor = False
+        '
+        'btnExit
+        '
+        Me.btnExit.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.btnExit.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnExit.Location = New System.Drawing.Point(1461, 17)
+        Me.btnExit.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(125, 44)
+        Me.btnExit.TabIndex = 795
+        Me.btnExit.Text = "Beenden"
+        Me.btnExit.UseVisualStyleBackColor = False
+        '
+        'ListView1
+        '
+        Me.ListView1.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ListView1.Location = New System.Drawing.Point(819, 482)
+        Me.ListView1.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.ListView1.Name = "ListView1"
+        Me.ListView1.Size = New System.Drawing.Size(300, 184)
+        Me.ListView1.TabIndex = 794
+        Me.ListView1.UseCompatibleStateImageBehavior = False
+        Me.ListView1.Visible = False
+        '
+        'chkAlign
+        '
+        Me.chkAlign.AutoSize = True
+        Me.chkAlign.Location = New System.Drawing.Point(856, 66)
+        Me.chkAlign.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.chkAlign.Name = "chkAlign"
+        Me.chkAlign.Size = New System.Drawing.Size(152, 21)
+        Me.chkAlign.TabIndex = 793
+        Me.chkAlign.Text = "ListviewAlignCenter"
+        Me.chkAlign.UseVisualStyleBackColor = True
+        '
+        'rbtQuer
+        '
+        Me.rbtQuer.AutoSize = True
+        Me.rbtQuer.Location = New System.Drawing.Point(727, 66)
+        Me.rbtQuer.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.rbtQuer.Name = "rbtQuer"
+        Me.rbtQuer.Size = New System.Drawing.Size(83, 21)
+        Me.rbtQuer.TabIndex = 792
+        Me.rbtQuer.Text = "A4-Quer"
+        Me.rbtQuer.UseVisualStyleBackColor = True
+        '
+        'rbtHoch
+        '
+        Me.rbtHoch.AutoSize = True
+        Me.rbtHoch.Checked = True
+        Me.rbtHoch.Location = New System.Drawing.Point(611, 66)
+        Me.rbtHoch.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.rbtHoch.Name = "rbtHoch"
+        Me.rbtHoch.Size = New System.Drawing.Size(84, 21)
+        Me.rbtHoch.TabIndex = 791
+        Me.rbtHoch.TabStop = True
+        Me.rbtHoch.Text = "A4-Hoch"
+        Me.rbtHoch.UseVisualStyleBackColor = True
+        '
+        'btnPrintDetail
+        '
+        Me.btnPrintDetail.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.btnPrintDetail.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnPrintDetail.ForeColor = System.Drawing.Color.Black
+        Me.btnPrintDetail.Location = New System.Drawing.Point(821, 17)
+        Me.btnPrintDetail.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.btnPrintDetail.Name = "btnPrintDetail"
+        Me.btnPrintDetail.Size = New System.Drawing.Size(195, 44)
+        Me.btnPrintDetail.TabIndex = 804
+        Me.btnPrintDetail.Text = "Drucken Details"
+        Me.btnPrintDetail.UseVisualStyleBackColor = False
+        '
+        'btnPrintHangOut
+        '
+        Me.btnPrintHangOut.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.btnPrintHangOut.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnPrintHangOut.ForeColor = System.Drawing.Color.Black
+        Me.btnPrintHangOut.Location = New System.Drawing.Point(607, 17)
+        Me.btnPrintHangOut.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.btnPrintHangOut.Name = "btnPrintHangOut"
+        Me.btnPrintHangOut.Size = New System.Drawing.Size(195, 44)
+        Me.btnPrintHangOut.TabIndex = 803
+        Me.btnPrintHangOut.Text = "Drucken Aushang"
+        Me.btnPrintHangOut.UseVisualStyleBackColor = False
+        '
+        'frmSLSTARTLISTFIN1MM
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.ClientSize = New System.Drawing.Size(1355, 690)
+        Me.Controls.Add(Me.btnPrintDetail)
+        Me.Controls.Add(Me.btnPrintHangOut)
+        Me.Controls.Add(Me.prgBarText)
+        Me.Controls.Add(Me.prgBar)
+        Me.Controls.Add(Me.rtfRuns)
+        Me.Controls.Add(Me.rtfPreView)
+        Me.Controls.Add(Me.lblTitle)
+        Me.Controls.Add(Me.btnRegisterResultsF1)
+        Me.Controls.Add(Me.btnExit)
+        Me.Controls.Add(Me.ListView1)
+        Me.Controls.Add(Me.chkAlign)
+        Me.Controls.Add(Me.rbtQuer)
+        Me.Controls.Add(Me.rbtHoch)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmSLSTARTLISTFIN1MM"
+        Me.Text = "frmSTARTLISTFIN1MM"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents prgBarText As System.Windows.Forms.Label
+    Friend WithEvents prgBar As System.Windows.Forms.ProgressBar
+    Friend WithEvents rtfRuns As System.Windows.Forms.RichTextBox
+    Friend WithEvents rtfPreView As System.Windows.Forms.RichTextBox
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents btnRegisterResultsF1 As System.Windows.Forms.Button
+    Friend WithEvents btnExit As System.Windows.Forms.Button
+    Friend WithEvents ListView1 As System.Windows.Forms.ListView
+    Friend WithEvents chkAlign As System.Windows.Forms.CheckBox
+    Friend WithEvents rbtQuer As System.Windows.Forms.RadioButton
+    Friend WithEvents rbtHoch As System.Windows.Forms.RadioButton
+    Friend WithEvents btnPrintDetail As System.Windows.Forms.Button
+    Friend WithEvents btnPrintHangOut As System.Windows.Forms.Button
+End Class
