@@ -99,7 +99,7 @@ Public Class frmMDABRIDERS
                 TextBox7.Text = .data(act, 7)
                 ' Only the first character counts, in any case. Empty or any other value shows as
                 ' male.
-                If LCase(Left(.data(act, 8), 1)) = "f" Then
+                If LCase(Strings.Left(.data(act, 8), 1)) = "f" Then
                     rbtFemale.Checked = True
                 Else
                     rbtMale.Checked = True

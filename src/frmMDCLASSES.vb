@@ -118,14 +118,14 @@ Public Class frmMDCLASSES
                 TextBox3.Text = .data(idx, 3)    'ageto
                 ' Only a first letter of n or N counts as no. An empty field or any other text
                 ' shows the checkbox as checked with "Ja".
-                If LCase(Left(.data(idx, 4), 1)) = "n" Then   'license
+                If LCase(Strings.Left(.data(idx, 4), 1)) = "n" Then   'license
                     cboLicence.Checked = False
                     cboLicence.Text = "Nein"
                 Else
                     cboLicence.Checked = True
                     cboLicence.Text = "Ja"
                 End If
-                If LCase(Left(.data(idx, 5), 1)) = "n" Then   'Girls Bonus
+                If LCase(Strings.Left(.data(idx, 5), 1)) = "n" Then   'Girls Bonus
                     cboGirlsBonus.Checked = False
                     cboGirlsBonus.Text = "Nein"
                 Else
@@ -133,7 +133,7 @@ Public Class frmMDCLASSES
                     cboGirlsBonus.Text = "Ja"
                 End If
 
-                If LCase(Left(.data(idx, 6), 1)) = "n" Then   'Sep. Results
+                If LCase(Strings.Left(.data(idx, 6), 1)) = "n" Then   'Sep. Results
                     cboSepResults.Checked = False
                     cboSepResults.Text = "Nein"
                 Else
@@ -143,7 +143,7 @@ Public Class frmMDCLASSES
                 TextBox7.Text = .data(idx, 7)    'ridersmin
                 ' Only a value starting with f or F selects female. Empty or any other value falls
                 ' back to male.
-                If LCase(Left(.data(idx, 8), 1)) = "f" Then 'gender
+                If LCase(Strings.Left(.data(idx, 8), 1)) = "f" Then 'gender
                     rbtFemale.Checked = True
                 Else
                     rbtMale.Checked = True
@@ -728,9 +728,9 @@ Public Class frmMDCLASSES
                     ' width 11, so the following fields line up across rows.
                     line &= LeftString(.data(n, 1), 30)
                     line &= LeftString(" Age:" & .data(n, 2) & ".." & .data(n, 3), 11)
-                    line &= " Lic.:" & Left(.data(n, 4), 1) & " GB:" & Left(.data(n, 5), 1)
-                    line &= " Sep.Res.:" & Left(.data(n, 6), 1) & " Min.Rid.:" & .data(n, 7)
-                    line &= " Gen.:" & Left(.data(n, 8), 1) & " OC:" & Left(.data(n, 9), 1)
+                    line &= " Lic.:" & Strings.Left(.data(n, 4), 1) & " GB:" & Strings.Left(.data(n, 5), 1)
+                    line &= " Sep.Res.:" & Strings.Left(.data(n, 6), 1) & " Min.Rid.:" & .data(n, 7)
+                    line &= " Gen.:" & Strings.Left(.data(n, 8), 1) & " OC:" & Strings.Left(.data(n, 9), 1)
                     line &= "Fee:" & .data(n, 11)
                     line &= vbNewLine              '*** print linebreak ***
                     ' The page slot is rewritten after every row, so it always holds the text

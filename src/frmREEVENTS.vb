@@ -127,7 +127,7 @@ Public Class frmREEVENTS
                 TextBox4.Text = .data(x, 4)     ' Datum
                 ' Any value starting with b or B selects the B track. Everything else, including
                 ' empty, selects A.
-                If LCase(Left(.data(x, 5), 1)) = "b" Then   ' Track 
+                If LCase(Strings.Left(.data(x, 5), 1)) = "b" Then   ' Track 
                     rbtBTrack.Checked = True
                 Else
                     rbtATrack.Checked = True

@@ -272,8 +272,8 @@ Public Class frmRESTARTERLISTS
             ' The CSV gets the padded text " F" or two spaces, not a bare letter.
             mExport = mExport & GetGender(.data(idx, 8)) & ";"
             ' Right(...,4) keeps only the last four characters of column 5.
-            out = out & Right(.data(idx, 5), 4)
-            mExport = mExport & Right(.data(idx, 5), 4) & ";"
+            out = out & Strings.Right(.data(idx, 5), 4)
+            mExport = mExport & Strings.Right(.data(idx, 5), 4) & ";"
             ' plus
             If CInt(.data(idx, 12)) <> 0 Then
                 out = out & "+" & .data(idx, 12)

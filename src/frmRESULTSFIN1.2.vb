@@ -735,4 +735,10 @@ Partial Public Class frmRESULTSFIN1
 
 #End Region
 
+    ' Index of the focused finish box txtMan1-8
+    Private Enum IndexTextMan
+        IndexMan1 = 1 : IndexMan2 = 2 : IndexMan3 = 3 : IndexMan4 = 4
+        IndexMan5 = 5 : IndexMan6 = 6 : IndexMan7 = 7 : IndexMan8 = 8
+    End Enum
+
 End Class

@@ -1,4 +1,4 @@
-Partial Public Class frmRESULTSFIN1
+﻿Partial Public Class frmRESULTSFIN1
     Inherits System.Windows.Forms.Form
 
 
@@ -10,7 +10,7 @@ Partial Public Class frmRESULTSFIN1
         Dim tb As TextBox
         Dim iSum As Integer
         Try
-            With MyXML(MDBASE.ZFIN)
+            With MyXML(_racelist)
 
 
                 iPFin = 0
@@ -94,7 +94,7 @@ Partial Public Class frmRESULTSFIN1
     ''' </summary>
     Private Sub SavePFinalRuns()
         Dim i, iPos As Integer
-        With MyXML(MDBASE.ZFIN)
+        With MyXML(_racelist)
             For i = 1 To iPFin
                 iPos = aPFin(i, 0)
                 .data(iPos, ZFIN.FINLPOS) = CStr(i)
@@ -226,8 +226,8 @@ Partial Public Class frmRESULTSFIN1
 
     Private Sub btnGotoResultlists_Click(sender As System.Object, e As System.EventArgs) Handles btnGotoResultlists.Click
         ' Both tables are written before the result list form opens and this one closes.
-        WriteXML(MDBASE.ZFIN)
-        WriteXML(MDBASE.ZERG)
+        WriteXML(_racelist)
+        WriteXML(_startlist_runs)
         frmResultsV2.Show()
         Me.Close()
     End Sub
@@ -626,5 +626,13 @@ Partial Public Class frmRESULTSFIN1
             nDragPos = lblMove3.PointToScreen(New Point(e.X, e.Y))
         End If
     End Sub
+
+    ' Race-table columns (InitXML32) of the final results
+    Private Enum ZFIN
+        PQ1 = 21 : PQ2 = 22 : PQ3 = 23
+        PFINPOS = 44 : BFINPOS = 45 : AFINPOS = 46
+        CPFINDNS = 47 : CBFINDNS = 48 : CAFINDNS = 49
+        FINLPOS = 50 : SUMOFQUAL = 51
+    End Enum
 
 End Class

@@ -1,6 +1,1002 @@
 Partial Class frmRESULTSFIN1
     Inherits System.Windows.Forms.Form
 
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.lblBarcodeInfo = New System.Windows.Forms.Label()
+        Me.grpManFinish = New System.Windows.Forms.GroupBox()
+        Me.lblMove1 = New System.Windows.Forms.Label()
+        Me.lblMove2 = New System.Windows.Forms.Label()
+        Me.lblMove3 = New System.Windows.Forms.Label()
+        Me.lblMove4 = New System.Windows.Forms.Label()
+        Me.lblMove5 = New System.Windows.Forms.Label()
+        Me.lblMove6 = New System.Windows.Forms.Label()
+        Me.lblMove7 = New System.Windows.Forms.Label()
+        Me.lblMove8 = New System.Windows.Forms.Label()
+        Me.Label49 = New System.Windows.Forms.Label()
+        Me.Label50 = New System.Windows.Forms.Label()
+        Me.Label51 = New System.Windows.Forms.Label()
+        Me.Label52 = New System.Windows.Forms.Label()
+        Me.Label53 = New System.Windows.Forms.Label()
+        Me.Label54 = New System.Windows.Forms.Label()
+        Me.Label55 = New System.Windows.Forms.Label()
+        Me.Label56 = New System.Windows.Forms.Label()
+        Me.txtMan1 = New System.Windows.Forms.TextBox()
+        Me.txtMan2 = New System.Windows.Forms.TextBox()
+        Me.txtMan3 = New System.Windows.Forms.TextBox()
+        Me.txtMan4 = New System.Windows.Forms.TextBox()
+        Me.txtMan5 = New System.Windows.Forms.TextBox()
+        Me.txtMan6 = New System.Windows.Forms.TextBox()
+        Me.txtMan7 = New System.Windows.Forms.TextBox()
+        Me.txtMan8 = New System.Windows.Forms.TextBox()
+        Me.lblMRemark1 = New System.Windows.Forms.Label()
+        Me.lblMRemark2 = New System.Windows.Forms.Label()
+        Me.lblMRemark3 = New System.Windows.Forms.Label()
+        Me.lblMRemark4 = New System.Windows.Forms.Label()
+        Me.lblMRemark5 = New System.Windows.Forms.Label()
+        Me.lblMRemark6 = New System.Windows.Forms.Label()
+        Me.lblMRemark7 = New System.Windows.Forms.Label()
+        Me.lblMRemark8 = New System.Windows.Forms.Label()
+        Me.btnManOK = New System.Windows.Forms.Button()
+        Me.btnDNS = New System.Windows.Forms.Button()
+        Me.btnDNF = New System.Windows.Forms.Button()
+        Me.btnDSQ = New System.Windows.Forms.Button()
+        Me.btnX = New System.Windows.Forms.Button()
+        Me.lblIndex = New System.Windows.Forms.Label()
+        Me.lblTitle = New System.Windows.Forms.Label()
+        Me.btnGotoResultlists = New System.Windows.Forms.Button()
+        Me.cboSelection = New System.Windows.Forms.ComboBox()
+        Me.lblClass = New System.Windows.Forms.Label()
+        Me.lblFinalType = New System.Windows.Forms.Label()
+        Me.lblRider = New System.Windows.Forms.Label()
+        Me.lblFinal = New System.Windows.Forms.Label()
+        Me.lblRemark = New System.Windows.Forms.Label()
+        Me.lblRider1 = New System.Windows.Forms.Label()
+        Me.lblRider2 = New System.Windows.Forms.Label()
+        Me.lblRider3 = New System.Windows.Forms.Label()
+        Me.lblRider4 = New System.Windows.Forms.Label()
+        Me.lblRider5 = New System.Windows.Forms.Label()
+        Me.lblRider6 = New System.Windows.Forms.Label()
+        Me.lblRider7 = New System.Windows.Forms.Label()
+        Me.lblRider8 = New System.Windows.Forms.Label()
+        Me.lblMoto1_1 = New System.Windows.Forms.Label()
+        Me.lblMoto1_2 = New System.Windows.Forms.Label()
+        Me.lblMoto1_3 = New System.Windows.Forms.Label()
+        Me.lblMoto1_4 = New System.Windows.Forms.Label()
+        Me.lblMoto1_5 = New System.Windows.Forms.Label()
+        Me.lblMoto1_6 = New System.Windows.Forms.Label()
+        Me.lblMoto1_7 = New System.Windows.Forms.Label()
+        Me.lblMoto1_8 = New System.Windows.Forms.Label()
+        Me.lblRemark1 = New System.Windows.Forms.Label()
+        Me.lblRemark2 = New System.Windows.Forms.Label()
+        Me.lblRemark3 = New System.Windows.Forms.Label()
+        Me.lblRemark4 = New System.Windows.Forms.Label()
+        Me.lblRemark5 = New System.Windows.Forms.Label()
+        Me.lblremark6 = New System.Windows.Forms.Label()
+        Me.lblRemark7 = New System.Windows.Forms.Label()
+        Me.lblRemark8 = New System.Windows.Forms.Label()
+        Me.rtfPrint = New System.Windows.Forms.RichTextBox()
+        Me.rtfDebug = New System.Windows.Forms.RichTextBox()
+        Me.lblMousePos = New System.Windows.Forms.Label()
+        Me.ListView1 = New System.Windows.Forms.ListView()
+        Me.timRFID = New System.Windows.Forms.Timer(Me.components)
+        Me.grpManFinish.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'lblBarcodeInfo
+        '
+        Me.lblBarcodeInfo.BackColor = System.Drawing.Color.Yellow
+        Me.lblBarcodeInfo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblBarcodeInfo.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblBarcodeInfo.ForeColor = System.Drawing.Color.Red
+        Me.lblBarcodeInfo.Location = New System.Drawing.Point(620, 338)
+        Me.lblBarcodeInfo.Name = "lblBarcodeInfo"
+        Me.lblBarcodeInfo.Size = New System.Drawing.Size(380, 44)
+        Me.lblBarcodeInfo.TabIndex = 20
+        Me.lblBarcodeInfo.Text = "Barcode Scanner BEREIT"
+        Me.lblBarcodeInfo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblBarcodeInfo.Visible = False
+        '
+        'grpManFinish
+        '
+        Me.grpManFinish.Controls.Add(Me.lblMove1)
+        Me.grpManFinish.Controls.Add(Me.lblMove2)
+        Me.grpManFinish.Controls.Add(Me.lblMove3)
+        Me.grpManFinish.Controls.Add(Me.lblMove4)
+        Me.grpManFinish.Controls.Add(Me.lblMove5)
+        Me.grpManFinish.Controls.Add(Me.lblMove6)
+        Me.grpManFinish.Controls.Add(Me.lblMove7)
+        Me.grpManFinish.Controls.Add(Me.lblMove8)
+        Me.grpManFinish.Controls.Add(Me.Label49)
+        Me.grpManFinish.Controls.Add(Me.Label50)
+        Me.grpManFinish.Controls.Add(Me.Label51)
+        Me.grpManFinish.Controls.Add(Me.Label52)
+        Me.grpManFinish.Controls.Add(Me.Label53)
+        Me.grpManFinish.Controls.Add(Me.Label54)
+        Me.grpManFinish.Controls.Add(Me.Label55)
+        Me.grpManFinish.Controls.Add(Me.Label56)
+        Me.grpManFinish.Controls.Add(Me.txtMan1)
+        Me.grpManFinish.Controls.Add(Me.txtMan2)
+        Me.grpManFinish.Controls.Add(Me.txtMan3)
+        Me.grpManFinish.Controls.Add(Me.txtMan4)
+        Me.grpManFinish.Controls.Add(Me.txtMan5)
+        Me.grpManFinish.Controls.Add(Me.txtMan6)
+        Me.grpManFinish.Controls.Add(Me.txtMan7)
+        Me.grpManFinish.Controls.Add(Me.txtMan8)
+        Me.grpManFinish.Controls.Add(Me.lblMRemark1)
+        Me.grpManFinish.Controls.Add(Me.lblMRemark2)
+        Me.grpManFinish.Controls.Add(Me.lblMRemark3)
+        Me.grpManFinish.Controls.Add(Me.lblMRemark4)
+        Me.grpManFinish.Controls.Add(Me.lblMRemark5)
+        Me.grpManFinish.Controls.Add(Me.lblMRemark6)
+        Me.grpManFinish.Controls.Add(Me.lblMRemark7)
+        Me.grpManFinish.Controls.Add(Me.lblMRemark8)
+        Me.grpManFinish.Controls.Add(Me.btnManOK)
+        Me.grpManFinish.Controls.Add(Me.btnDNS)
+        Me.grpManFinish.Controls.Add(Me.btnDNF)
+        Me.grpManFinish.Controls.Add(Me.btnDSQ)
+        Me.grpManFinish.Controls.Add(Me.btnX)
+        Me.grpManFinish.Controls.Add(Me.lblIndex)
+        Me.grpManFinish.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.grpManFinish.Location = New System.Drawing.Point(8, 330)
+        Me.grpManFinish.Name = "grpManFinish"
+        Me.grpManFinish.Size = New System.Drawing.Size(600, 362)
+        Me.grpManFinish.TabIndex = 1
+        Me.grpManFinish.TabStop = False
+        Me.grpManFinish.Text = " Zielerfassung MANUELL "
+        '
+        'lblMove1
+        '
+        Me.lblMove1.BackColor = System.Drawing.Color.Orange
+        Me.lblMove1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMove1.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblMove1.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMove1.Location = New System.Drawing.Point(16, 24)
+        Me.lblMove1.Name = "lblMove1"
+        Me.lblMove1.Size = New System.Drawing.Size(90, 30)
+        Me.lblMove1.TabIndex = 16
+        Me.lblMove1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMove2
+        '
+        Me.lblMove2.BackColor = System.Drawing.Color.Orange
+        Me.lblMove2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMove2.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblMove2.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMove2.Location = New System.Drawing.Point(16, 64)
+        Me.lblMove2.Name = "lblMove2"
+        Me.lblMove2.Size = New System.Drawing.Size(90, 30)
+        Me.lblMove2.TabIndex = 17
+        Me.lblMove2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMove3
+        '
+        Me.lblMove3.BackColor = System.Drawing.Color.Orange
+        Me.lblMove3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMove3.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblMove3.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMove3.Location = New System.Drawing.Point(16, 104)
+        Me.lblMove3.Name = "lblMove3"
+        Me.lblMove3.Size = New System.Drawing.Size(90, 30)
+        Me.lblMove3.TabIndex = 18
+        Me.lblMove3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMove4
+        '
+        Me.lblMove4.BackColor = System.Drawing.Color.Orange
+        Me.lblMove4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMove4.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblMove4.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMove4.Location = New System.Drawing.Point(16, 144)
+        Me.lblMove4.Name = "lblMove4"
+        Me.lblMove4.Size = New System.Drawing.Size(90, 30)
+        Me.lblMove4.TabIndex = 19
+        Me.lblMove4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMove5
+        '
+        Me.lblMove5.BackColor = System.Drawing.Color.Orange
+        Me.lblMove5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMove5.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblMove5.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMove5.Location = New System.Drawing.Point(16, 184)
+        Me.lblMove5.Name = "lblMove5"
+        Me.lblMove5.Size = New System.Drawing.Size(90, 30)
+        Me.lblMove5.TabIndex = 20
+        Me.lblMove5.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMove6
+        '
+        Me.lblMove6.BackColor = System.Drawing.Color.Orange
+        Me.lblMove6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMove6.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblMove6.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMove6.Location = New System.Drawing.Point(16, 224)
+        Me.lblMove6.Name = "lblMove6"
+        Me.lblMove6.Size = New System.Drawing.Size(90, 30)
+        Me.lblMove6.TabIndex = 21
+        Me.lblMove6.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMove7
+        '
+        Me.lblMove7.BackColor = System.Drawing.Color.Orange
+        Me.lblMove7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMove7.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblMove7.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMove7.Location = New System.Drawing.Point(16, 264)
+        Me.lblMove7.Name = "lblMove7"
+        Me.lblMove7.Size = New System.Drawing.Size(90, 30)
+        Me.lblMove7.TabIndex = 22
+        Me.lblMove7.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMove8
+        '
+        Me.lblMove8.BackColor = System.Drawing.Color.Orange
+        Me.lblMove8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMove8.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblMove8.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMove8.Location = New System.Drawing.Point(16, 304)
+        Me.lblMove8.Name = "lblMove8"
+        Me.lblMove8.Size = New System.Drawing.Size(90, 30)
+        Me.lblMove8.TabIndex = 23
+        Me.lblMove8.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Label49
+        '
+        Me.Label49.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label49.Location = New System.Drawing.Point(124, 27)
+        Me.Label49.Name = "Label49"
+        Me.Label49.Size = New System.Drawing.Size(36, 24)
+        Me.Label49.TabIndex = 24
+        Me.Label49.Text = "1."
+        Me.Label49.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label50
+        '
+        Me.Label50.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label50.Location = New System.Drawing.Point(124, 67)
+        Me.Label50.Name = "Label50"
+        Me.Label50.Size = New System.Drawing.Size(36, 24)
+        Me.Label50.TabIndex = 25
+        Me.Label50.Text = "2."
+        Me.Label50.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label51
+        '
+        Me.Label51.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label51.Location = New System.Drawing.Point(124, 107)
+        Me.Label51.Name = "Label51"
+        Me.Label51.Size = New System.Drawing.Size(36, 24)
+        Me.Label51.TabIndex = 26
+        Me.Label51.Text = "3."
+        Me.Label51.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label52
+        '
+        Me.Label52.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label52.Location = New System.Drawing.Point(124, 147)
+        Me.Label52.Name = "Label52"
+        Me.Label52.Size = New System.Drawing.Size(36, 24)
+        Me.Label52.TabIndex = 27
+        Me.Label52.Text = "4."
+        Me.Label52.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label53
+        '
+        Me.Label53.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label53.Location = New System.Drawing.Point(124, 187)
+        Me.Label53.Name = "Label53"
+        Me.Label53.Size = New System.Drawing.Size(36, 24)
+        Me.Label53.TabIndex = 28
+        Me.Label53.Text = "5."
+        Me.Label53.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label54
+        '
+        Me.Label54.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label54.Location = New System.Drawing.Point(124, 227)
+        Me.Label54.Name = "Label54"
+        Me.Label54.Size = New System.Drawing.Size(36, 24)
+        Me.Label54.TabIndex = 29
+        Me.Label54.Text = "6."
+        Me.Label54.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label55
+        '
+        Me.Label55.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label55.Location = New System.Drawing.Point(124, 267)
+        Me.Label55.Name = "Label55"
+        Me.Label55.Size = New System.Drawing.Size(36, 24)
+        Me.Label55.TabIndex = 30
+        Me.Label55.Text = "7."
+        Me.Label55.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label56
+        '
+        Me.Label56.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label56.Location = New System.Drawing.Point(124, 307)
+        Me.Label56.Name = "Label56"
+        Me.Label56.Size = New System.Drawing.Size(36, 24)
+        Me.Label56.TabIndex = 31
+        Me.Label56.Text = "8."
+        Me.Label56.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'txtMan1
+        '
+        Me.txtMan1.BackColor = System.Drawing.Color.Lime
+        Me.txtMan1.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtMan1.Location = New System.Drawing.Point(164, 26)
+        Me.txtMan1.Name = "txtMan1"
+        Me.txtMan1.Size = New System.Drawing.Size(100, 26)
+        Me.txtMan1.TabIndex = 0
+        Me.txtMan1.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'txtMan2
+        '
+        Me.txtMan2.BackColor = System.Drawing.Color.Lime
+        Me.txtMan2.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtMan2.Location = New System.Drawing.Point(164, 66)
+        Me.txtMan2.Name = "txtMan2"
+        Me.txtMan2.Size = New System.Drawing.Size(100, 26)
+        Me.txtMan2.TabIndex = 1
+        Me.txtMan2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'txtMan3
+        '
+        Me.txtMan3.BackColor = System.Drawing.Color.Lime
+        Me.txtMan3.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtMan3.Location = New System.Drawing.Point(164, 106)
+        Me.txtMan3.Name = "txtMan3"
+        Me.txtMan3.Size = New System.Drawing.Size(100, 26)
+        Me.txtMan3.TabIndex = 2
+        Me.txtMan3.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'txtMan4
+        '
+        Me.txtMan4.BackColor = System.Drawing.Color.Lime
+        Me.txtMan4.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtMan4.Location = New System.Drawing.Point(164, 146)
+        Me.txtMan4.Name = "txtMan4"
+        Me.txtMan4.Size = New System.Drawing.Size(100, 26)
+        Me.txtMan4.TabIndex = 3
+        Me.txtMan4.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'txtMan5
+        '
+        Me.txtMan5.BackColor = System.Drawing.Color.Lime
+        Me.txtMan5.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtMan5.Location = New System.Drawing.Point(164, 186)
+        Me.txtMan5.Name = "txtMan5"
+        Me.txtMan5.Size = New System.Drawing.Size(100, 26)
+        Me.txtMan5.TabIndex = 4
+        Me.txtMan5.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'txtMan6
+        '
+        Me.txtMan6.BackColor = System.Drawing.Color.Lime
+        Me.txtMan6.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtMan6.Location = New System.Drawing.Point(164, 226)
+        Me.txtMan6.Name = "txtMan6"
+        Me.txtMan6.Size = New System.Drawing.Size(100, 26)
+        Me.txtMan6.TabIndex = 5
+        Me.txtMan6.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'txtMan7
+        '
+        Me.txtMan7.BackColor = System.Drawing.Color.Lime
+        Me.txtMan7.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtMan7.Location = New System.Drawing.Point(164, 266)
+        Me.txtMan7.Name = "txtMan7"
+        Me.txtMan7.Size = New System.Drawing.Size(100, 26)
+        Me.txtMan7.TabIndex = 6
+        Me.txtMan7.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'txtMan8
+        '
+        Me.txtMan8.BackColor = System.Drawing.Color.Lime
+        Me.txtMan8.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtMan8.Location = New System.Drawing.Point(164, 306)
+        Me.txtMan8.Name = "txtMan8"
+        Me.txtMan8.Size = New System.Drawing.Size(100, 26)
+        Me.txtMan8.TabIndex = 7
+        Me.txtMan8.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'lblMRemark1
+        '
+        Me.lblMRemark1.BackColor = System.Drawing.Color.White
+        Me.lblMRemark1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMRemark1.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMRemark1.Location = New System.Drawing.Point(272, 26)
+        Me.lblMRemark1.Name = "lblMRemark1"
+        Me.lblMRemark1.Size = New System.Drawing.Size(70, 26)
+        Me.lblMRemark1.TabIndex = 32
+        Me.lblMRemark1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMRemark2
+        '
+        Me.lblMRemark2.BackColor = System.Drawing.Color.White
+        Me.lblMRemark2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMRemark2.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMRemark2.Location = New System.Drawing.Point(272, 66)
+        Me.lblMRemark2.Name = "lblMRemark2"
+        Me.lblMRemark2.Size = New System.Drawing.Size(70, 26)
+        Me.lblMRemark2.TabIndex = 33
+        Me.lblMRemark2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMRemark3
+        '
+        Me.lblMRemark3.BackColor = System.Drawing.Color.White
+        Me.lblMRemark3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMRemark3.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMRemark3.Location = New System.Drawing.Point(272, 106)
+        Me.lblMRemark3.Name = "lblMRemark3"
+        Me.lblMRemark3.Size = New System.Drawing.Size(70, 26)
+        Me.lblMRemark3.TabIndex = 34
+        Me.lblMRemark3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMRemark4
+        '
+        Me.lblMRemark4.BackColor = System.Drawing.Color.White
+        Me.lblMRemark4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMRemark4.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMRemark4.Location = New System.Drawing.Point(272, 146)
+        Me.lblMRemark4.Name = "lblMRemark4"
+        Me.lblMRemark4.Size = New System.Drawing.Size(70, 26)
+        Me.lblMRemark4.TabIndex = 35
+        Me.lblMRemark4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMRemark5
+        '
+        Me.lblMRemark5.BackColor = System.Drawing.Color.White
+        Me.lblMRemark5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMRemark5.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMRemark5.Location = New System.Drawing.Point(272, 186)
+        Me.lblMRemark5.Name = "lblMRemark5"
+        Me.lblMRemark5.Size = New System.Drawing.Size(70, 26)
+        Me.lblMRemark5.TabIndex = 36
+        Me.lblMRemark5.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMRemark6
+        '
+        Me.lblMRemark6.BackColor = System.Drawing.Color.White
+        Me.lblMRemark6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMRemark6.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMRemark6.Location = New System.Drawing.Point(272, 226)
+        Me.lblMRemark6.Name = "lblMRemark6"
+        Me.lblMRemark6.Size = New System.Drawing.Size(70, 26)
+        Me.lblMRemark6.TabIndex = 37
+        Me.lblMRemark6.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMRemark7
+        '
+        Me.lblMRemark7.BackColor = System.Drawing.Color.White
+        Me.lblMRemark7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMRemark7.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMRemark7.Location = New System.Drawing.Point(272, 266)
+        Me.lblMRemark7.Name = "lblMRemark7"
+        Me.lblMRemark7.Size = New System.Drawing.Size(70, 26)
+        Me.lblMRemark7.TabIndex = 38
+        Me.lblMRemark7.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMRemark8
+        '
+        Me.lblMRemark8.BackColor = System.Drawing.Color.White
+        Me.lblMRemark8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMRemark8.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMRemark8.Location = New System.Drawing.Point(272, 306)
+        Me.lblMRemark8.Name = "lblMRemark8"
+        Me.lblMRemark8.Size = New System.Drawing.Size(70, 26)
+        Me.lblMRemark8.TabIndex = 39
+        Me.lblMRemark8.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'btnManOK
+        '
+        Me.btnManOK.BackColor = System.Drawing.Color.LightGreen
+        Me.btnManOK.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnManOK.Location = New System.Drawing.Point(360, 216)
+        Me.btnManOK.Name = "btnManOK"
+        Me.btnManOK.Size = New System.Drawing.Size(210, 60)
+        Me.btnManOK.TabIndex = 8
+        Me.btnManOK.Text = "OK"
+        Me.btnManOK.UseVisualStyleBackColor = False
+        '
+        'btnDNS
+        '
+        Me.btnDNS.BackColor = System.Drawing.Color.LightGray
+        Me.btnDNS.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnDNS.Location = New System.Drawing.Point(360, 24)
+        Me.btnDNS.Name = "btnDNS"
+        Me.btnDNS.Size = New System.Drawing.Size(100, 40)
+        Me.btnDNS.TabIndex = 9
+        Me.btnDNS.Text = "DNS"
+        Me.btnDNS.UseVisualStyleBackColor = False
+        '
+        'btnDNF
+        '
+        Me.btnDNF.BackColor = System.Drawing.Color.LightGray
+        Me.btnDNF.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnDNF.Location = New System.Drawing.Point(360, 70)
+        Me.btnDNF.Name = "btnDNF"
+        Me.btnDNF.Size = New System.Drawing.Size(100, 40)
+        Me.btnDNF.TabIndex = 10
+        Me.btnDNF.Text = "DNF"
+        Me.btnDNF.UseVisualStyleBackColor = False
+        '
+        'btnDSQ
+        '
+        Me.btnDSQ.BackColor = System.Drawing.Color.LightGray
+        Me.btnDSQ.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnDSQ.Location = New System.Drawing.Point(360, 116)
+        Me.btnDSQ.Name = "btnDSQ"
+        Me.btnDSQ.Size = New System.Drawing.Size(100, 40)
+        Me.btnDSQ.TabIndex = 11
+        Me.btnDSQ.Text = "DSQ"
+        Me.btnDSQ.UseVisualStyleBackColor = False
+        '
+        'btnX
+        '
+        Me.btnX.BackColor = System.Drawing.Color.LightGray
+        Me.btnX.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnX.Location = New System.Drawing.Point(360, 162)
+        Me.btnX.Name = "btnX"
+        Me.btnX.Size = New System.Drawing.Size(100, 40)
+        Me.btnX.TabIndex = 15
+        Me.btnX.Text = "X"
+        Me.btnX.UseVisualStyleBackColor = False
+        '
+        'lblIndex
+        '
+        Me.lblIndex.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblIndex.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblIndex.Location = New System.Drawing.Point(360, 290)
+        Me.lblIndex.Name = "lblIndex"
+        Me.lblIndex.Size = New System.Drawing.Size(50, 26)
+        Me.lblIndex.TabIndex = 40
+        Me.lblIndex.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblTitle
+        '
+        Me.lblTitle.BackColor = System.Drawing.Color.Blue
+        Me.lblTitle.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitle.ForeColor = System.Drawing.Color.Yellow
+        Me.lblTitle.Location = New System.Drawing.Point(12, 8)
+        Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.Size = New System.Drawing.Size(480, 36)
+        Me.lblTitle.TabIndex = 21
+        Me.lblTitle.Text = "Finale Zielerfassung"
+        Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'btnGotoResultlists
+        '
+        Me.btnGotoResultlists.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer), CType(CType(128, Byte), Integer))
+        Me.btnGotoResultlists.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnGotoResultlists.Location = New System.Drawing.Point(712, 8)
+        Me.btnGotoResultlists.Name = "btnGotoResultlists"
+        Me.btnGotoResultlists.Size = New System.Drawing.Size(288, 36)
+        Me.btnGotoResultlists.TabIndex = 2
+        Me.btnGotoResultlists.Text = "=> Ergebnislisten"
+        Me.btnGotoResultlists.UseVisualStyleBackColor = False
+        '
+        'cboSelection
+        '
+        Me.cboSelection.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboSelection.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboSelection.FormattingEnabled = True
+        Me.cboSelection.Location = New System.Drawing.Point(12, 50)
+        Me.cboSelection.MaxDropDownItems = 20
+        Me.cboSelection.Name = "cboSelection"
+        Me.cboSelection.Size = New System.Drawing.Size(230, 28)
+        Me.cboSelection.TabIndex = 0
+        '
+        'lblClass
+        '
+        Me.lblClass.BackColor = System.Drawing.Color.LightYellow
+        Me.lblClass.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblClass.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblClass.Location = New System.Drawing.Point(250, 50)
+        Me.lblClass.Name = "lblClass"
+        Me.lblClass.Size = New System.Drawing.Size(240, 28)
+        Me.lblClass.TabIndex = 22
+        Me.lblClass.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblFinalType
+        '
+        Me.lblFinalType.BackColor = System.Drawing.Color.LightYellow
+        Me.lblFinalType.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblFinalType.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblFinalType.Location = New System.Drawing.Point(500, 50)
+        Me.lblFinalType.Name = "lblFinalType"
+        Me.lblFinalType.Size = New System.Drawing.Size(200, 28)
+        Me.lblFinalType.TabIndex = 23
+        Me.lblFinalType.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblRider
+        '
+        Me.lblRider.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRider.Location = New System.Drawing.Point(12, 90)
+        Me.lblRider.Name = "lblRider"
+        Me.lblRider.Size = New System.Drawing.Size(440, 22)
+        Me.lblRider.TabIndex = 24
+        Me.lblRider.Text = "Fahrer"
+        Me.lblRider.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblFinal
+        '
+        Me.lblFinal.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblFinal.Location = New System.Drawing.Point(456, 90)
+        Me.lblFinal.Name = "lblFinal"
+        Me.lblFinal.Size = New System.Drawing.Size(120, 22)
+        Me.lblFinal.TabIndex = 25
+        Me.lblFinal.Text = "Finale"
+        Me.lblFinal.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRemark
+        '
+        Me.lblRemark.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemark.Location = New System.Drawing.Point(764, 90)
+        Me.lblRemark.Name = "lblRemark"
+        Me.lblRemark.Size = New System.Drawing.Size(160, 22)
+        Me.lblRemark.TabIndex = 26
+        Me.lblRemark.Text = "Bem."
+        Me.lblRemark.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRider1
+        '
+        Me.lblRider1.BackColor = System.Drawing.Color.White
+        Me.lblRider1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRider1.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRider1.Location = New System.Drawing.Point(12, 114)
+        Me.lblRider1.Name = "lblRider1"
+        Me.lblRider1.Size = New System.Drawing.Size(440, 24)
+        Me.lblRider1.TabIndex = 27
+        Me.lblRider1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRider2
+        '
+        Me.lblRider2.BackColor = System.Drawing.Color.White
+        Me.lblRider2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRider2.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRider2.Location = New System.Drawing.Point(12, 140)
+        Me.lblRider2.Name = "lblRider2"
+        Me.lblRider2.Size = New System.Drawing.Size(440, 24)
+        Me.lblRider2.TabIndex = 28
+        Me.lblRider2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRider3
+        '
+        Me.lblRider3.BackColor = System.Drawing.Color.White
+        Me.lblRider3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRider3.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRider3.Location = New System.Drawing.Point(12, 166)
+        Me.lblRider3.Name = "lblRider3"
+        Me.lblRider3.Size = New System.Drawing.Size(440, 24)
+        Me.lblRider3.TabIndex = 29
+        Me.lblRider3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRider4
+        '
+        Me.lblRider4.BackColor = System.Drawing.Color.White
+        Me.lblRider4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRider4.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRider4.Location = New System.Drawing.Point(12, 192)
+        Me.lblRider4.Name = "lblRider4"
+        Me.lblRider4.Size = New System.Drawing.Size(440, 24)
+        Me.lblRider4.TabIndex = 30
+        Me.lblRider4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRider5
+        '
+        Me.lblRider5.BackColor = System.Drawing.Color.White
+        Me.lblRider5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRider5.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRider5.Location = New System.Drawing.Point(12, 218)
+        Me.lblRider5.Name = "lblRider5"
+        Me.lblRider5.Size = New System.Drawing.Size(440, 24)
+        Me.lblRider5.TabIndex = 31
+        Me.lblRider5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRider6
+        '
+        Me.lblRider6.BackColor = System.Drawing.Color.White
+        Me.lblRider6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRider6.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRider6.Location = New System.Drawing.Point(12, 244)
+        Me.lblRider6.Name = "lblRider6"
+        Me.lblRider6.Size = New System.Drawing.Size(440, 24)
+        Me.lblRider6.TabIndex = 32
+        Me.lblRider6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRider7
+        '
+        Me.lblRider7.BackColor = System.Drawing.Color.White
+        Me.lblRider7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRider7.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRider7.Location = New System.Drawing.Point(12, 270)
+        Me.lblRider7.Name = "lblRider7"
+        Me.lblRider7.Size = New System.Drawing.Size(440, 24)
+        Me.lblRider7.TabIndex = 33
+        Me.lblRider7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRider8
+        '
+        Me.lblRider8.BackColor = System.Drawing.Color.White
+        Me.lblRider8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRider8.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRider8.Location = New System.Drawing.Point(12, 296)
+        Me.lblRider8.Name = "lblRider8"
+        Me.lblRider8.Size = New System.Drawing.Size(440, 24)
+        Me.lblRider8.TabIndex = 34
+        Me.lblRider8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblMoto1_1
+        '
+        Me.lblMoto1_1.BackColor = System.Drawing.Color.White
+        Me.lblMoto1_1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMoto1_1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMoto1_1.Location = New System.Drawing.Point(456, 114)
+        Me.lblMoto1_1.Name = "lblMoto1_1"
+        Me.lblMoto1_1.Size = New System.Drawing.Size(56, 24)
+        Me.lblMoto1_1.TabIndex = 35
+        Me.lblMoto1_1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMoto1_2
+        '
+        Me.lblMoto1_2.BackColor = System.Drawing.Color.White
+        Me.lblMoto1_2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMoto1_2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMoto1_2.Location = New System.Drawing.Point(456, 140)
+        Me.lblMoto1_2.Name = "lblMoto1_2"
+        Me.lblMoto1_2.Size = New System.Drawing.Size(56, 24)
+        Me.lblMoto1_2.TabIndex = 36
+        Me.lblMoto1_2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMoto1_3
+        '
+        Me.lblMoto1_3.BackColor = System.Drawing.Color.White
+        Me.lblMoto1_3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMoto1_3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMoto1_3.Location = New System.Drawing.Point(456, 166)
+        Me.lblMoto1_3.Name = "lblMoto1_3"
+        Me.lblMoto1_3.Size = New System.Drawing.Size(56, 24)
+        Me.lblMoto1_3.TabIndex = 37
+        Me.lblMoto1_3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMoto1_4
+        '
+        Me.lblMoto1_4.BackColor = System.Drawing.Color.White
+        Me.lblMoto1_4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMoto1_4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMoto1_4.Location = New System.Drawing.Point(456, 192)
+        Me.lblMoto1_4.Name = "lblMoto1_4"
+        Me.lblMoto1_4.Size = New System.Drawing.Size(56, 24)
+        Me.lblMoto1_4.TabIndex = 38
+        Me.lblMoto1_4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMoto1_5
+        '
+        Me.lblMoto1_5.BackColor = System.Drawing.Color.White
+        Me.lblMoto1_5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMoto1_5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMoto1_5.Location = New System.Drawing.Point(456, 218)
+        Me.lblMoto1_5.Name = "lblMoto1_5"
+        Me.lblMoto1_5.Size = New System.Drawing.Size(56, 24)
+        Me.lblMoto1_5.TabIndex = 39
+        Me.lblMoto1_5.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMoto1_6
+        '
+        Me.lblMoto1_6.BackColor = System.Drawing.Color.White
+        Me.lblMoto1_6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMoto1_6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMoto1_6.Location = New System.Drawing.Point(456, 244)
+        Me.lblMoto1_6.Name = "lblMoto1_6"
+        Me.lblMoto1_6.Size = New System.Drawing.Size(56, 24)
+        Me.lblMoto1_6.TabIndex = 40
+        Me.lblMoto1_6.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMoto1_7
+        '
+        Me.lblMoto1_7.BackColor = System.Drawing.Color.White
+        Me.lblMoto1_7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMoto1_7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMoto1_7.Location = New System.Drawing.Point(456, 270)
+        Me.lblMoto1_7.Name = "lblMoto1_7"
+        Me.lblMoto1_7.Size = New System.Drawing.Size(56, 24)
+        Me.lblMoto1_7.TabIndex = 41
+        Me.lblMoto1_7.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblMoto1_8
+        '
+        Me.lblMoto1_8.BackColor = System.Drawing.Color.White
+        Me.lblMoto1_8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMoto1_8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblMoto1_8.Location = New System.Drawing.Point(456, 296)
+        Me.lblMoto1_8.Name = "lblMoto1_8"
+        Me.lblMoto1_8.Size = New System.Drawing.Size(56, 24)
+        Me.lblMoto1_8.TabIndex = 42
+        Me.lblMoto1_8.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'lblRemark1
+        '
+        Me.lblRemark1.BackColor = System.Drawing.Color.White
+        Me.lblRemark1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRemark1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemark1.Location = New System.Drawing.Point(764, 114)
+        Me.lblRemark1.Name = "lblRemark1"
+        Me.lblRemark1.Size = New System.Drawing.Size(160, 24)
+        Me.lblRemark1.TabIndex = 43
+        Me.lblRemark1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRemark2
+        '
+        Me.lblRemark2.BackColor = System.Drawing.Color.White
+        Me.lblRemark2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRemark2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemark2.Location = New System.Drawing.Point(764, 140)
+        Me.lblRemark2.Name = "lblRemark2"
+        Me.lblRemark2.Size = New System.Drawing.Size(160, 24)
+        Me.lblRemark2.TabIndex = 44
+        Me.lblRemark2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRemark3
+        '
+        Me.lblRemark3.BackColor = System.Drawing.Color.White
+        Me.lblRemark3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRemark3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemark3.Location = New System.Drawing.Point(764, 166)
+        Me.lblRemark3.Name = "lblRemark3"
+        Me.lblRemark3.Size = New System.Drawing.Size(160, 24)
+        Me.lblRemark3.TabIndex = 45
+        Me.lblRemark3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRemark4
+        '
+        Me.lblRemark4.BackColor = System.Drawing.Color.White
+        Me.lblRemark4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRemark4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemark4.Location = New System.Drawing.Point(764, 192)
+        Me.lblRemark4.Name = "lblRemark4"
+        Me.lblRemark4.Size = New System.Drawing.Size(160, 24)
+        Me.lblRemark4.TabIndex = 46
+        Me.lblRemark4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRemark5
+        '
+        Me.lblRemark5.BackColor = System.Drawing.Color.White
+        Me.lblRemark5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRemark5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemark5.Location = New System.Drawing.Point(764, 218)
+        Me.lblRemark5.Name = "lblRemark5"
+        Me.lblRemark5.Size = New System.Drawing.Size(160, 24)
+        Me.lblRemark5.TabIndex = 47
+        Me.lblRemark5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblremark6
+        '
+        Me.lblremark6.BackColor = System.Drawing.Color.White
+        Me.lblremark6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblremark6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblremark6.Location = New System.Drawing.Point(764, 244)
+        Me.lblremark6.Name = "lblremark6"
+        Me.lblremark6.Size = New System.Drawing.Size(160, 24)
+        Me.lblremark6.TabIndex = 48
+        Me.lblremark6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRemark7
+        '
+        Me.lblRemark7.BackColor = System.Drawing.Color.White
+        Me.lblRemark7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRemark7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemark7.Location = New System.Drawing.Point(764, 270)
+        Me.lblRemark7.Name = "lblRemark7"
+        Me.lblRemark7.Size = New System.Drawing.Size(160, 24)
+        Me.lblRemark7.TabIndex = 49
+        Me.lblRemark7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'lblRemark8
+        '
+        Me.lblRemark8.BackColor = System.Drawing.Color.White
+        Me.lblRemark8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblRemark8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemark8.Location = New System.Drawing.Point(764, 296)
+        Me.lblRemark8.Name = "lblRemark8"
+        Me.lblRemark8.Size = New System.Drawing.Size(160, 24)
+        Me.lblRemark8.TabIndex = 50
+        Me.lblRemark8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'rtfPrint
+        '
+        Me.rtfPrint.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.rtfPrint.Location = New System.Drawing.Point(620, 392)
+        Me.rtfPrint.Name = "rtfPrint"
+        Me.rtfPrint.Size = New System.Drawing.Size(188, 270)
+        Me.rtfPrint.TabIndex = 10
+        Me.rtfPrint.Text = ""
+        '
+        'rtfDebug
+        '
+        Me.rtfDebug.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.rtfDebug.Location = New System.Drawing.Point(812, 392)
+        Me.rtfDebug.Name = "rtfDebug"
+        Me.rtfDebug.Size = New System.Drawing.Size(188, 270)
+        Me.rtfDebug.TabIndex = 11
+        Me.rtfDebug.Text = ""
+        '
+        'lblMousePos
+        '
+        Me.lblMousePos.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lblMousePos.Location = New System.Drawing.Point(620, 668)
+        Me.lblMousePos.Name = "lblMousePos"
+        Me.lblMousePos.Size = New System.Drawing.Size(188, 20)
+        Me.lblMousePos.TabIndex = 51
+        Me.lblMousePos.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'ListView1
+        '
+        Me.ListView1.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ListView1.Location = New System.Drawing.Point(812, 668)
+        Me.ListView1.Name = "ListView1"
+        Me.ListView1.Size = New System.Drawing.Size(188, 20)
+        Me.ListView1.TabIndex = 12
+        Me.ListView1.UseCompatibleStateImageBehavior = False
+        Me.ListView1.Visible = False
+        '
+        'frmRESULTSFIN1
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.ClientSize = New System.Drawing.Size(1008, 700)
+        Me.Controls.Add(Me.lblBarcodeInfo)
+        Me.Controls.Add(Me.grpManFinish)
+        Me.Controls.Add(Me.lblTitle)
+        Me.Controls.Add(Me.btnGotoResultlists)
+        Me.Controls.Add(Me.cboSelection)
+        Me.Controls.Add(Me.lblClass)
+        Me.Controls.Add(Me.lblFinalType)
+        Me.Controls.Add(Me.lblRider)
+        Me.Controls.Add(Me.lblFinal)
+        Me.Controls.Add(Me.lblRemark)
+        Me.Controls.Add(Me.lblRider1)
+        Me.Controls.Add(Me.lblRider2)
+        Me.Controls.Add(Me.lblRider3)
+        Me.Controls.Add(Me.lblRider4)
+        Me.Controls.Add(Me.lblRider5)
+        Me.Controls.Add(Me.lblRider6)
+        Me.Controls.Add(Me.lblRider7)
+        Me.Controls.Add(Me.lblRider8)
+        Me.Controls.Add(Me.lblMoto1_1)
+        Me.Controls.Add(Me.lblMoto1_2)
+        Me.Controls.Add(Me.lblMoto1_3)
+        Me.Controls.Add(Me.lblMoto1_4)
+        Me.Controls.Add(Me.lblMoto1_5)
+        Me.Controls.Add(Me.lblMoto1_6)
+        Me.Controls.Add(Me.lblMoto1_7)
+        Me.Controls.Add(Me.lblMoto1_8)
+        Me.Controls.Add(Me.lblRemark1)
+        Me.Controls.Add(Me.lblRemark2)
+        Me.Controls.Add(Me.lblRemark3)
+        Me.Controls.Add(Me.lblRemark4)
+        Me.Controls.Add(Me.lblRemark5)
+        Me.Controls.Add(Me.lblremark6)
+        Me.Controls.Add(Me.lblRemark7)
+        Me.Controls.Add(Me.lblRemark8)
+        Me.Controls.Add(Me.rtfPrint)
+        Me.Controls.Add(Me.rtfDebug)
+        Me.Controls.Add(Me.lblMousePos)
+        Me.Controls.Add(Me.ListView1)
+        Me.Name = "frmRESULTSFIN1"
+        Me.Text = "Zielerfassung Finale"
+        Me.grpManFinish.ResumeLayout(False)
+        Me.grpManFinish.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
     Friend WithEvents lblRemark5 As System.Windows.Forms.Label
     Friend WithEvents lblRemark4 As System.Windows.Forms.Label
     Friend WithEvents lblRemark3 As System.Windows.Forms.Label

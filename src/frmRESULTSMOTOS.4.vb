@@ -26,7 +26,7 @@ Partial Public Class frmRESULTSMOTOS
             ' The heading shows the moto as iMotoResult + 1.
             pri_class(pri_limit) = LeftString(cboSelection.Text, 16) & "Moto " & iMotoResult + 1 & "     " & lblClass.Text
 
-            With MyXML(ntlnr)
+            With MyXML(_racelist)
                 'ini variable
                 For i = 0 To 8
                     sname(i) = ""
@@ -147,9 +147,9 @@ Partial Public Class frmRESULTSMOTOS
     ''' </summary>
     Private Sub btnGotoStartlistsF4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGotoStartlistsF4.Click
 
-        WriteXML(ntlnr)
+        WriteXML(_racelist)
         'write status xml 
-        WriteXML(nrunsnr)
+        WriteXML(_startlist_runs)
         frmSLSTARTLISTFIN4.Show()
         Me.Close()
 
@@ -160,7 +160,7 @@ Partial Public Class frmRESULTSMOTOS
     ''' </summary>
     Private Sub EnablePrintButton(ByVal idx As Integer)
 
-        With MyXML(nrunsnr)
+        With MyXML(_startlist_runs)
 
             If sStartMode(idx) = "s" Then
                 btnPrintMotoStartlists.Visible = True

@@ -203,6 +203,25 @@ Partial Public Class frmSLSTARTLISTMOTOSMM
 
     End Sub
 
+    ' Without optimised start positions, moto 2 and 3 gates follow the fixed permutation of SetPos.
+    Private Sub SetFixedStartPositions()
+        If OptStartPositions Then Exit Sub
+        Try
+            With MyXML(32)
+                For i = 0 To iRelations
+                    For j = 0 To .limrows
+                        If .data(j, 16) = aRelation(i) AndAlso .data(j, 29) <> "" Then
+                            SetPos(TrackType, .data(j, 29), .data(j, 30), .data(j, 31))
+                        End If
+                    Next j
+                Next i
+            End With
+        Catch ex As Exception
+            LogError(Err, formname, "SetFixedStartPositions")
+            MsgBox("Error while setting start positions", MsgBoxStyle.Exclamation, "Error")
+        End Try
+    End Sub
+
     Private Sub CheckForDoublePlates()
         Try
             Dim f As Integer

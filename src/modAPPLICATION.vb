@@ -67,7 +67,7 @@ Module modAPPLICATION
         On Error Resume Next
 
         ' Output mode replaces the whole file, which afterwards holds only the version line.
-        FileOpen(66, MyFile(iSETTINGS).fullname, OpenMode.Output, OpenAccess.Write)
+        FileOpen(66, MyFile(_version).fullname, OpenMode.Output, OpenAccess.Write)
 
         PrintLine(66, MyApp.version)
         FileClose(66)

@@ -10,7 +10,7 @@ Module modStrings
         s = "----------------------------------------------------------------------------------------------------------------------------------------------------------------"
         fLine = Left(s, le)
     End Function
-    Public Sub AddStrings(ByRef sText As String, ByVal aTexts() As String)
+    Public Sub AddStrings(ByRef sText As String, ByVal ParamArray aTexts() As String)
         Dim i As Integer
         sText = sText
         With aTexts

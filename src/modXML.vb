@@ -97,6 +97,11 @@ Module modXML
     Public Const _languages As Integer = 46
     Public Const _double_plates As Integer = 47
 
+    ' Names the standard start lists use for the events, runs and race tables
+    Public Const ORGSET As Integer = _registration_events
+    Public Const MOTORUN As Integer = _startlist_runs
+    Public Const MOTORESULT As Integer = _racelist
+
 #End Region
 
     ''' <summary>
@@ -185,10 +190,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "runsstd.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Rules\"
+                .path = MyFile(_root).path & "Rules\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\runsstd.csv"
+                .csvfullname = MyFile(_root).path & "Export\runsstd.csv"
                 .maxrows = 200
                 .actrow = 0
                 ' 35 is the last index of the 36 columns below: 3 fixed, 16 motos and 17 finals.
@@ -256,10 +261,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "runsmm.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Rules\"
+                .path = MyFile(_root).path & "Rules\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\runsmm.csv"
+                .csvfullname = MyFile(_root).path & "Export\runsmm.csv"
                 .maxrows = 200
                 .actrow = 0
                 ' 35 is the last index of the 36 columns below.
@@ -322,10 +327,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "transfer.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Rules\"
+                .path = MyFile(_root).path & "Rules\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\transfer.csv"
+                .csvfullname = MyFile(_root).path & "Export\transfer.csv"
                 .maxrows = 100
                 .actrow = 0
                 ' 11 is the last index of the 12 columns below.
@@ -364,10 +369,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "startpositions.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Rules\"
+                .path = MyFile(_root).path & "Rules\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\startpositions.csv"
+                .csvfullname = MyFile(_root).path & "Export\startpositions.csv"
                 .maxrows = 100
                 .actrow = 0
                 ' 10 is the last index of the 11 columns below.
@@ -404,10 +409,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "setlist.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Rules\"
+                .path = MyFile(_root).path & "Rules\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\setlist.csv"
+                .csvfullname = MyFile(_root).path & "Export\setlist.csv"
                 .maxrows = 500
                 .actrow = 0
                 ' 11 is the last index of the 12 columns below.
@@ -446,10 +451,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "offfunctions.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Rules\"
+                .path = MyFile(_root).path & "Rules\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\offfunctions.csv"
+                .csvfullname = MyFile(_root).path & "Export\offfunctions.csv"
                 .maxrows = 500
                 .actrow = 0
                 ' 1 is the last index of the 2 columns below.
@@ -478,10 +483,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "qual.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Rules\"
+                .path = MyFile(_root).path & "Rules\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\qual.csv"
+                .csvfullname = MyFile(_root).path & "Export\qual.csv"
                 .maxrows = 500
                 .actrow = 0
                 ' 30 is the last index of the 31 columns below: 3 fixed and 14 Qual/Riders pairs.
@@ -539,10 +544,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "classes.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Configuration\"
+                .path = MyFile(_root).path & "Configuration\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\classes.csv"
+                .csvfullname = MyFile(_root).path & "Export\classes.csv"
                 .maxrows = 500
                 .actrow = 0
                 ' 13 is the last index of the 14 columns below.
@@ -587,10 +592,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "raceclasses.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\raceclasses.csv"
+                .csvfullname = MyFile(_root).path & "Export\raceclasses.csv"
                 .maxrows = 500
                 .actrow = 0
                 ' 13 is the last index of the 14 columns below.
@@ -630,10 +635,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "riders.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Configuration\"
+                .path = MyFile(_root).path & "Configuration\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\riders.csv"
+                .csvfullname = MyFile(_root).path & "Export\riders.csv"
                 .maxrows = 5000
                 .actrow = 0
                 ' 13 is the last index of the 14 rider columns below.
@@ -674,10 +679,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "officials.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Configuration\"
+                .path = MyFile(_root).path & "Configuration\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\officials.csv"
+                .csvfullname = MyFile(_root).path & "Export\officials.csv"
                 .maxrows = 500
                 .actrow = 0
                 ' 12 is the last index of the 13 columns below.
@@ -717,10 +722,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "events.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\events.csv"
+                .csvfullname = MyFile(_root).path & "Export\events.csv"
                 .maxrows = 1000
                 .actrow = 0
                 ' 50 is the last index of the 51 columns below.
@@ -807,10 +812,10 @@ Module modXML
                 ' During InitXML no event row is selected yet, so GetFilenameFromEvent returns "?"
                 ' and the name becomes "?REG.xml".
                 .filename = GetFilenameFromEvent() & "REG.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & GetFilenameFromEvent() & "REG.csv"
+                .csvfullname = MyFile(_root).path & "Export\" & GetFilenameFromEvent() & "REG.csv"
                 .maxrows = 1000
                 .actrow = 0
                 ' 24 is the last index of the 25 columns below.
@@ -860,10 +865,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = GetFilenameFromEvent() & "TM.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & GetFilenameFromEvent() & "TM.csv"
+                .csvfullname = MyFile(_root).path & "Export\" & GetFilenameFromEvent() & "TM.csv"
                 .maxrows = 100
                 .actrow = 0
                 ' 7 is the last index of the 8 columns below.
@@ -898,10 +903,10 @@ Module modXML
                 ' CreateDBFilenames uses "CLS" in upper case. Windows file names ignore case, so
                 ' with the same prefix both refer to the same file.
                 .filename = GetFilenameFromEvent() & "cls.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & GetFilenameFromEvent() & "cls.csv"
+                .csvfullname = MyFile(_root).path & "Export\" & GetFilenameFromEvent() & "cls.csv"
                 .maxrows = 300
                 .actrow = 0
                 ' 6 is the last index of the 7 columns below.
@@ -935,10 +940,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = GetFilenameFromEvent() & "runs.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & GetFilenameFromEvent() & "runs.csv"
+                .csvfullname = MyFile(_root).path & "Export\" & GetFilenameFromEvent() & "runs.csv"
                 .maxrows = 300
                 .actrow = 0
                 ' 42 is the last index of the 43 columns below: 7 fixed, 17 RunNo/RidersOn pairs
@@ -1007,10 +1012,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = GetFilenameFromEvent() & "RACE.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & GetFilenameFromEvent() & "RACE.csv"
+                .csvfullname = MyFile(_root).path & "Export\" & GetFilenameFromEvent() & "RACE.csv"
                 .maxrows = 1000
                 .actrow = 0
                 ' 55 is the last index of the 56 columns below.
@@ -1090,10 +1095,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = GetFilenameFromEvent() & "RES.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & GetFilenameFromEvent() & "RES.csv"
+                .csvfullname = MyFile(_root).path & "Export\" & GetFilenameFromEvent() & "RES.csv"
                 .maxrows = 1000
                 .actrow = 0
                 ' 5 is the last index of the 6 columns below.
@@ -1124,10 +1129,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = GetFilenameFromEvent() & "CERT.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & GetFilenameFromEvent() & "CERT.csv"
+                .csvfullname = MyFile(_root).path & "Export\" & GetFilenameFromEvent() & "CERT.csv"
                 .maxrows = 5000
                 .actrow = 0
                 ' 6 is the last index of the 7 columns below.
@@ -1163,10 +1168,10 @@ Module modXML
             With MyXML(index)
 
                 .filename = "languages.xml"
-                .path = MyFile(ConfigFiles.xml).path & "Configuration\"
+                .path = MyFile(_root).path & "Configuration\"
                 .fullname = .path & .filename
                 CheckPath(.path)
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\languages.csv"
+                .csvfullname = MyFile(_root).path & "Export\languages.csv"
                 .maxrows = 1000
                 .actrow = 0
                 ' 8 is the last index of the 9 columns below.
@@ -1262,8 +1267,8 @@ Module modXML
         With oForm
             ' For example, limrows 4 gives 5 data rows and RowCount 6. An empty table (limrows -1)
             ' shows only the header row.
-            oDGV.RowCount = MyXML(idx).limrows + 2                  ' Header + Add Row
             oDGV.ColumnCount = MyXML(idx).maxcols + 1
+            oDGV.RowCount = MyXML(idx).limrows + 2                  ' Header + Add Row
             For icol = 0 To MyXML(idx).maxcols
                 oDGV.Columns(icol).Width = MyXML(idx).length(icol)
                 oDGV.Item(icol, 0).Value = MyXML(idx).header(icol)
@@ -1405,29 +1410,29 @@ Module modXML
                 ' and csvfullname. The InitXMLn routines store the name together with its suffix
                 ' in .filename.
                 .filename = sEventFilename
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename & "REG.xml"
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "REG.csv"
+                .csvfullname = MyFile(_root).path & "Export\" & .filename & "REG.csv"
             End With
             With MyXML(_registration_teammanagers)
                 .filename = sEventFilename
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename & "TM.xml"
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "TM.csv"
+                .csvfullname = MyFile(_root).path & "Export\" & .filename & "TM.csv"
             End With
             With MyXML(_startlist_classes)
                 ' When OpenClass is set, the "O" suffixes keep a separate set of files for the
                 ' same event.
                 If OpenClass Then
                     .filename = sEventFilename
-                    .path = MyFile(ConfigFiles.xml).path & "Database\"
+                    .path = MyFile(_root).path & "Database\"
                     .fullname = .path & .filename & "OCLS.xml"
-                    .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "OCLS.csv"
+                    .csvfullname = MyFile(_root).path & "Export\" & .filename & "OCLS.csv"
                 Else
                     .filename = sEventFilename
-                    .path = MyFile(ConfigFiles.xml).path & "Database\"
+                    .path = MyFile(_root).path & "Database\"
                     .fullname = .path & .filename & "CLS.xml"
-                    .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "CLS.csv"
+                    .csvfullname = MyFile(_root).path & "Export\" & .filename & "CLS.csv"
                 End If
             End With
 
@@ -1435,64 +1440,64 @@ Module modXML
             ' file. The event's class setup is therefore kept apart from the master class list.
             With MyXML(_race_classes)
                 .filename = sEventFilename
-                .path = MyFile(ConfigFiles.xml).path & "Database\"
+                .path = MyFile(_root).path & "Database\"
                 .fullname = .path & .filename & "RACECLS.xml"
-                .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "RACECLS.csv"
+                .csvfullname = MyFile(_root).path & "Export\" & .filename & "RACECLS.csv"
             End With
 
             With MyXML(_startlist_runs)
                 If OpenClass Then
                     .filename = sEventFilename
-                    .path = MyFile(ConfigFiles.xml).path & "Database\"
+                    .path = MyFile(_root).path & "Database\"
                     .fullname = .path & .filename & "ORUNS.xml"
-                    .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "ORUNS.csv"
+                    .csvfullname = MyFile(_root).path & "Export\" & .filename & "ORUNS.csv"
                 Else
                     .filename = sEventFilename
-                    .path = MyFile(ConfigFiles.xml).path & "Database\"
+                    .path = MyFile(_root).path & "Database\"
                     .fullname = .path & .filename & "RUNS.xml"
-                    .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "RUNS.csv"
+                    .csvfullname = MyFile(_root).path & "Export\" & .filename & "RUNS.csv"
                 End If
             End With
 
             With MyXML(_racelist)
                 If OpenClass Then
                     .filename = sEventFilename
-                    .path = MyFile(ConfigFiles.xml).path & "Database\"
+                    .path = MyFile(_root).path & "Database\"
                     .fullname = .path & .filename & "ORACE.xml"
-                    .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "ORACE.csv"
+                    .csvfullname = MyFile(_root).path & "Export\" & .filename & "ORACE.csv"
                 Else
                     .filename = sEventFilename
-                    .path = MyFile(ConfigFiles.xml).path & "Database\"
+                    .path = MyFile(_root).path & "Database\"
                     .fullname = .path & .filename & "RACE.xml"
-                    .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "RACE.csv"
+                    .csvfullname = MyFile(_root).path & "Export\" & .filename & "RACE.csv"
                 End If
             End With
 
             With MyXML(_endresults)
                 If OpenClass Then
                     .filename = sEventFilename
-                    .path = MyFile(ConfigFiles.xml).path & "Database\"
+                    .path = MyFile(_root).path & "Database\"
                     .fullname = .path & .filename & "ORES.xml"
-                    .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "ORES.csv"
+                    .csvfullname = MyFile(_root).path & "Export\" & .filename & "ORES.csv"
                 Else
                     .filename = sEventFilename
-                    .path = MyFile(ConfigFiles.xml).path & "Database\"
+                    .path = MyFile(_root).path & "Database\"
                     .fullname = .path & .filename & "RES.xml"
-                    .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "RES.csv"
+                    .csvfullname = MyFile(_root).path & "Export\" & .filename & "RES.csv"
                 End If
             End With
 
             With MyXML(_racecertificates)
                 If OpenClass Then
                     .filename = sEventFilename
-                    .path = MyFile(ConfigFiles.xml).path & "Database\"
+                    .path = MyFile(_root).path & "Database\"
                     .fullname = .path & .filename & "OCERT.xml"
-                    .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "OCERT.csv"
+                    .csvfullname = MyFile(_root).path & "Export\" & .filename & "OCERT.csv"
                 Else
                     .filename = sEventFilename
-                    .path = MyFile(ConfigFiles.xml).path & "Database\"
+                    .path = MyFile(_root).path & "Database\"
                     .fullname = .path & .filename & "CERT.xml"
-                    .csvfullname = MyFile(ConfigFiles.xml).path & "Export\" & .filename & "CERT.csv"
+                    .csvfullname = MyFile(_root).path & "Export\" & .filename & "CERT.csv"
                 End If
             End With
 

@@ -1,0 +1,215 @@
+' Test harness: runs the program's own code on one UI thread, in a fresh working folder seeded
+' from data/, answers its modal dialogs the way a user would and reads printed PDFs back.
+Imports System.Threading
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module Ui
+    Private uiThread As Thread
+    Private uiControl As Control
+    Private ReadOnly ready As New ManualResetEvent(False)
+
+    ''' <summary>Runs the action on the one UI thread and rethrows what it throws.</summary>
+    Public Sub Run(ByVal action As Action)
+        If uiThread Is Nothing Then
+            uiThread = New Thread(Sub()
+                                      uiControl = New Control()
+                                      uiControl.CreateControl()
+                                      Dim h = uiControl.Handle
+                                      Dialogs.Start()
+                                      ready.Set()
+                                      Application.Run()
+                                  End Sub)
+            uiThread.SetApartmentState(ApartmentState.STA)
+            uiThread.IsBackground = True
+            uiThread.Start()
+            ready.WaitOne()
+        End If
+        Dim failure As Exception = Nothing
+        uiControl.Invoke(New MethodInvoker(Sub()
+                                               Try
+                                                   action()
+                                               Catch ex As Exception
+                                                   failure = ex
+                                               End Try
+                                           End Sub))
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>Lets the forms process their pending events for a while.</summary>
+    Public Sub Pump(Optional ByVal ms As Integer = 100)
+        Dim until = DateTime.Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop While DateTime.Now < until
+    End Sub
+
+    Public Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
+    End Function
+
+    ''' <summary>The control of that name on the form, searched through all containers.</summary>
+    Public Function Ctl(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(parent.Controls.Find(name, True).First(), T)
+    End Function
+End Module
+
+''' <summary>
+''' Answers modal dialogs: each open modal form is handed to the next queued handler, or, with
+''' none queued, a message box gets its first button pressed. Every message box text is recorded.
+''' </summary>
+Public Module Dialogs
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly handlers As New Queue(Of Func(Of Form, Boolean))
+    Private ReadOnly seen As New HashSet(Of Form)
+    Private WithEvents timer As Windows.Forms.Timer
+    Private busy As Boolean
+
+    Friend Sub Start()
+        timer = New Windows.Forms.Timer With {.Interval = 40}
+        timer.Start()
+    End Sub
+
+    Public Sub Reset()
+        Messages.Clear()
+        handlers.Clear()
+    End Sub
+
+    ''' <summary>Queues a handler for the next modal form; it returns False to pass the form on.</summary>
+    Public Sub Expect(ByVal handler As Func(Of Form, Boolean))
+        handlers.Enqueue(handler)
+    End Sub
+
+    ''' <summary>Queues a press of the message-box button whose text is one of the given ones.</summary>
+    Public Sub Answer(ByVal ParamArray buttonTexts() As String)
+        Expect(Function(f) PressButton(f, buttonTexts))
+    End Sub
+
+    Public Function IsMessageBox(ByVal f As Form) As Boolean
+        Return f.GetType().Name = "MessageBoxForm"
+    End Function
+
+    Public Function MessageText(ByVal f As Form) As String
+        Dim fi = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(fi Is Nothing, f.Text, CStr(fi.GetValue(f)))
+    End Function
+
+    Public Function PressButton(ByVal f As Form, ByVal texts() As String) As Boolean
+        For Each b In AllControls(f).OfType(Of Button)()
+            If texts.Any(Function(t) String.Equals(b.Text.Replace("&", ""), t, StringComparison.OrdinalIgnoreCase)) Then
+                b.PerformClick()
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    Public Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
+        Dim list As New List(Of Control)
+        For Each child As Control In c.Controls
+            list.Add(child)
+            list.AddRange(AllControls(child))
+        Next
+        Return list
+    End Function
+
+    Private Sub timer_Tick(sender As Object, e As EventArgs) Handles timer.Tick
+        If busy Then Exit Sub
+        busy = True
+        Try
+            For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                If Not f.Modal OrElse Not f.Visible OrElse seen.Contains(f) Then Continue For
+                seen.Add(f)
+                If IsMessageBox(f) Then Messages.Add(f.Text & ": " & MessageText(f))
+                Dim handled = False
+                If handlers.Count > 0 Then handled = handlers.Dequeue()(f)
+                If Not handled AndAlso IsMessageBox(f) Then
+                    Dim first = AllControls(f).OfType(Of Button)().OrderBy(Function(b) b.Left).FirstOrDefault()
+                    If first IsNot Nothing Then first.PerformClick()
+                End If
+            Next
+        Finally
+            busy = False
+        End Try
+    End Sub
+End Module
+
+''' <summary>The program started as its user starts it, in a fresh working folder.</summary>
+Public Module Program
+    Public WorkFolder As String
+
+    Public Function DataFolder() As String
+        Dim d = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
+        Do Until d Is Nothing OrElse Directory.Exists(Path.Combine(d.FullName, "data", "Rules"))
+            d = d.Parent
+        Loop
+        Return Path.Combine(d.FullName, "data")
+    End Function
+
+    ''' <summary>Closes every form, seeds a new working folder and opens the main window.</summary>
+    Public Function Start() As frmAPPLICATION
+        Dim main As frmAPPLICATION = Nothing
+        Ui.Run(Sub()
+                   For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                       f.Dispose()
+                   Next
+                   Dialogs.Reset()
+                   WorkFolder = Path.Combine(Path.GetTempPath(), "bmxrace-tests", Guid.NewGuid().ToString("N"))
+                   My.Computer.FileSystem.CopyDirectory(DataFolder(), WorkFolder)
+                   Directory.SetCurrentDirectory(WorkFolder)
+                   main = BMX_Race.My.MyProject.Forms.frmAPPLICATION
+                   main.Show()
+                   Ui.Pump()
+               End Sub)
+        Return main
+    End Function
+
+    ''' <summary>A file of the working folder, its path given with backslashes as the program does.</summary>
+    Public Function WorkFile(ByVal relative As String) As String
+        Return Path.Combine(WorkFolder, relative.Replace("\", "/"))
+    End Function
+End Module
+
+''' <summary>Reads back what the printer stand-in (CUPS with cups-pdf) printed.</summary>
+Public Module Printer
+    Public Function PdfFolders() As String()
+        Return {"/root/PDF", "/var/spool/cups-pdf/ANONYMOUS", Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")}
+    End Function
+
+    Public Function PdfFiles() As List(Of String)
+        Return PdfFolders().Where(Function(d) Directory.Exists(d)).SelectMany(Function(d) Directory.GetFiles(d, "*.pdf")).Distinct().ToList()
+    End Function
+
+    ''' <summary>Runs the print action and returns the text of the PDF files it printed.</summary>
+    Public Function PrintedText(ByVal print As Action, Optional ByVal files As Integer = 1) As String
+        Dim before = PdfFiles()
+        Ui.Run(print)
+        Dim found As New List(Of String)
+        Dim until = DateTime.Now.AddSeconds(30)
+        Do
+            found = PdfFiles().Except(before).ToList()
+            If found.Count >= files Then Exit Do
+            Thread.Sleep(200)
+        Loop While DateTime.Now < until
+        Thread.Sleep(500)
+        Dim text = ""
+        For Each f In found.OrderBy(Function(x) x)
+            Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            text &= p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+        Next
+        Return text
+    End Function
+
+    ''' <summary>Queues the answer to the print dialog: printer PDF, no preview, OK (or Cancel).</summary>
+    Public Sub AnswerPrintDialog(Optional ByVal cancel As Boolean = False, Optional ByVal pages As String = Nothing)
+        Dialogs.Expect(Function(f)
+                           If f.GetType().Name <> "frmPRINTSTART" Then Return False
+                           Return PressPrintDialog(f, cancel, pages)
+                       End Function)
+    End Sub
+
+    Public PressPrintDialog As Func(Of Form, Boolean, String, Boolean)
+End Module
