@@ -184,6 +184,23 @@ Public Module Printer
 
     ''' <summary>Runs the print action and returns the text of the PDF files it printed.</summary>
     Public Function PrintedText(ByVal print As Action, Optional ByVal files As Integer = 1) As String
+        ' One print at a time on this machine, so the new PDF files are this test's own.
+        Dim lock As FileStream = Nothing
+        Do Until lock IsNot Nothing
+            Try
+                lock = New FileStream(Path.Combine(Path.GetTempPath(), "bmxrace-print.lock"), FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Catch ex As IOException
+                Thread.Sleep(200)
+            End Try
+        Loop
+        Try
+            Return PrintAndRead(print, files)
+        Finally
+            lock.Dispose()
+        End Try
+    End Function
+
+    Private Function PrintAndRead(ByVal print As Action, ByVal files As Integer) As String
         Dim before = PdfFiles()
         Ui.Run(print)
         Dim found As New List(Of String)
