@@ -89,7 +89,7 @@ Partial Public Class clsListviewPrint
             ' its preview draws landscape pages on portrait sheets, so they are turned there.
             If Type.GetType("Mono.Runtime") IsNot Nothing Then
                 e.Graphics.ResetTransform()
-                If Not mDoc.PrintController.IsPreview Then
+                If mDoc.PrintController Is Nothing OrElse Not mDoc.PrintController.IsPreview Then
                     e.Graphics.ScaleTransform(0.72F, 0.72F)
                 ElseIf Landscape And e.PageBounds.Width < e.PageBounds.Height Then
                     e.Graphics.TranslateTransform(0, e.PageBounds.Height)
@@ -214,9 +214,9 @@ Partial Public Class clsListviewPrint
     ''' break gives no extra line.
     ''' </summary>
     Private Function SplitLines(ByVal text As String) As String()
-        text = Replace(Replace("" & text, vbCrLf, vbLf), vbCr, vbLf)
-        If text.EndsWith(vbLf) Then text = text.Substring(0, text.Length - 1)
         If text = "" Then Return New String() {}
+        text = Replace(Replace(text, vbCrLf, vbLf), vbCr, vbLf)
+        If text.EndsWith(vbLf) Then text = text.Substring(0, text.Length - 1)
         Return text.Split(CChar(vbLf))
     End Function
 

@@ -57,13 +57,15 @@ Public Module Ui
 End Module
 
 ''' <summary>
-''' Answers modal dialogs: each open modal form is handed to the next queued handler, or, with
-''' none queued, a message box gets its first button pressed. Every message box text is recorded.
+''' Answers modal dialogs: each open modal form is handed to the next queued handler, which
+''' returns False to leave it (and stay queued); an unhandled message box gets its first button
+''' pressed. Every message box text is recorded.
 ''' </summary>
 Public Module Dialogs
     Public ReadOnly Messages As New List(Of String)
     Private ReadOnly handlers As New Queue(Of Func(Of Form, Boolean))
-    Private ReadOnly seen As New HashSet(Of Form)
+    Private ReadOnly answered As New HashSet(Of Form)
+    Private ReadOnly firstSeen As New Dictionary(Of Form, DateTime)
     Private WithEvents timer As Windows.Forms.Timer
     Private busy As Boolean
 
@@ -77,7 +79,7 @@ Public Module Dialogs
         handlers.Clear()
     End Sub
 
-    ''' <summary>Queues a handler for the next modal form; it returns False to pass the form on.</summary>
+    ''' <summary>Queues a handler for the next modal form it fits (it returns True when it took it).</summary>
     Public Sub Expect(ByVal handler As Func(Of Form, Boolean))
         handlers.Enqueue(handler)
     End Sub
@@ -120,15 +122,26 @@ Public Module Dialogs
         busy = True
         Try
             For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                If Not f.Modal OrElse Not f.Visible OrElse seen.Contains(f) Then Continue For
-                seen.Add(f)
-                If IsMessageBox(f) Then Messages.Add(f.Text & ": " & MessageText(f))
-                Dim handled = False
-                If handlers.Count > 0 Then handled = handlers.Dequeue()(f)
-                If Not handled AndAlso IsMessageBox(f) Then
+                If Not f.Modal OrElse Not f.Visible OrElse f.IsDisposed OrElse answered.Contains(f) Then Continue For
+                If Not firstSeen.ContainsKey(f) Then
+                    firstSeen(f) = DateTime.Now
+                    If IsMessageBox(f) Then Messages.Add(f.Text & ": " & MessageText(f))
+                End If
+                Dim handled = handlers.Count > 0 AndAlso handlers.Peek()(f)
+                If handled Then
+                    handlers.Dequeue()
+                ElseIf IsMessageBox(f) Then
+                    ' No answer queued for it: the first button, as a user in a hurry would.
                     Dim first = AllControls(f).OfType(Of Button)().OrderBy(Function(b) b.Left).FirstOrDefault()
                     If first IsNot Nothing Then first.PerformClick()
+                    handled = True
+                ElseIf DateTime.Now - firstSeen(f) > TimeSpan.FromSeconds(15) Then
+                    ' A dialog that no test answers is closed, so a run never hangs on it.
+                    Messages.Add("Closed unanswered: " & f.GetType().Name)
+                    f.Close()
+                    handled = True
                 End If
+                If handled Then answered.Add(f)
             Next
         Finally
             busy = False
@@ -159,6 +172,9 @@ Public Module Program
                    WorkFolder = Path.Combine(Path.GetTempPath(), "bmxrace-tests", Guid.NewGuid().ToString("N"))
                    My.Computer.FileSystem.CopyDirectory(DataFolder(), WorkFolder)
                    Directory.SetCurrentDirectory(WorkFolder)
+                   ' The file and table slots start empty, as in a new process.
+                   BMX_Race.modFILES.MyFile = New BMX_Race.modFILES.MyFiles(15) {}
+                   BMX_Race.modXML.MyXML = New BMX_Race.modXML.MyXMLS(50) {}
                    main = BMX_Race.My.MyProject.Forms.frmAPPLICATION
                    main.Show()
                    Ui.Pump()
@@ -221,12 +237,16 @@ Public Module Printer
     End Function
 
     ''' <summary>Queues the answer to the print dialog: printer PDF, no preview, OK (or Cancel).</summary>
-    Public Sub AnswerPrintDialog(Optional ByVal cancel As Boolean = False, Optional ByVal pages As String = Nothing)
+    Public Sub AnswerPrintDialog(Optional ByVal cancel As Boolean = False, Optional ByVal pages As String = "")
         Dialogs.Expect(Function(f)
-                           If f.GetType().Name <> "frmPRINTSTART" Then Return False
-                           Return PressPrintDialog(f, cancel, pages)
+                           Dim dlg = TryCast(f, frmPRINTSTART)
+                           If dlg Is Nothing Then Return False
+                           If cancel Then dlg.btnCancel.PerformClick() : Return True
+                           dlg.cboPrinter.SelectedItem = "PDF"
+                           dlg.chkPreview.Checked = False
+                           dlg.txtPages.Text = pages
+                           dlg.btnOK.PerformClick()
+                           Return True
                        End Function)
     End Sub
-
-    Public PressPrintDialog As Func(Of Form, Boolean, String, Boolean)
 End Module
