@@ -595,9 +595,9 @@ Public Class frmAPPLICATION
     End Sub
 
     ''' <summary>
-    ''' Keeps everything up to and including the first '\' and appends "BMX_Race\", so any folder
-    ''' picked on a drive maps to that drive's BMX_Race folder. Example: "Z:\share\events" gives
-    ''' "Z:\BMX_Race\".
+    ''' Keeps everything up to and including the first '\' (or '/', the root under Mono) and appends
+    ''' "BMX_Race\", so any folder picked on a drive maps to that drive's BMX_Race folder. Example:
+    ''' "Z:\share\events" gives "Z:\BMX_Race\"; "/mnt/share" gives "/BMX_Race\".
     ''' </summary>
     Private Function CleanPath(pa As String) As String
         On Error Resume Next
@@ -612,7 +612,7 @@ Public Class frmAPPLICATION
         For i = 1 To le
             c = Mid(pa, i, 1)
             If ct = 0 Then reg += c
-            If c = "\" Then ct += 1
+            If c = "\" Or c = "/" Then ct += 1
         Next i
         CleanPath = reg & "BMX_Race\"
     End Function

@@ -48,7 +48,8 @@ Public Class frmCLASSADMIN
 
 
         Try
-            Dim Configdir As String = MyFile(1).path & "Configuration\"
+            ' File.Replace does not map "\" under Mono, so the folder ends in the system's separator.
+            Dim Configdir As String = MyFile(1).path & "Configuration" & IO.Path.DirectorySeparatorChar
             Dim ActualfileName As String = Configdir & "classes.xml"
             ' With the default postfix "bak" the backup is "classes - bak.xml". File.Replace
             ' overwrites an existing backup of that name.

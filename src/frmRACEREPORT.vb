@@ -35,7 +35,8 @@ Public Class frmRACEREPORT
             Dim title = "ERROR"
             Dim prompt = lang("Bitte zuerst eine Veranstaltung auswählen !", "Please select an event first !")
             Dim ret = MsgBox(prompt, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, title)
-            Me.Close()
+            ' Closed once Show has returned: closing inside Load makes Show throw under Mono.
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             Exit Sub
         End Try
     End Sub

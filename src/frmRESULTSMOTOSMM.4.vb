@@ -17,7 +17,7 @@ Partial Public Class frmRESULTSMOTOSMM
         pri_title = formtitle
         pri_limit = 60
         pri_idx = 0
-        With MyXML(31)
+        With MyXML(20)
             pri_event_date = .data(.actrow, 1)
             StartTime = .data(.actrow, 4) & lang("    Rennleiter: ", "    Race Director: ") & .data(.actrow, 13)
         End With

@@ -787,10 +787,8 @@ Public Class frmSLSTARTLISTFIN1MM
 
                 For w = 0 To iRelation                                 ' all relations in this race
 
-                    ' Only classes with a B or pseudo final run number in slot 1 are processed. A
-                    ' class whose relation row only has an A final number (column 35) gets no
-                    ' assignments here.
-                    If iRunF1(w, 1) > 0 Then ' class has run a F1 run - resultlines for riders are present
+                    ' Classes with an A final (slot 2) or a B or pseudo final (slot 1) are processed.
+                    If iRunF1(w, 1) > 0 Or iRunF1(w, 2) > 0 Then ' class has run a F1 run - resultlines for riders are present
 
                         ' Without F2 riders, the start order comes straight from the moto places
                         ' (column 25). Otherwise it comes from the places in the two F2 runs.

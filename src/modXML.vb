@@ -1268,6 +1268,8 @@ Module modXML
             ' For example, limrows 4 gives 5 data rows and RowCount 6. An empty table (limrows -1)
             ' shows only the header row.
             oDGV.ColumnCount = MyXML(idx).maxcols + 1
+            ' The last row must not be the grid's add row: Mono drops the values set into it.
+            oDGV.AllowUserToAddRows = False
             oDGV.RowCount = MyXML(idx).limrows + 2                  ' Header + Add Row
             For icol = 0 To MyXML(idx).maxcols
                 oDGV.Columns(icol).Width = MyXML(idx).length(icol)

@@ -25,6 +25,17 @@ Public Module Ui
             uiThread.IsBackground = True
             uiThread.Start()
             ready.WaitOne()
+            ' Forms left open make the runner's domain unload time out: close them and end the loop.
+            AddHandler AppDomain.CurrentDomain.DomainUnload,
+                Sub()
+                    uiControl.Invoke(New MethodInvoker(Sub()
+                                                           For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+                                                               f.Dispose()
+                                                           Next
+                                                           Application.ExitThread()
+                                                       End Sub))
+                    uiThread.Join(5000)
+                End Sub
         End If
         Dim failure As Exception = Nothing
         uiControl.Invoke(New MethodInvoker(Sub()
@@ -200,19 +211,24 @@ Public Module Printer
 
     ''' <summary>Runs the print action and returns the text of the PDF files it printed.</summary>
     Public Function PrintedText(ByVal print As Action, Optional ByVal files As Integer = 1) As String
-        ' One print at a time on this machine, so the new PDF files are this test's own.
-        Dim lock As FileStream = Nothing
-        Do Until lock IsNot Nothing
+        ' One print at a time on this machine, so the new PDF files are this test's own. The lock
+        ' is a file made with CreateNew (Mono does not keep FileShare.None across processes); one
+        ' older than two minutes is left over from a killed run.
+        Dim lockFile = Path.Combine(Path.GetTempPath(), "bmxrace-print.lock")
+        Do
             Try
-                lock = New FileStream(Path.Combine(Path.GetTempPath(), "bmxrace-print.lock"), FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                Using lock As New FileStream(lockFile, FileMode.CreateNew)
+                End Using
+                Exit Do
             Catch ex As IOException
+                If File.Exists(lockFile) AndAlso DateTime.Now - File.GetCreationTime(lockFile) > TimeSpan.FromMinutes(2) Then File.Delete(lockFile)
                 Thread.Sleep(200)
             End Try
         Loop
         Try
             Return PrintAndRead(print, files)
         Finally
-            lock.Dispose()
+            File.Delete(lockFile)
         End Try
     End Function
 

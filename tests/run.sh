@@ -6,7 +6,7 @@ dotnet build -nologo -v q BMXRace.Tests.vbproj
 runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net452/xunit.console.exe"
 rm -f bin/results.xml
 status=0
-MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" bin/Debug/net48/BMXRace.Tests.dll -noshadow -xml bin/results.xml "$@" || status=$?
+FONTCONFIG_FILE="$PWD/fonts.conf" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" bin/Debug/net48/BMXRace.Tests.dll -noshadow -xml bin/results.xml "$@" || status=$?
 python3 - <<'PY'
 import xml.etree.ElementTree as ET
 a = ET.parse('bin/results.xml').getroot().find('assembly')
