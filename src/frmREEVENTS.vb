@@ -406,6 +406,7 @@ Public Class frmREEVENTS
             ' bNoEventSelected is not declared in this class. Opening an entry clears it for the
             ' rest of the program.
             bNoEventSelected = False
+            CreateDBFilenames()
 
         Catch ex As Exception
             LogError(Err, formname, "EditEntry")

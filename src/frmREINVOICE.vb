@@ -36,6 +36,12 @@ Public Class frmREINVOICE
 
     End Sub
 
+    Private Sub frmREINVOICE_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        ' The club and rider boxes go with the form, so the next invoice form starts without any.
+        iIvClub = 0
+        iIvRider = 0
+    End Sub
+
     Private Sub InitLanguage()
 
         Me.Text = ShowTitle(lang("Rechnungslegung", "Invoices"))

@@ -63,6 +63,8 @@ Public Class frmREPERSONALPLAN
 
         ' A failing cell write is skipped, so a label can be left blank without any message.
         On Error Resume Next
+        ' No add row: Mono drops the values set into it, which would lose each grid's last slot.
+        dgvLicensedPersonal.AllowUserToAddRows = False
         dgvLicensedPersonal.RowCount = 14
         dgvLicensedPersonal(0, 0).Value = lang("Rennleiter:", "Race Dir.:")
         dgvLicensedPersonal(0, 1).Value = lang("Starter:", "Starter:")
@@ -79,6 +81,7 @@ Public Class frmREPERSONALPLAN
         dgvLicensedPersonal(0, 12).Value = lang("Ersatzpersonal 1:", "Res. Personal 1:")
         dgvLicensedPersonal(0, 13).Value = lang("Ersatzpersonal 2:", "Res. Personal 2:")
 
+        dgvProofedPersonal.AllowUserToAddRows = False
         dgvProofedPersonal.RowCount = 6
         dgvProofedPersonal(0, 0).Value = lang("Administrator 1:", "Administration 1:")
         dgvProofedPersonal(0, 1).Value = lang("Administration 2", "Administration 2:")
@@ -87,6 +90,7 @@ Public Class frmREPERSONALPLAN
         dgvProofedPersonal(0, 4).Value = lang("Ersatzpersonal 1:", "Res. Personal 1:")
         dgvProofedPersonal(0, 5).Value = lang("Ersatzpersonal 2:", "Res. Personal 2:")
 
+        dgvSpeaker.AllowUserToAddRows = False
         dgvSpeaker.RowCount = 2
         dgvSpeaker(0, 0).Value = lang("Sprecher:", "Speaker:")
         dgvSpeaker(0, 1).Value = lang("Ersatzsprecher:", "Res. Speaker")

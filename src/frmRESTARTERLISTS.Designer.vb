@@ -103,7 +103,7 @@ Partial Class frmRESTARTERLISTS
         Me.btnExport.TabIndex = 521
         Me.btnExport.Text = "Exportieren"
         Me.btnExport.UseVisualStyleBackColor = False
-        Me.btnExport.Visible = False
+        Me.btnExport.Visible = True
         '
         'btnPrint
         '

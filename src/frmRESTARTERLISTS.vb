@@ -115,6 +115,9 @@ Public Class frmRESTARTERLISTS
     Private Sub CreatePrintPages()
 
         Try
+            ' Load and every print build the list again, so the export text and the preview start empty.
+            mExport = ""
+            rtfPreView.Text = ""
             pri_mode = 21
 
             With MyXML(20)

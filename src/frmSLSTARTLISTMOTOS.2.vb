@@ -78,7 +78,7 @@ Partial Public Class frmSLSTARTLISTMOTOS
         GetTrackType()          'Get trackdefinition
         ' An existing class file is reused as it stands and nothing is recounted from the
         ' registrations. Only this branch or the reload button rebuilds it.
-        If My.Computer.FileSystem.FileExists(MyXML(30).fullname) Then
+        If Dir(MyXML(30).fullname) <> "" Then
             'Classlist exists: get datas and show them
             ReadXML(30)
             SetClsData()
@@ -101,7 +101,7 @@ Partial Public Class frmSLSTARTLISTMOTOS
         End If
 
         'If Runs exist
-        If My.Computer.FileSystem.FileExists(MyXML(31).fullname) Then
+        If Dir(MyXML(31).fullname) <> "" Then
             'Read and show startlists runs
             ReadXML(31)
             ' Without a runs file the preview is left as it was.
@@ -110,7 +110,7 @@ Partial Public Class frmSLSTARTLISTMOTOS
 
         'Upload file simple_start_results.xml
         'Motofile exists: read file
-        If My.Computer.FileSystem.FileExists(MyXML(32).fullname) Then
+        If Dir(MyXML(32).fullname) <> "" Then
             ReadXML(32)
         End If
 

@@ -14,7 +14,7 @@ Partial Public Class frmSLSTARTLISTMOTOSMM
         '
         CreateDBFilenames()
         '
-        If My.Computer.FileSystem.FileExists(MyXML(30).fullname) Then
+        If Dir(MyXML(30).fullname) <> "" Then
             ReadXML(30)
             ReadXML(21)
             ReadXML(31)
