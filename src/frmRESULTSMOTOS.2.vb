@@ -135,7 +135,7 @@ Partial Public Class frmRESULTSMOTOS
                             If (DoPrintOut) Then
                                 rtfPrint.Text = rtfPrint.Text + valstr + vbCrLf
                             End If
-                            cboSelection.Items.Add(lang("    Lauf #", "    Run #") + valstr)
+                            cboSelection.Items.Add(lang("    Lauf # ", "    Run # ") + valstr)
                         End If
                     Next
                 Next

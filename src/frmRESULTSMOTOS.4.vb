@@ -42,7 +42,7 @@ Partial Public Class frmRESULTSMOTOS
                     For j = 0 To .limrows
                         ' Plain string compare against the text after the last space of the
                         ' selection, so the run numbers must be written identically on both sides.
-                        If .data(j, 15) = srunnumber Then
+                        If .data(j, 18) = srunnumber Then
                             ' For moto result 1 the gate is written back into column 29, and for 2
                             ' into column 30. Any other value writes nothing and leaves every line
                             ' blank.

@@ -63,7 +63,8 @@ Public Class frmSyncDB
                                 ' earlier updates.
                                 WriteXML(11)
                             ElseIf response <> MsgBoxResult.No Then
-                                Me.Close()
+                                ' Mono ignores Close while Load runs, so the form is closed once Load has ended.
+                                Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
                                 Exit Sub
                             End If
                         End If

@@ -183,9 +183,18 @@ Public Module Program
                    WorkFolder = Path.Combine(Path.GetTempPath(), "bmxrace-tests", Guid.NewGuid().ToString("N"))
                    My.Computer.FileSystem.CopyDirectory(DataFolder(), WorkFolder)
                    Directory.SetCurrentDirectory(WorkFolder)
-                   ' The file and table slots start empty, as in a new process.
+                   ' The file and table slots and the program's switches start as in a new process.
                    BMX_Race.modFILES.MyFile = New BMX_Race.modFILES.MyFiles(15) {}
                    BMX_Race.modXML.MyXML = New BMX_Race.modXML.MyXMLS(50) {}
+                   BMX_Race.modAPPLICATION.OpenClass = False
+                   BMX_Race.modAPPLICATION.bNoEventSelected = True
+                   BMX_Race.modAPPLICATION.bClientMode = False
+                   BMX_Race.modAPPLICATION.bMixedMotos = False
+                   BMX_Race.modLANGUAGES._de = True
+                   BMX_Race.modLANGUAGES._en = False
+                   BMX_Race.modLANGUAGES.mLang = "DE"
+                   BMX_Race.modLICENCE.LicOK = True
+                   BMX_Race.modOptStartPositions.OptStartPositions = True
                    main = BMX_Race.My.MyProject.Forms.frmAPPLICATION
                    main.Show()
                    Ui.Pump()

@@ -4,6 +4,7 @@
 ' the dialogs answered. Each step opens its form, enters one record, saves it and closes the form
 ' with its Beenden button, so the next step sees what was saved.
 Imports System.Reflection
+Imports System.Xml.Linq
 
 Public Module Scenario
 
@@ -194,6 +195,34 @@ Public Module Scenario
                    CloseForm(f, f.btnExit)
                End Sub)
         Return ticked.ToArray()
+    End Function
+
+    ''' <summary>
+    ''' Queues the text typed into the next input box (the program's InputBox) and its OK button.
+    ''' </summary>
+    Public Sub AnswerInput(ByVal text As String)
+        Dialogs.Expect(Function(f)
+                           If f.GetType() IsNot GetType(Form) Then Return False
+                           Dim box = Dialogs.AllControls(f).OfType(Of TextBox)().FirstOrDefault()
+                           If box Is Nothing Then Return False
+                           box.Text = text
+                           Return Dialogs.PressButton(f, {"OK"})
+                       End Function)
+    End Sub
+
+    ''' <summary>
+    ''' Double-clicks the grid row of data row n of a table grid (grid row n + 1; grid row 0 holds
+    ''' the headers), as the user does to pick an entry for editing.
+    ''' </summary>
+    Public Sub DoubleClickRow(ByVal grid As DataGridView, ByVal dataRow As Integer)
+        Dim onDoubleClick = GetType(DataGridView).GetMethod("OnCellMouseDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        onDoubleClick.Invoke(grid, {New DataGridViewCellMouseEventArgs(1, dataRow + 1, 5, 5, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))})
+    End Sub
+
+    ''' <summary>The rows of a table file the program wrote: one dictionary of column to value per Entry.</summary>
+    Public Function ReadTable(ByVal relative As String) As List(Of Dictionary(Of String, String))
+        Return XDocument.Load(Program.WorkFile(relative)).Root.Elements("Entry").Select(
+            Function(e) e.Attributes().ToDictionary(Function(a) a.Name.LocalName, Function(a) a.Value)).ToList()
     End Function
 
     ''' <summary>Closes a form with its Beenden button, answering Yes to its question.</summary>
