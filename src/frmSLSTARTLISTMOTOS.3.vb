@@ -29,6 +29,7 @@ Partial Public Class frmSLSTARTLISTMOTOS
             StoreRiderPerRelation()
             CreateMotoList()
             WriteXML(32)
+            WriteXML(31)
             CheckForDoubleNumbers()
 
         Catch ex As Exception

@@ -345,6 +345,7 @@ Partial Public Class frmSLSTARTLISTMOTOS
 
             'write data to XML
             Call WriteXML(MOTORESULT)
+            Call WriteXML(MOTORUN)
 
         Catch ex As Exception
             LogError(Err(), formname, "CreateMotoList1")
