@@ -133,7 +133,6 @@ Module modRaceReport
         Dim c12 As String
         Dim c13 As String
 
-        CreateDBFilenames()
         ReadXML(13)
         With MyXML(13)
             For c = 0 To .limrows

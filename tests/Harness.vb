@@ -195,6 +195,7 @@ Public Module Program
                    BMX_Race.modLANGUAGES.mLang = "DE"
                    BMX_Race.modLICENCE.LicOK = True
                    BMX_Race.modOptStartPositions.OptStartPositions = True
+                   BMX_Race.modResultsV2.ClearGlobalResultsArrays()
                    main = BMX_Race.My.MyProject.Forms.frmAPPLICATION
                    main.Show()
                    Ui.Pump()
