@@ -23,23 +23,10 @@ Public Class AdministrationTests
     ''' erstellen answered Yes twice.
     ''' </summary>
     Private Shared Sub CreateRaceDatabase()
-        Ui.Run(Sub()
-                   Dim runs = BMX_Race.My.MyProject.Forms.frmRBRUNS
-                   runs.Show()
-                   runs.btnNew.PerformClick()
-                   runs.TextBox1.Text = "2"
-                   runs.TextBox2.Text = "A"
-                   runs.TextBox3.Text = "2"
-                   runs.TextBox17.Text = "2"
-                   runs.btnSave.PerformClick()
-                   Scenario.CloseForm(runs, runs.btnExit)
-                   BMX_Race.My.MyProject.Forms.frmAPPLICATION.MotoStartlistsToolStripMenuItem.PerformClick()
-                   Dim lists = Ui.OpenForm(Of frmSLSTARTLISTMOTOS)()
-                   Dialogs.Answer("Ja", "Yes")
-                   Dialogs.Answer("Ja", "Yes")
-                   lists.btnCreateStartlist.PerformClick()
-                   lists.Close()
-               End Sub)
+        EnterRunsRow(2, "A", {2}, {}, {}, {2})
+        Dim lists = OpenMotoStartLists()
+        CreateStdStartLists(lists)
+        Ui.Run(Sub() lists.Close())
         Assert.Equal({"12", "15"}, RaceColumn("StartNo"))
     End Sub
 
@@ -51,8 +38,13 @@ Public Class AdministrationTests
         Return Scenario.ReadTable("Configuration\riders.xml").Select(Function(r) r(name)).ToArray()
     End Function
 
-    ''' <summary>Opens the race database editor, picks KERN and saves a new plate and club.</summary>
+    ''' <summary>
+    ''' The registered race with its race database made; then the race database editor opened,
+    ''' KERN picked and a new plate and club saved, the question answered as given.
+    ''' </summary>
     Private Shared Sub EditKernInRaceDatabase(ByVal ParamArray answer() As String)
+        RegisteredRace()
+        CreateRaceDatabase()
         Ui.Run(Sub()
                    Dim f = BMX_Race.My.MyProject.Forms.frmEDITRACEDB
                    f.Show()
@@ -72,8 +64,6 @@ Public Class AdministrationTests
 
     <Fact>
     Public Sub EditedRaceRowIsSavedToTheRaceFile()
-        RegisteredRace()
-        CreateRaceDatabase()
         EditKernInRaceDatabase("OK")
         Assert.Equal({"12", "51"}, RaceColumn("StartNo"))
         Assert.Equal({"BMX Club Wien", "Radclub Linz"}, RaceColumn("Club"))
@@ -82,8 +72,6 @@ Public Class AdministrationTests
 
     <Fact>
     Public Sub RaceRowEditCancelledIsNotSaved()
-        RegisteredRace()
-        CreateRaceDatabase()
         EditKernInRaceDatabase("Abbrechen", "Cancel")
         Assert.Equal({"12", "15"}, RaceColumn("StartNo"))
         Assert.DoesNotContain(Dialogs.Messages, Function(m) m.Contains("Datenbank wurde geändert"))
@@ -91,8 +79,6 @@ Public Class AdministrationTests
 
     <Fact>
     Public Sub ChangedRiderAnsweredYesIsWrittenToTheAddressBook()
-        RegisteredRace()
-        CreateRaceDatabase()
         EditKernInRaceDatabase("OK")
         Dialogs.Answer("Ja", "Yes")
         Ui.Run(Sub()
@@ -110,8 +96,6 @@ Public Class AdministrationTests
 
     <Fact>
     Public Sub ChangedRiderAnsweredNoOrCancelKeepsTheAddressBook()
-        RegisteredRace()
-        CreateRaceDatabase()
         EditKernInRaceDatabase("OK")
         Dialogs.Answer("Nein", "No")
         Ui.Run(Sub()

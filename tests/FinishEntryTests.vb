@@ -114,10 +114,7 @@ Public Class FinishEntryTests
     <Fact>
     Public Sub QuarterFinalFinishIsStoredAndAWrongNumberMarkedRed()
         BuildRace(RaceStep.Motos)
-        Dim sl = OpenFinalStartLists(4)
-        Ui.Run(Sub() CloseForm(sl, Ui.Ctl(Of Button)(sl, "btnExit")))
-        Dim f = OpenFinalResults(4)
-        CheckFinalRound(f, {"401", "402", "403", "404"}, "F4RunNo", "F4Plc")
+        CheckFinalRound(OpenRoundResults(4), {"401", "402", "403", "404"}, "F4RunNo", "F4Plc")
     End Sub
 
     ''' <summary>
@@ -127,10 +124,7 @@ Public Class FinishEntryTests
     <Fact>
     Public Sub SemiFinalFinishIsStoredAndAWrongNumberMarkedRed()
         BuildRace(RaceStep.QuarterFinals)
-        Dim sl = OpenFinalStartLists(2)
-        Ui.Run(Sub() CloseForm(sl, Ui.Ctl(Of Button)(sl, "btnExit")))
-        Dim f = OpenFinalResults(2)
-        CheckFinalRound(f, {"201", "202"}, "F2RunNo", "F2Plc")
+        CheckFinalRound(OpenRoundResults(2), {"201", "202"}, "F2RunNo", "F2Plc")
     End Sub
 
     ''' <summary>
@@ -142,9 +136,7 @@ Public Class FinishEntryTests
     <Fact>
     Public Sub FinalFinishGivesTheOverallPlaces()
         BuildRace(RaceStep.SemiFinals)
-        Dim sl = OpenFinalStartLists(1)
-        Ui.Run(Sub() CloseForm(sl, Ui.Ctl(Of Button)(sl, "btnExit")))
-        Dim f = CType(OpenFinalResults(1), BMX_Race.frmRESULTSFIN1)
+        Dim f = CType(OpenRoundResults(1), BMX_Race.frmRESULTSFIN1)
         Dim race = RaceEventRows("RACE.xml")
         Dim finalB = race.Where(Function(r) r.@F1BRunNo = "101").Select(Function(r) r.@StartNo).ToArray()
         Dim finalA = race.Where(Function(r) r.@F1ARunNo = "102").Select(Function(r) r.@StartNo).ToArray()
@@ -203,6 +195,16 @@ Public Class FinishEntryTests
         Assert.Equal({"7", "9", "11", "13"}, rows.Select(Function(r) r.@PtsSum).ToArray())
         Assert.Equal({"1", "2", "3", "4"}, rows.Select(Function(r) r.@Place).ToArray())
     End Sub
+
+    ''' <summary>
+    ''' Startlisten > 1/4, 1/2 or Finale (round 4, 2 or 1) opened, which builds the round's start
+    ''' lists, and left by Beenden; then ZielErfassung of that round opened.
+    ''' </summary>
+    Private Shared Function OpenRoundResults(ByVal round As Integer) As Form
+        Dim sl = OpenFinalStartLists(round)
+        Ui.Run(Sub() CloseForm(sl, Ui.Ctl(Of Button)(sl, "btnExit")))
+        Return OpenFinalResults(round)
+    End Function
 
     ''' <summary>
     ''' A 1/4 or 1/2 final finish entry: the runs offered, run 1 showing its riders, the first plate

@@ -117,10 +117,10 @@ Public Class MixedMotosTests
         Ui.Run(Sub()
                    Assert.Equal({"    Lauf #1", "    Lauf #2"}, f.cboSelection.Items.Cast(Of String)())
                    f.cboSelection.SelectedIndex = 0
-                   shown = MM.ShownPlates(f)
+                   shown = ShownRunPlates(f)
                    ' The first plate dragged to place 1, the second scanned (the 14-character
                    ' barcode turns into the plate and moves on), the rest typed, the last one DSQ.
-                   MM.DragFirstPlateToFirstPlace(f)
+                   DragPlate(f, 1, 1)
                    Assert.Equal(shown(0), f.txtMan1.Text)
                    f.txtMan2.Focus()
                    f.txtMan2.Text = MM.RaceRow(shown(1)).@Barcode
@@ -154,12 +154,12 @@ Public Class MixedMotosTests
         ' leaving the form ranks the class by the points of the three motos.
         Ui.Run(Sub()
                    f.cboSelection.SelectedIndex = 1
-                   MM.EnterFinish(f, 1, MM.ShownPlates(f))
+                   EnterRunFinish(f, 1, ShownRunPlates(f))
                    f.btnMoto2.PerformClick()
                    Assert.Equal({"    Lauf #3", "    Lauf #4"}, f.cboSelection.Items.Cast(Of String)())
-                   MM.EnterAllRuns(f)
+                   EnterAllRunsAsShown(f)
                    f.btnMoto3.PerformClick()
-                   MM.EnterAllRuns(f)
+                   EnterAllRunsAsShown(f)
                    f.Close()
                End Sub)
         Dim rows = MM.RaceRows()
@@ -179,17 +179,17 @@ Public Class MixedMotosTests
         Dim f = MM.OpenMotoResults()
         Ui.Run(Sub()
                    f.cboSelection.SelectedIndex = 0
-                   Dim shown = MM.ShownPlates(f)
+                   Dim shown = ShownRunPlates(f)
                    Dim other = MM.RaceRows().First(Function(r) r.@SPoMoto1.StartsWith("2/")).@StartNo
-                   MM.EnterFinish(f, 0, {other, shown(1), shown(2), shown(3)})
+                   EnterRunFinish(f, 0, {other, shown(1), shown(2), shown(3)})
                    Assert.Equal(Color.Red, f.txtMan1.BackColor)
                    Assert.Equal(Color.LightBlue, f.txtMan2.BackColor)
                    Assert.Contains(Dialogs.Messages, Function(m) m.Contains("Falsche Startnummer oder fehlender Fahrer"))
                    Assert.All(MM.RaceRows(), Sub(r) Assert.Equal("", r.@ResMoto1))
 
                    ' Stored, then entered again the other way round: the overwrite answered No.
-                   MM.EnterFinish(f, 0, shown)
-                   MM.EnterFinish(f, 0, shown.Reverse().ToArray(), "Ja", "Nein")
+                   EnterRunFinish(f, 0, shown)
+                   EnterRunFinish(f, 0, shown.Reverse().ToArray(), "Ja", "Nein")
                    Assert.Contains(Dialogs.Messages, Function(m) m.Contains("Lauf ist bereits abgeschlossen"))
                    Assert.Contains(Dialogs.Messages, Function(m) m.Contains("Es wurde keine Änderungen am Ergebis durchgeführt"))
                    For k = 0 To 3
@@ -203,14 +203,8 @@ Public Class MixedMotosTests
         MM.NewRace()
         MM.CreateStartLists()
         Dim motos = MM.OpenMotoResults()
-        Ui.Run(Sub()
-                   MM.EnterAllRuns(motos)
-                   motos.btnMoto2.PerformClick()
-                   MM.EnterAllRuns(motos)
-                   motos.btnMoto3.PerformClick()
-                   MM.EnterAllRuns(motos)
-                   motos.btnGotoStartlistsF4.PerformClick()
-               End Sub)
+        EnterAllMotosAsShown(motos)
+        Ui.Run(Sub() motos.btnGotoStartlistsF4.PerformClick())
 
         ' 1/4 finals: the moto ranking dealt over the runs 401-404 (places 1-4, then 8-5).
         Dim deal4 = {"401/1", "402/1", "403/1", "404/1", "404/2", "403/2", "402/2", "401/2"}
@@ -302,20 +296,20 @@ Public Class MixedMotosTests
                    Dim cbo = Ui.Ctl(Of ComboBox)(f, "cboSelection")
                    Assert.Equal(runs, cbo.Items.Cast(Of String)().Select(Function(i) i.Split("#"c)(1).Trim()))
                    cbo.SelectedIndex = 0
-                   Dim shown = MM.ShownPlates(f)
+                   Dim shown = ShownRunPlates(f)
                    Dim rows = MM.RaceRows()
                    Assert.Equal(rows.Where(Function(r) r.Attribute(runColumn).Value = runs(0)).Select(Function(r) r.@StartNo).OrderBy(Function(p) p),
                                 shown.OrderBy(Function(p) p))
-                   MM.DragFirstPlateToFirstPlace(f)
+                   DragPlate(f, 1, 1)
                    Assert.Equal(shown(0), Ui.Ctl(Of TextBox)(f, "txtMan1").Text)
                    Dim order = shown.ToArray()
                    order(0) = rows.First(Function(r) r.Attribute(runColumn).Value <> runs(0)).@StartNo
                    Dialogs.Messages.Clear()
-                   MM.EnterFinish(f, 0, order)
+                   EnterRunFinish(f, 0, order)
                    Assert.Equal(Color.Red, Ui.Ctl(Of TextBox)(f, "txtMan1").BackColor)
                    Assert.Contains(Dialogs.Messages, Function(m) m.Contains("Falsche Startnummer oder fehlender Fahrer"))
                    Assert.All(MM.RaceRows(), Sub(r) Assert.Equal("", r.Attribute(placeColumn).Value))
-                   MM.EnterAllRuns(f)
+                   EnterAllRunsAsShown(f)
                End Sub)
         For Each heat In MM.RaceRows().Where(Function(r) runs.Contains(r.Attribute(runColumn).Value)).GroupBy(Function(r) r.Attribute(runColumn).Value)
             Assert.Equal(Enumerable.Range(1, heat.Count()).Select(Function(p) CStr(p)), heat.Select(Function(r) r.Attribute(placeColumn).Value).OrderBy(Function(p) p))

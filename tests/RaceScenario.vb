@@ -76,11 +76,7 @@ Public Module RaceScenario
         Ui.Run(Sub()
                    sl.btnRegisterResultsMotos.PerformClick()
                    Dim motos = BMX_Race.My.MyProject.Forms.frmRESULTSMOTOS
-                   EnterAllRunsAsShown(motos)
-                   motos.btnMoto2.PerformClick()
-                   EnterAllRunsAsShown(motos)
-                   motos.btnMoto3.PerformClick()
-                   EnterAllRunsAsShown(motos)
+                   EnterAllMotosAsShown(motos)
                    current = motos
                    If upTo = RaceStep.Motos Then Exit Sub
 
@@ -171,23 +167,25 @@ Public Module RaceScenario
 
 #Region "Rulebook (Regelwerk) forms"
     ''' <summary>
-    ''' A row of the standard runs schema (frmRBRUNS): New, rider count, track and the riders per
-    ''' heat (Moto1-8), 1/4 final, 1/2 final and A/B/P final typed, Save, Beenden.
+    ''' A row of the standard runs schema (frmRBRUNS), or with mixedMotos of the Mixed Motos runs
+    ''' schema (frmRBRUNSMM, the same boxes): New, rider count, track and the riders per heat
+    ''' (Moto1-8), 1/4 final, 1/2 final and A/B/P final typed, Save, Beenden.
     ''' </summary>
     Public Sub EnterRunsRow(ByVal riders As Integer, ByVal track As String, ByVal motos() As Integer,
-                            ByVal fin4() As Integer, ByVal fin2() As Integer, ByVal fin1() As Integer)
+                            ByVal fin4() As Integer, ByVal fin2() As Integer, ByVal fin1() As Integer,
+                            Optional ByVal mixedMotos As Boolean = False)
         Ui.Run(Sub()
-                   Dim f = BMX_Race.My.MyProject.Forms.frmRBRUNS
+                   Dim f As Form = If(mixedMotos, CType(BMX_Race.My.MyProject.Forms.frmRBRUNSMM, Form), BMX_Race.My.MyProject.Forms.frmRBRUNS)
                    f.Show()
-                   f.btnNew.PerformClick()
-                   f.TextBox1.Text = CStr(riders)
-                   f.TextBox2.Text = track
+                   Ui.Ctl(Of Button)(f, "btnNew").PerformClick()
+                   Ui.Ctl(Of TextBox)(f, "TextBox1").Text = CStr(riders)
+                   Ui.Ctl(Of TextBox)(f, "TextBox2").Text = track
                    TypeNumbers(f, 3, motos)
                    TypeNumbers(f, 11, fin4)
                    TypeNumbers(f, 15, fin2)
                    TypeNumbers(f, 17, fin1)
-                   f.btnSave.PerformClick()
-                   CloseForm(f, f.btnExit)
+                   Ui.Ctl(Of Button)(f, "btnSave").PerformClick()
+                   CloseForm(f, Ui.Ctl(Of Button)(f, "btnExit"))
                End Sub)
     End Sub
 
@@ -378,6 +376,20 @@ Public Module RaceScenario
                        cbo.SelectedIndex = r
                        EnterRunFinish(f, r, ShownRunPlates(f))
                    Next
+               End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Every run of motos 1, 2 and 3 of a moto finish entry form (standard or Mixed Motos, on
+    ''' moto 1) stored as shown; the motos switched by the form's Moto 2 and Moto 3 buttons.
+    ''' </summary>
+    Public Sub EnterAllMotosAsShown(ByVal f As Form)
+        Ui.Run(Sub()
+                   EnterAllRunsAsShown(f)
+                   Ui.Ctl(Of Button)(f, "btnMoto2").PerformClick()
+                   EnterAllRunsAsShown(f)
+                   Ui.Ctl(Of Button)(f, "btnMoto3").PerformClick()
+                   EnterAllRunsAsShown(f)
                End Sub)
     End Sub
 #End Region

@@ -49,8 +49,7 @@ Public Class StartListTests
             Assert.Equal({"1", "2", "3", "4"}, rows.Select(Function(r) r.@MotoPos).OrderBy(Function(p) p).ToArray())
         Next
 
-        Printer.AnswerPrintDialog()
-        Dim text = Flat(Printer.PrintedText(Sub() f.btnPrint.PerformClick()))
+        Dim text = PrintedList(f)
         Assert.Contains("Std Club", text)
         Assert.Contains("Std Cup 01.06.2024", text)
         Assert.Contains("Lauf Nr./Run No.: 1 Boys 8", text)
@@ -121,8 +120,7 @@ Public Class StartListTests
         Assert.Equal({"1", "1"}, {RaceFileRow("201").@MotoRunNo, RaceFileRow("201").@MotoPos})
         Assert.Equal("2", RaceEventRows("RUNS.xml").Single().@RelationMixed)
 
-        Printer.AnswerPrintDialog()
-        Dim text = Flat(Printer.PrintedText(Sub() f.btnPrint.PerformClick()))
+        Dim text = PrintedList(f)
         Assert.Contains("STARTLISTE / STARTERS LIST", text)
         Assert.Contains("Lauf Nr./Run No.: 5 Boys 14", text)
         Assert.Contains("5. von 5 Vorläufen", text)
@@ -147,8 +145,7 @@ Public Class StartListTests
             Assert.Equal({"1", "2", "3", "4", "5"}, fin4.Where(Function(r) r.@F4RunNo = runNo).Select(Function(r) r.@F4SPos).OrderBy(Function(p) p).ToArray())
         Next
 
-        Printer.AnswerPrintDialog()
-        Dim text = Flat(Printer.PrintedText(Sub() Ui.Ctl(Of Button)(f, "btnPrint").PerformClick()))
+        Dim text = PrintedList(f)
         Assert.Contains("STARTLISTE 1/4 FINAL LÄUFE", text)
         Assert.Contains("Lauf Nr./Run No.: 404 Boys 14", text)
         Assert.Contains("4. von 4 1/4 Final Läufe", text)
@@ -172,8 +169,7 @@ Public Class StartListTests
             Assert.Equal({"1", "2", "3", "4", "5", "6", "7", "8"}, fin2.Where(Function(r) r.@F2RunNo = runNo).Select(Function(r) r.@F2SPos).OrderBy(Function(p) p).ToArray())
         Next
 
-        Printer.AnswerPrintDialog()
-        Dim text = Flat(Printer.PrintedText(Sub() Ui.Ctl(Of Button)(f, "btnPrint").PerformClick()))
+        Dim text = PrintedList(f)
         Assert.Contains("STARTLISTE 1/2 FINAL LÄUFE", text)
         Assert.Contains("Lauf Nr./Run No.: 202 Boys 14", text)
         Assert.Contains("2. von 2 1/2 - Final Läufe", text)
@@ -197,8 +193,7 @@ Public Class StartListTests
         Assert.All(finalB, Sub(r) Assert.InRange(CInt(r.@F2Plc), 5, 8))
         Assert.Equal({"1", "2", "3", "4", "5", "6", "7", "8"}, finalA.Select(Function(r) r.@F1SPos).OrderBy(Function(p) p).ToArray())
 
-        Printer.AnswerPrintDialog()
-        Dim text = Flat(Printer.PrintedText(Sub() Ui.Ctl(Of Button)(f, "btnPrint").PerformClick()))
+        Dim text = PrintedList(f)
         Assert.Contains("STARTLISTE FINAL LÄUFE", text)
         Assert.Contains("Lauf Nr./Run No.: 101 Boys 14", text)
         Assert.Contains("B - Finale / B - Final Run", text)
@@ -257,8 +252,13 @@ Public Class StartListTests
         Assert.Equal(before, File.ReadAllText(Program.WorkFile("Database\20240601RACE.xml")))
     End Sub
 
-    ''' <summary>Printed text with every run of white space made one blank.</summary>
-    Private Shared Function Flat(ByVal printed As String) As String
+    ''' <summary>
+    ''' The start list of a start list form printed by its Drucken button (the print dialog
+    ''' answered), as text with every run of white space made one blank.
+    ''' </summary>
+    Private Shared Function PrintedList(ByVal f As Form) As String
+        Printer.AnswerPrintDialog()
+        Dim printed = Printer.PrintedText(Sub() Ui.Ctl(Of Button)(f, "btnPrint").PerformClick())
         Return System.Text.RegularExpressions.Regex.Replace(printed, "\s+", " ")
     End Function
 End Class
