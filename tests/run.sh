@@ -3,6 +3,8 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build -nologo -v q BMXRace.Tests.vbproj
+# The stand-in of the separate update program, which the software-update test starts.
+dotnet build -nologo -v q ../stubs/BMX_Race_Updates/BMX_Race_Updates.vbproj
 runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net452/xunit.console.exe"
 rm -f bin/results.xml
 status=0
