@@ -38,13 +38,19 @@ Public Module Ui
                 End Sub
         End If
         Dim failure As Exception = Nothing
-        uiControl.Invoke(New MethodInvoker(Sub()
-                                               Try
-                                                   action()
-                                               Catch ex As Exception
-                                                   failure = ex
-                                               End Try
-                                           End Sub))
+        If uiThread Is Thread.CurrentThread Then
+            action()
+            Return
+        End If
+        ' A test step that never ends (a dialog nobody answers, a stopped loop) fails, not hangs.
+        Dim done = uiControl.BeginInvoke(New MethodInvoker(Sub()
+                                                              Try
+                                                                  action()
+                                                              Catch ex As Exception
+                                                                  failure = ex
+                                                              End Try
+                                                          End Sub))
+        If Not done.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI step did not end within 3 minutes")
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
@@ -132,6 +138,11 @@ Public Module Dialogs
         If busy Then Exit Sub
         busy = True
         Try
+            ' A dialog shown again (a common dialog reuses its form) is answered anew.
+            answered.RemoveWhere(Function(x) Not x.Visible)
+            For Each gone In firstSeen.Keys.Where(Function(x) Not x.Visible).ToList()
+                firstSeen.Remove(gone)
+            Next
             For Each f In Application.OpenForms.Cast(Of Form)().ToList()
                 If Not f.Modal OrElse Not f.Visible OrElse f.IsDisposed OrElse answered.Contains(f) Then Continue For
                 If Not firstSeen.ContainsKey(f) Then

@@ -231,7 +231,9 @@ Public Class MainWindowTests
                    Dim tree = Dialogs.AllControls(f).OfType(Of TreeView)().FirstOrDefault()
                    If tree Is Nothing Then Return False
                    If folder Is Nothing Then Return Dialogs.PressButton(f, {"Cancel"})
-                   tree.SelectedNode = FindNode(tree.Nodes, folder.TrimEnd("/"c))
+                   Dim node = FindNode(tree.Nodes, folder.TrimEnd("/"c))
+                   If node Is Nothing Then Return False
+                   tree.SelectedNode = node
                    Return Dialogs.PressButton(f, {"OK"})
                End Function
     End Function

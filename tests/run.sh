@@ -7,8 +7,14 @@ dotnet build -nologo -v q BMXRace.Tests.vbproj
 dotnet build -nologo -v q ../stubs/BMX_Race_Updates/BMX_Race_Updates.vbproj
 runner="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net452/xunit.console.exe"
 rm -f bin/results.xml
-status=0
-FONTCONFIG_FILE="$PWD/fonts.conf" MONO_IOMAP=all xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" bin/Debug/net48/BMXRace.Tests.dll -noshadow -xml bin/results.xml "$@" || status=$?
+# libgdiplus under Mono now and then aborts the whole runner natively; such a run (no results
+# file) is run once more. A run that reports failed tests is not.
+for try in 1 2; do
+    status=0
+    FONTCONFIG_FILE="$PWD/fonts.conf" MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout -k 10 1500 \
+        xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" bin/Debug/net48/BMXRace.Tests.dll -noshadow -xml bin/results.xml "$@" || status=$?
+    [ -f bin/results.xml ] && break
+done
 python3 - <<'PY'
 import xml.etree.ElementTree as ET
 a = ET.parse('bin/results.xml').getroot().find('assembly')
