@@ -311,7 +311,7 @@ Public Class frmMDABOFFICIALS
             With MyXML(12)
                 FileOpen(5, .csvfullname, OpenMode.Output, OpenAccess.Write)
                 PrintLine(5, "Adressbook Officials;")
-                PrintLine(5, "ID;Lastname;Firstname;Nation;License;Lic.type;Lic.no.;CodeUCI;Iss.on;")
+                PrintLine(5, "ID;Lastname;Firstname;Nation;License;Lic.type;Lic.no.;CodeUCI;Iss.on;Club;Phone;Email;Barcode;")
                 For z As Integer = 0 To .limrows
                     Dim zeile As String = ""
                     For s As Integer = 0 To .maxcols
@@ -493,7 +493,7 @@ Public Class frmMDABOFFICIALS
                     ' A page closes after 21 rows (m + 1). Example: 45 rows give pages 0 and 1
                     ' with 21 rows each and page 2 with 3 rows, leaving pri_limit at 2. Each
                     ' pri_data slot is rewritten with the growing text after every row.
-                    If i > m Then
+                    If i > m And r < .limrows Then
                         pri_limit += 1
                         i = 0
                         pri_data(pri_limit) = data1

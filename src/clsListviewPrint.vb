@@ -54,6 +54,14 @@ Partial Public Class clsListviewPrint
             If PrinterName <> "" Then mDoc.PrinterSettings.PrinterName = PrinterName
             mDoc.PrinterSettings.Copies = CShort(Math.Max(1, Math.Min(Copies, 999)))
             mDoc.DefaultPageSettings.Landscape = Landscape
+            If Landscape And Not Preview And Type.GetType("Mono.Runtime") IsNot Nothing Then
+                ' Mono hands "landscape" on to CUPS, which then turns every page after the first
+                ' once more onto a portrait area: the turned sheet goes as a paper size instead.
+                With mDoc.DefaultPageSettings
+                    .PaperSize = New PaperSize(.PaperSize.PaperName, .PaperSize.Height, .PaperSize.Width)
+                    .Landscape = False
+                End With
+            End If
             mDoc.DefaultPageSettings.Margins = New Margins(50, 50, 50, 50)
             If Preview Then
                 Using dlg As New PrintPreviewDialog
@@ -179,18 +187,23 @@ Partial Public Class clsListviewPrint
                 ' 10 pt, smaller when the widest line does not fit the width; also smaller (down
                 ' to 7 pt) when the longest page does not fit the height. Longer pages go on.
                 Using f As New Font(ListFont, ListSize)
-                    charW = g.MeasureString(New String("X"c, 100), f, PointF.Empty, StringFormat.GenericTypographic).Width / 100
                     lineH = f.GetHeight(g)
                 End Using
+                charW = CharWidth(g, ListSize)
                 size = ListSize
                 If maxChars * charW > area.Width Then size = ListSize * area.Width / (maxChars * charW)
+                ' Mono draws each glyph at its width rounded for the size, which can be wider than
+                ' the 10 pt width scaled down: measured again at the size until the line fits.
+                Do While size > 1 And maxChars * CharWidth(g, size) > area.Width
+                    size -= 0.1F
+                Loop
                 Dim hsize As Single = ListSize * area.Height / ((fixedLines + maxLines) * lineH)
                 If hsize < size Then size = Math.Max(hsize, Math.Min(size, 7))
                 mFont = New Font(ListFont, size)
                 mBold = New Font(ListFont, size, FontStyle.Bold)
                 mLineH = lineH * size / ListSize
                 mLeft = area.Left
-                If ListviewAlignCenter Then mLeft += Math.Max(0, (area.Width - maxChars * charW * size / ListSize) / 2)
+                If ListviewAlignCenter Then mLeft += Math.Max(0, (area.Width - maxChars * CharWidth(g, size)) / 2)
                 perPage = Math.Max(1, CInt(Int(area.Height / mLineH)) - fixedLines)
                 For p = 0 To n
                     i = 0
@@ -201,6 +214,12 @@ Partial Public Class clsListviewPrint
                 Next
         End Select
     End Sub
+
+    Private Function CharWidth(ByVal g As Graphics, ByVal size As Single) As Single
+        Using f As New Font(ListFont, size)
+            Return g.MeasureString(New String("X"c, 100), f, PointF.Empty, StringFormat.GenericTypographic).Width / 100
+        End Using
+    End Function
 
     Private Sub AddHead(ByVal text As String, ByVal bold As Boolean)
         If text <> "" Then

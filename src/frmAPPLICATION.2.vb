@@ -404,6 +404,8 @@ Public Class frmAPPLICATION
 
                 pa = MyFile(0).path & "Export"   ' Export
                 My.Computer.FileSystem.CopyDirectory(sPath & "\export", pa, True)
+                ' The tables in memory are read again from the restored files.
+                InitXML()
                 MsgBox(lang("Restore wurde erfolgreich ausgeführt", "Restore finished successfull"), vbInformation, "INFO")
             Else
                 MsgBox(lang("Datenwiederherstellung wurde abgebrochen", "Restoring of datas was canceled"), vbInformation, "INFO")

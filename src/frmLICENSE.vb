@@ -1,6 +1,6 @@
 ''' <summary>
-''' Shows the current licence code and its owner, takes a new code as its six fields A-F, saves it
-''' to the licence file and lets checkLicence decide about it.
+''' Shows the current licence code and its owner, takes a new code as its six fields A-F, lets
+''' checkLicence decide about it and saves it to the licence file only when it is accepted.
 ''' </summary>
 Public Class frmLICENSE
 
@@ -40,13 +40,14 @@ Public Class frmLICENSE
             LicNumberIS(3) = Trim(txtD.Text)
             LicNumberIS(4) = Trim(txtE.Text)
             LicNumberIS(5) = Trim(txtF.Text)
+            Dim sKept As String = mLicNumberIS
             mLicNumberIS = String.Join(" ", LicNumberIS)
 
-            writeLicence()
-
-            ' checkLicence sets LicOK to False only when it does not accept the code.
+            ' checkLicence sets LicOK to False only when it does not accept the code. Only an
+            ' accepted code is saved; a refused one leaves the saved code as it was.
             LicOK = True
             checkLicence()
+            If LicOK Then writeLicence() Else mLicNumberIS = sKept
             ShowHeadline()
             ShowCurrent()
 

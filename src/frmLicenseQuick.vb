@@ -1,6 +1,6 @@
 ''' <summary>
-''' Shows the current licence code and its owner, takes a new code in one field, saves it to the
-''' licence file and lets checkLicence decide about it.
+''' Shows the current licence code and its owner, takes a new code in one field, lets checkLicence
+''' decide about it and saves it to the licence file only when it is accepted.
 ''' </summary>
 Public Class frmLicenseQuick
 
@@ -34,13 +34,14 @@ Public Class frmLicenseQuick
     Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnApply.Click
 
         Try
+            Dim sKept As String = mLicNumberIS
             mLicNumberIS = Trim(txtCode.Text)
 
-            writeLicence()
-
-            ' checkLicence sets LicOK to False only when it does not accept the code.
+            ' checkLicence sets LicOK to False only when it does not accept the code. Only an
+            ' accepted code is saved; a refused one leaves the saved code as it was.
             LicOK = True
             checkLicence()
+            If LicOK Then writeLicence() Else mLicNumberIS = sKept
             ShowHeadline()
             ShowCurrent()
 

@@ -490,7 +490,7 @@ Public Class frmMDABRIDERS
                     cc = cc + " " + .data(i, 11)
                     cc = cc + vbNewLine
                     pri_data(pri_limit) = cc
-                    If row > limrow Then
+                    If row > limrow And i < .limrows Then
                         pri_limit = pri_limit + 1
                         row = 0
                         pri_data(pri_limit) = cc

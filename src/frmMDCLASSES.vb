@@ -279,7 +279,13 @@ Public Class frmMDCLASSES
             TextBox13.Text = "Nein"
         End If
         If rbtLicCru.Checked Then
-            cboLicence.Checked = False    'license up 
+            cboLicence.Checked = True    'license cruisers
+            TextBox9.Text = "Nein"
+            TextBox12.Text = "Ja"
+            TextBox13.Text = "Nein"
+        End If
+        If rbtAma.Checked Then
+            cboLicence.Checked = False    'amateurs
             TextBox9.Text = "Nein"
             TextBox12.Text = "Nein"
             TextBox13.Text = "Nein"
@@ -517,7 +523,7 @@ Public Class frmMDCLASSES
                 ' not be in use elsewhere while exporting.
                 FileOpen(5, .csvfullname, OpenMode.Output, OpenAccess.Write)
                 PrintLine(5, "Classes;")
-                PrintLine(5, "ID;Class;AgeFrom;AgeTo;License;GirlsBonus;SepResults;MinRiders;Gender;OpenClass;SortNo;StartFee")
+                PrintLine(5, "ID;Class;AgeFrom;AgeTo;License;GirlsBonus;SepResults;MinRiders;Gender;OpenClass;SortNo;StartFee;Cruiser;C16inch")
                 '*** save each entry in one line ***
                 For n = 0 To .limrows
                     line = ""
@@ -739,7 +745,7 @@ Public Class frmMDCLASSES
                     ' With lb = 20, a page closes after its 21st row. For example, 45 rows fill
                     ' page 0 with rows 1 to 21, page 1 with rows 22 to 42, and page 2 with rows 43
                     ' to 45.
-                    If cnt > lb Then               '*** create new pages ***
+                    If cnt > lb And n < .limrows Then               '*** create new pages ***
                         pri_limit += 1
                         cnt = 0
                         pri_data(pri_limit) = line   '*** page break ***
@@ -760,23 +766,23 @@ Public Class frmMDCLASSES
     '*************************************************************************************************
     '*** Purpose:        actualize the class settings when a class button changes               ****
     '*************************************************************************************************
-    Private Sub rbtLic20_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbtLic20_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtLic20.CheckedChanged
         ActualizeClasses()
     End Sub
 
-    Private Sub rbtLicCru_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbtLicCru_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtLicCru.CheckedChanged
         ActualizeClasses()
     End Sub
 
-    Private Sub rbtAma_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbtAma_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtAma.CheckedChanged
         ActualizeClasses()
     End Sub
 
-    Private Sub rbtAma16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbtAma16_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtAma16.CheckedChanged
         ActualizeClasses()
     End Sub
 
-    Private Sub rbtOpen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rbtOpen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rbtOpen.CheckedChanged
         ActualizeClasses()
     End Sub
 

@@ -597,7 +597,7 @@ Public Class frmRBOFFICIALS
                     pri_data(pri_limit) = strTmp
                     ' If too many lines, then cut after maxrows and add new line, 
                     ' if conditions or remarks add lines before new line
-                    If row > maxrows Then
+                    If row > maxrows And limit < .limrows Then
                         ' Zeilen
                         pri_limit += 1
                         row = 0

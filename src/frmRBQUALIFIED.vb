@@ -502,7 +502,7 @@ Public Class frmRBQUALIFIED
                     ' is kept.
                     pri_data(pri_limit) = linedata
                     ' A page closes after its 21st line (rowlim + 1).
-                    If row > rowlim Then
+                    If row > rowlim And idx < .limrows Then
                         pri_limit = pri_limit + 1
                         row = 0
                         pri_data(pri_limit) = linedata

@@ -443,7 +443,7 @@ Public Class frmRBSETLIST
 
           ' A page break follows once iseite exceeds mylimit, that is after 21 rows with mylimit
           ' 20.
-          If iseite > mylimit Then
+          If iseite > mylimit And i < .limrows Then
             pri_limit += 1
             iseite = 0
             pri_data(pri_limit) = t1

@@ -419,7 +419,7 @@ Public Class frmRBSTARTPOSITIONS
                     pri_data(pri_limit) = t1
 
                     ' A page break follows once iseite exceeds mylimit, that is after 21 rows.
-                    If iseite > mylimit Then
+                    If iseite > mylimit And i < .limrows Then
                         pri_limit += 1
                         iseite = 0
                         pri_data(pri_limit) = t1

@@ -475,7 +475,7 @@ Public Class frmRBTRANSFER
                     pri_data(pri_limit) = linedata
                     ' row is counted before the test, so a page closes after its 21st line (rowlim
                     ' + 1). pri_limit ends as the index of the last page.
-                    If row > rowlim Then
+                    If row > rowlim And idx < .limrows Then
                         pri_limit = pri_limit + 1
                         row = 0
                         pri_data(pri_limit) = linedata

@@ -28,6 +28,7 @@ Public Class frmREINVOICE
         ' one column.
         ResizeElements()
         ReadXML(21)
+        ReadXML(13)
         FindClubs()
         rbtPayCash.Checked = True
         ' This is also called directly, so iv_paycash and iv_cashmode are set even if setting

@@ -416,19 +416,19 @@ Public Class frmREPERSONALPLAN
                 ' 55 characters. Each flag then takes 6 characters, to match "-KR-  ".
                 buffer = LeftString(dgvLicensedPersonal(0, row).Value, 24)
                 buffer = buffer & LeftString(dgvLicensedPersonal(1, row).Value, 31)
-                ' Any non-empty cell prints as X, including the padded grid marks and the "---"
-                ' placeholder. Only length is tested.
-                If Len(dgvLicensedPersonal(2, row).Value) > 0 Then
+                ' Only a cell marked X (the grid marks are padded) prints as X; the "---"
+                ' placeholder and empty cells print blank.
+                If Trim(dgvLicensedPersonal(2, row).Value) = "X" Then
                     buffer = buffer & " X    "
                 Else
                     buffer = buffer & "      "
                 End If
-                If Len(dgvLicensedPersonal(3, row).Value) > 0 Then
+                If Trim(dgvLicensedPersonal(3, row).Value) = "X" Then
                     buffer = buffer & " X    "
                 Else
                     buffer = buffer & "      "
                 End If
-                If Len(dgvLicensedPersonal(4, row).Value) > 0 Then
+                If Trim(dgvLicensedPersonal(4, row).Value) = "X" Then
                     buffer = buffer & " X    "
                 Else
                     buffer = buffer & "      "

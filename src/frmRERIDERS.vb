@@ -9,6 +9,7 @@ Public Class frmRERIDERS
     Dim dbtitle = "riders.xml"
     Dim xmlfile As String
     Dim age, agegroup As Integer
+    Dim bEditList As Boolean   ' True while cboSelection lists the registered riders (Bearbeiten)
 
     Private Sub frmRERIDERS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetMaxScreen(Me)
@@ -245,6 +246,7 @@ Public Class frmRERIDERS
         Try
             With MyXML(11)
                 cboSelection.Items.Clear()
+                bEditList = False
                 ' limrows is the last index and is included, so combo item n is address-book row
                 ' n. The selection handler relies on this when it copies SelectedIndex to actrow.
                 ' With limrows at -1 the list stays empty.
@@ -277,6 +279,11 @@ Public Class frmRERIDERS
         ' CheckForRegistratedRider only sets these on a match, so the defaults must be set here.
         registrated = False
         idxregrider = -1
+        If bEditList Then
+            MyXML(dbindex).actrow = cboSelection.SelectedIndex
+            EditEntry()
+            Exit Sub
+        End If
         With MyXML(11)
             .actrow = cboSelection.SelectedIndex
             'create registration data from addressbook
@@ -626,6 +633,7 @@ Public Class frmRERIDERS
             .Visible = True
             .Items.Clear()
             ' The combo now lists registered riders, so item n is row n of table 21.
+            bEditList = True
             For riders = 0 To MyXML(dbindex).limrows
                 .Items.Add(GetRider(riders))
             Next
@@ -1148,7 +1156,7 @@ Public Class frmRERIDERS
                     ' The slot is overwritten with the growing page text on every rider, so it
                     ' always holds the page so far.
                     pri_data(pri_limit) = ri
-                    If varxx > maxrows Then
+                    If varxx > maxrows And idx < .limrows Then
                         pri_limit = pri_limit + 1
                         varxx = 0
                         pri_data(pri_limit) = ri

@@ -53,10 +53,11 @@ Public Class frmRESTARTERLISTS
     Private Sub frmRESTARTERLISTS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         SetMaxScreen(Me)
         InitLanguages()
-        ' ReadXML(21) loads the rider table that CreatePrintPages reads, so these calls must stay
-        ' in this order.
+        ' ReadXML(21) and ReadXML(13) load the rider and race class tables that CreatePrintPages
+        ' reads, so these calls must stay in this order.
         CreateDBFilenames()
         ReadXML(21)
+        ReadXML(13)
         CreatePrintPages()
     End Sub
 

@@ -82,6 +82,7 @@ Public Class frmRESULTS
         ' it already holding data with actrow on the wanted row.
         ReadXML(31)
         ReadXML(dbindex)
+        ReadXML(13)
         GetStartPositions()
 
         ' GetRelations must run before GetRacersResults, which walks 0 To iRelation and uses the

@@ -340,7 +340,8 @@ Partial Public Class frmRESULTSMOTOSMM
                     If iData > -1 Then
                         For l = 0 To iData
                             k = sData(l, 0)
-                            For m = 0 To 52
+                            ' Column 0 of sData holds the source row, not the ID.
+                            For m = 1 To 52
                                 .data(k, m) = sData(l, m)
                             Next
                             .data(k, 25) = l + 1

@@ -11,6 +11,7 @@ Public Class frmRETEAMMANAGERS
     Dim xmlfile As String
     Dim age As Integer
     Dim agegroup As Integer
+    Dim bEditList As Boolean   ' True while cboSelection lists the team managers (Bearbeiten)
 
     Private Sub frmRETEAMMANAGERS_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' --- centering form
@@ -167,6 +168,7 @@ Public Class frmRETEAMMANAGERS
             With MyXML(12)
                 ' --- fill combo
                 Me.cboSelection.Items.Clear()
+                bEditList = False
                 For i = 0 To .limrows
                     Me.cboSelection.Items.Add(GetName(i))
                 Next
@@ -192,6 +194,11 @@ Public Class frmRETEAMMANAGERS
 
 
     Private Sub cboSelection_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboSelection.SelectedIndexChanged
+        If bEditList Then
+            MyXML(dbindex).actrow = Me.cboSelection.SelectedIndex
+            EditEntry()
+            Exit Sub
+        End If
         Me.lblMode.Text = lang("NEU", "NEW")
         ' The selected index is used directly as a row of MyXML(12), so combo items must stay in
         ' address-book row order, 0 to limrows.
@@ -224,6 +231,7 @@ Public Class frmRETEAMMANAGERS
         With Me.cboSelection
             .Visible = True
             .Items.Clear()
+            bEditList = True
             For i = 0 To MyXML(dbindex).limrows
                 .Items.Add(GetRider(i))
             Next

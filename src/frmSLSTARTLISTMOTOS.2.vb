@@ -70,6 +70,7 @@ Partial Public Class frmSLSTARTLISTMOTOS
         SetMaxScreen(Me)        'Maximize size form
         InitLanguage()          'Multi language controls
         CreateDBFilenames()     'Complete XML-Array with filenames
+        ReadXML(13)             'Race classes of the event, read by FindClasses
         ShowFilename("class")   'Show which file we are editing
 
         'Clean dataset Classes

@@ -203,7 +203,7 @@ Module modAPPLICATION
         Dim caption As String
 
         Check4EventSelected = True
-        If bNoEventSelected = True Then
+        If bNoEventSelected = True Or MyXML(_registration_events).actrow < 0 Then
             msgline = lang("Bitte Veranstaltung auswählen !", "Please select an event !") & vbNewLine & vbNewLine & vbNewLine
             caption = lang("KEINE VERANSTALTUNG AUSGEWÄHLT", "NO EVENT SELECTED")
             msgline = msgline & lang("Die ausgewählte Funktion kann NICHT fortgesetzt werden !", "The selected function can NOT be continued !")

@@ -67,6 +67,15 @@ Public Module Ui
         Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
     End Function
 
+    ''' <summary>
+    ''' Runs the main window's handler of a menu entry as a click on it does; it reaches the
+    ''' entries that the licence check disables too.
+    ''' </summary>
+    Public Sub ClickMenu(ByVal entry As String)
+        Dim main = BMX_Race.My.MyProject.Forms.frmAPPLICATION
+        main.GetType().GetMethod(entry & "_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main, {main, EventArgs.Empty})
+    End Sub
+
     ''' <summary>The control of that name on the form, searched through all containers.</summary>
     Public Function Ctl(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return CType(parent.Controls.Find(name, True).First(), T)
@@ -185,14 +194,28 @@ Public Module Program
 
     ''' <summary>Closes every form, seeds a new working folder and opens the main window.</summary>
     Public Function Start() As frmAPPLICATION
+        Return Open(True)
+    End Function
+
+    ''' <summary>
+    ''' Closes every form and starts the program again as a new process would, on the files that
+    ''' the earlier steps wrote in the working folder.
+    ''' </summary>
+    Public Function Restart() As frmAPPLICATION
+        Return Open(False)
+    End Function
+
+    Private Function Open(ByVal newFolder As Boolean) As frmAPPLICATION
         Dim main As frmAPPLICATION = Nothing
         Ui.Run(Sub()
                    For Each f In Application.OpenForms.Cast(Of Form)().ToList()
                        f.Dispose()
                    Next
                    Dialogs.Reset()
-                   WorkFolder = Path.Combine(Path.GetTempPath(), "bmxrace-tests", Guid.NewGuid().ToString("N"))
-                   My.Computer.FileSystem.CopyDirectory(DataFolder(), WorkFolder)
+                   If newFolder Then
+                       WorkFolder = Path.Combine(Path.GetTempPath(), "bmxrace-tests", Guid.NewGuid().ToString("N"))
+                       My.Computer.FileSystem.CopyDirectory(DataFolder(), WorkFolder)
+                   End If
                    Directory.SetCurrentDirectory(WorkFolder)
                    ' The file and table slots and the program's switches start as in a new process.
                    BMX_Race.modFILES.MyFile = New BMX_Race.modFILES.MyFiles(15) {}
@@ -205,6 +228,7 @@ Public Module Program
                    BMX_Race.modLANGUAGES._en = False
                    BMX_Race.modLANGUAGES.mLang = "DE"
                    BMX_Race.modLICENCE.LicOK = True
+                   BMX_Race.modLICENCE.mLicNumberIS = Nothing
                    BMX_Race.modOptStartPositions.OptStartPositions = True
                    BMX_Race.modResultsV2.ClearGlobalResultsArrays()
                    main = BMX_Race.My.MyProject.Forms.frmAPPLICATION

@@ -1,31 +1,33 @@
 ''' <summary>
-''' The licence forms (issue 6): a code typed in either form is saved as the single line of
-''' Configuration\lic.bmx and read back at the next start; a code checkLicence does not list
-''' leaves the program unlicensed. Only obviously invalid codes are used.
+''' The licence forms (issues 6 and 19): a code typed in either form goes to checkLicence, and only
+''' a code it accepts is saved as the single line of Configuration\lic.bmx; a refused code leaves
+''' the saved line as it was and the program unlicensed. Only obviously invalid codes are used.
 ''' </summary>
 Public Class LicenceTests
 
+    Private Const SavedLine As String = "SAVED LINE OF THIS TEST"
+
     <Fact>
-    Public Sub LicenceFormSavesCodeFieldsAndRejectsUnknownCode()
-        Dim main = Program.Start()
+    Public Sub LicenceFormRefusesUnknownCodeAndKeepsTheSavedOne()
+        Dim main = StartWithSavedLine()
         Ui.Run(Sub()
                    main.LicenseToolStripMenuItem.PerformClick()
                    Dim f = Ui.OpenForm(Of frmLICENSE)()
+                   Assert.Equal(SavedLine, f.lblCurrentCode.Text)
                    For Each box In {f.txtA, f.txtB, f.txtC, f.txtD, f.txtE, f.txtF}
                        box.Text = " ZZ "
                    Next
                    f.btnApply.PerformClick()
                    Assert.Equal("  Nicht lizenziert", f.lblInfo.Text)
-                   Assert.Equal("ZZ ZZ ZZ ZZ ZZ ZZ", f.lblCurrentCode.Text)
+                   Assert.Equal(SavedLine, f.lblCurrentCode.Text)
                    Assert.Contains("{Non licenced Version}", f.lblOwnerName.Text)
                End Sub)
-        Assert.Equal({"ZZ ZZ ZZ ZZ ZZ ZZ"}, File.ReadAllLines(Program.WorkFile("Configuration\lic.bmx")))
-        AssertUnlicensedAfterRestart("ZZ ZZ ZZ ZZ ZZ ZZ")
+        AssertUnlicensedWithSavedLineAfterRestart()
     End Sub
 
     <Fact>
-    Public Sub QuickLicenceFormSavesCodeAndRejectsUnknownCode()
-        Dim main = Program.Start()
+    Public Sub QuickLicenceFormRefusesUnknownCodeAndKeepsTheSavedOne()
+        Dim main = StartWithSavedLine()
         Ui.Run(Sub()
                    main.QuickLicenseToolStripMenuItem.PerformClick()
                    Dim f = Ui.OpenForm(Of frmLicenseQuick)()
@@ -34,25 +36,25 @@ Public Class LicenceTests
                    Assert.Equal("  Nicht lizenziert", f.lblInfo.Text)
                    Assert.Contains("{Non licenced Version}", f.lblOwnerName.Text)
                End Sub)
-        Assert.Equal({"NOT A VALID CODE"}, File.ReadAllLines(Program.WorkFile("Configuration\lic.bmx")))
-        AssertUnlicensedAfterRestart("NOT A VALID CODE")
+        AssertUnlicensedWithSavedLineAfterRestart()
     End Sub
 
+    ''' <summary>The program started on a licence file holding the test's own line (no valid code).</summary>
+    Private Shared Function StartWithSavedLine() As frmAPPLICATION
+        Program.Start()
+        File.WriteAllLines(Program.WorkFile("Configuration\lic.bmx"), {SavedLine})
+        Return Program.Restart()
+    End Function
+
     ''' <summary>
-    ''' Closes the program and starts it again in the same working folder, as a new process would
-    ''' (no code read yet), and checks that it read the saved code and stays unlicensed.
+    ''' The licence file still holds the test's line; started again, the program reads it and
+    ''' stays unlicensed.
     ''' </summary>
-    Private Shared Sub AssertUnlicensedAfterRestart(ByVal code As String)
+    Private Shared Sub AssertUnlicensedWithSavedLineAfterRestart()
+        Assert.Equal({SavedLine}, File.ReadAllLines(Program.WorkFile("Configuration\lic.bmx")))
+        Dim main = Program.Restart()
         Ui.Run(Sub()
-                   For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                       f.Dispose()
-                   Next
-                   Dialogs.Reset()
-                   mLicNumberIS = Nothing
-                   Dim main = BMX_Race.My.MyProject.Forms.frmAPPLICATION
-                   main.Show()
-                   Ui.Pump()
-                   Assert.Equal(code, mLicNumberIS)
+                   Assert.Equal(SavedLine, mLicNumberIS)
                    Assert.DoesNotContain("BMXRace: Error while reading licence file", Dialogs.Messages)
                    Assert.Contains("BMXRace: sorry-application is not licenced", Dialogs.Messages)
                    Assert.Contains("{Non licenced Version}", main.Text)

@@ -131,11 +131,7 @@ Public Class MainWindowTests
                            main.btnSave2USB.PerformClick()
                        End Sub)
                 Assert.Contains("INFO: Backup wurde erfolgreich ausgeführt", Dialogs.Messages)
-                ' The date of the folder name may hold "/" (it does in the invariant culture), so
-                ' the folder holding "database" is searched below the new Backup_ folder.
-                Dim backup = Directory.GetDirectories("/", "Backup_*").Except(before).
-                    SelectMany(Function(d) Directory.GetDirectories(d, "database", SearchOption.AllDirectories)).
-                    Select(Function(d) Path.GetDirectoryName(d)).Single()
+                Dim backup = NewBackup(before)
                 Assert.Equal(File.ReadAllText(Program.WorkFile("Database\events.xml")), File.ReadAllText(Path.Combine(backup, "database", "events.xml")))
                 Assert.True(File.Exists(Path.Combine(backup, "configuration", "classes.xml")))
                 Assert.True(Directory.Exists(Path.Combine(backup, "export")))
@@ -155,12 +151,51 @@ Public Class MainWindowTests
                 Assert.Contains("INFO: Restore wurde erfolgreich ausgeführt", Dialogs.Messages)
                 Assert.Equal("from the stick", File.ReadAllText(Program.WorkFile("Export\marker.txt")))
             Finally
-                File.Delete(stick)
-                For Each d In Directory.GetDirectories("/", "Backup_*").Except(before)
-                    Directory.Delete(d, True)
-                Next
+                RemoveStick(before)
             End Try
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' After a restore the program works on the restored tables: a class saved then is written
+    ''' beside the backup's classes, not beside the one added after the backup.
+    ''' </summary>
+    <Fact>
+    Public Sub UsbRestoreIsNotUndoneByTheNextSave()
+        Using RootLock()
+            Dim before = Directory.GetDirectories("/", "Backup_*")
+            Try
+                File.WriteAllText("/bmx.bak", "")
+                Dim main = Program.Start()
+                Scenario.NewClass("Kept 7-8", 7, 8)
+                Ui.Run(Sub() main.btnSave2USB.PerformClick())
+                Scenario.NewClass("Dropped 9-10", 9, 10)
+                Dialogs.Expect(FolderDialog(NewBackup(before)))
+                Ui.Run(Sub() main.btnRestore2USB.PerformClick())
+                Assert.Contains("INFO: Restore wurde erfolgreich ausgeführt", Dialogs.Messages)
+                Scenario.NewClass("After 11-12", 11, 12)
+                Assert.Equal({"Kept 7-8", "After 11-12"}, Scenario.ReadTable("Configuration\classes.xml").Select(Function(r) r("Class")))
+            Finally
+                RemoveStick(before)
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>The folder of the backup made since the Backup_ folders listed before.</summary>
+    Private Shared Function NewBackup(ByVal before As String()) As String
+        ' The date of the folder name may hold "/" (it does in the invariant culture), so the
+        ' folder holding "database" is searched below the new Backup_ folder.
+        Return Directory.GetDirectories("/", "Backup_*").Except(before).
+            SelectMany(Function(d) Directory.GetDirectories(d, "database", SearchOption.AllDirectories)).
+            Select(Function(d) Path.GetDirectoryName(d)).Single()
+    End Function
+
+    ''' <summary>The stick's mark and the Backup_ folders made since those listed before removed.</summary>
+    Private Shared Sub RemoveStick(ByVal before As String())
+        File.Delete("/bmx.bak")
+        For Each d In Directory.GetDirectories("/", "Backup_*").Except(before)
+            Directory.Delete(d, True)
+        Next
     End Sub
 
     <Fact>

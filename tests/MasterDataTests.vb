@@ -67,6 +67,27 @@ Public Class MasterDataTests
         Assert.Equal("F", rows(2)("Gender"))
     End Sub
 
+    ''' <summary>
+    ''' A click on a class type button shows at once the licence, open class, cruiser and 16"
+    ''' values that saving the class then writes.
+    ''' </summary>
+    <Fact>
+    Public Sub ClassTypeButtonsShowWhatIsSaved()
+        Program.Start()
+        Dim shown As New List(Of String)
+        Ui.Run(Sub()
+                   Classes.Show()
+                   For Each button In {Classes.rbtOpen, Classes.rbtLicCru, Classes.rbtAma, Classes.rbtAma16, Classes.rbtLic20}
+                       Classes.btnNew.PerformClick()
+                       Classes.TextBox1.Text = button.Name
+                       button.Checked = True
+                       shown.Add(String.Join(" ", Classes.cboLicence.Text, Classes.TextBox9.Text, Classes.TextBox12.Text, Classes.TextBox13.Text))
+                       Classes.btnSave.PerformClick()
+                   Next
+               End Sub)
+        Assert.Equal(Scenario.ReadTable("Configuration\classes.xml").Select(Function(r) String.Join(" ", r("License"), r("OpenClass"), r("Cruiser"), r("C16inch"))), shown)
+    End Sub
+
     <Fact>
     Public Sub ClassPickedFromTheEditListIsSavedInPlace()
         Program.Start()
@@ -148,7 +169,7 @@ Public Class MasterDataTests
         ShowAndPress(Function() Classes.btnExport)
         Dim lines = File.ReadAllLines(Program.WorkFile("Export\classes.csv"))
         Assert.Equal("Classes;", lines(0))
-        Assert.StartsWith("ID;Class;AgeFrom;AgeTo;", lines(1))
+        Assert.Equal("ID;Class;AgeFrom;AgeTo;License;GirlsBonus;SepResults;MinRiders;Gender;OpenClass;SortNo;StartFee;Cruiser;C16inch", lines(1))
         Assert.StartsWith("1;Boys 13-14;13;14;Ja;", lines(2))
         Assert.Contains(Dialogs.Messages, Function(m) m.Contains("Datenbank wurde erfolgreich exportiert"))
     End Sub
@@ -412,6 +433,7 @@ Public Class MasterDataTests
         ShowAndPress(Function() Officials.btnExport)
         Dim lines = File.ReadAllLines(Program.WorkFile("Export\officials.csv"))
         Assert.Equal("Adressbook Officials;", lines(0))
+        Assert.Equal("ID;Lastname;Firstname;Nation;License;Lic.type;Lic.no.;CodeUCI;Iss.on;Club;Phone;Email;Barcode;", lines(1))
         Assert.Equal("1;HUBER;Hans;GER;Ja;BMX-R;;;;BMX Club;0664 123;;RlHUBERHAxxGER;", lines(2))
     End Sub
 

@@ -172,6 +172,17 @@ Public Class MixedMotosTests
         Assert.Equal(shown(3), ranked.Last().@StartNo)
     End Sub
 
+    ''' <summary>Closing the moto finish entry ranks the class and keeps every rider's ID.</summary>
+    <Fact>
+    Public Sub ClosingMotoFinishEntryKeepsTheRiderIds()
+        MM.NewRace()
+        MM.CreateStartLists()
+        Dim ids = MM.RaceRows().Select(Function(r) r.@StartNo & ":" & r.@ID).ToList()
+        Dim f = MM.OpenMotoResults()
+        Ui.Run(Sub() f.Close())
+        Assert.Equal(ids, MM.RaceRows().Select(Function(r) r.@StartNo & ":" & r.@ID))
+    End Sub
+
     <Fact>
     Public Sub MotoFinishWithAPlateNotInTheRunOrADeclinedOverwriteStoresNothing()
         MM.NewRace()

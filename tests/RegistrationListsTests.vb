@@ -59,6 +59,21 @@ Public Class RegistrationListsTests
         Assert.Contains("Fahrer am Start(Open Klassen): 2", text)
     End Sub
 
+    ''' <summary>
+    ''' Started again on the saved files and the event picked, the menu entry's registration list
+    ''' finds the event's race classes.
+    ''' </summary>
+    <Fact>
+    Public Sub RegistrationListFromTheMenuAfterARestartListsTheRiders()
+        RegisteredRace()
+        Program.Restart()
+        Scenario.PickEvent("Spring Cup")
+        Ui.Run(Sub()
+                   Ui.ClickMenu("RegistrationListToolStripMenuItem")
+                   Assert.Matches("Boys 11-12[\s\S]*MEIER Max[\s\S]*KERN Paul[\s\S]*Open 11-16[\s\S]*HUBER Anna", Ui.OpenForm(Of frmRESTARTERLISTS)().rtfPreView.Text)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub RegistrationListIsExportedToCsvOnceAlsoAfterPrinting()
         RegisteredRace()
@@ -138,7 +153,8 @@ Public Class RegistrationListsTests
         Dim text = Printer.PrintedText(Sub() plan.btnPrint.PerformClick())
         Assert.Contains("PERSONAL EINSATZ PLAN", text)
         Assert.Contains("Veranstaltung: Spring Cup", text)
-        Assert.Matches("Rennleiter:\s+HUBER Hans\s+-?X?\s*X", text)
+        ' One X, under -RL-: the "---" of the race director's -KR- cell prints blank.
+        Assert.Matches("Rennleiter:\s+HUBER Hans\s+X\r?\n", text)
         Assert.Matches("Starter:\s+BERGER Eva\s+X", text)
         Assert.Matches("Administrator 1:\s+KERN Ida\s+X", text)
         Assert.Matches("Ersatzpersonal 2:\s+KERN Ida\s+X", text)
@@ -188,6 +204,24 @@ Public Class RegistrationListsTests
         Assert.DoesNotContain("KERN", text)
         Assert.Matches("Gesamt\s+20.00", text)
         Assert.Contains("per Bank", text)
+    End Sub
+
+    ''' <summary>
+    ''' Started again on the saved files and the event picked, the menu entry's invoices list the
+    ''' riders of the chosen club.
+    ''' </summary>
+    <Fact>
+    Public Sub InvoiceFromTheMenuAfterARestartListsTheClubsRiders()
+        RegisteredRace()
+        Program.Restart()
+        Scenario.PickEvent("Spring Cup")
+        Ui.Run(Sub()
+                   Ui.ClickMenu("RechnungToolStripMenuItem")
+                   Dim invoice = Ui.OpenForm(Of frmREINVOICE)()
+                   Boxes(invoice.grpClubs)(0).Checked = True
+                   invoice.chkAmateurs.Checked = False
+                   Assert.Equal({"MEIER Max   >  12.00 ; 8.00 ", "KERN Paul   >  12.00 "}, Boxes(invoice.grpRiders).Select(Function(c) c.Text))
+               End Sub)
     End Sub
 
     <Fact>

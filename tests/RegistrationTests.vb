@@ -137,6 +137,31 @@ Public Class RegistrationTests
         Assert.Equal({"Spring Cup Wien", "B", "20250614"}, {row("Event"), row("Track"), row("Filename")})
     End Sub
 
+    ''' <summary>
+    ''' Saving the picked event again leaves no row picked: Fahrer Registrierung then asks for an
+    ''' event instead of failing, and opens once the event is picked again.
+    ''' </summary>
+    <Fact>
+    Public Sub EventSavedAgainMustBePickedBeforeTheRegistrationOpens()
+        Program.Start()
+        Scenario.NewEvent("14.06.2025", "Spring Cup", "BMX Club Wien")
+        Ui.Run(Sub()
+                   Ui.ClickMenu("EventsToolStripMenuItem")
+                   Scenario.DoubleClickRow(Events.dgvData, 0)
+                   Events.TextBox3.Text = "Wien"
+                   Events.btnSave.PerformClick()
+                   Scenario.CloseForm(Events, Events.btnExit)
+                   Ui.ClickMenu("RidersRegToolStripMenuItem")
+                   Assert.Null(Ui.OpenForm(Of frmRERIDERS)())
+               End Sub)
+        Assert.Contains(Dialogs.Messages, Function(m) m.Contains("Bitte Veranstaltung auswählen !"))
+        Scenario.PickEvent("Spring Cup")
+        Ui.Run(Sub()
+                   Ui.ClickMenu("RidersRegToolStripMenuItem")
+                   Assert.Equal("14.06.2025: Spring Cup", Ui.OpenForm(Of frmRERIDERS)().lblEvent.Text)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub EventsAreSortedByTheTypedColumn()
         Program.Start()
@@ -373,6 +398,25 @@ Public Class RegistrationTests
                    TeamManagers.btnSave.PerformClick()
                End Sub)
         Assert.Equal({"0664 123", "0650 999"}, Column("Database\20250614TM.xml", "Phone"))
+    End Sub
+
+    ''' <summary>
+    ''' Bearbeiten lists the event's team managers (here in another order than the officials):
+    ''' the one picked is opened for editing and saved in place.
+    ''' </summary>
+    <Fact>
+    Public Sub TeamManagerPickedFromTheEditListIsSavedInPlace()
+        RaceWithTwoOfficials()
+        AddTeamManager(1)
+        AddTeamManager(0)
+        Ui.Run(Sub()
+                   TeamManagers.btnEdit.PerformClick()
+                   TeamManagers.cboSelection.SelectedIndex = 0
+                   Assert.Equal({"EDT", "BERGER"}, {TeamManagers.lblMode.Text, TeamManagers.TextBox1.Text})
+                   TeamManagers.TextBox5.Text = "0650 999"
+                   TeamManagers.btnSave.PerformClick()
+               End Sub)
+        Assert.Equal({"BERGER:0650 999", "HUBER:0664 123"}, Scenario.ReadTable("Database\20250614TM.xml").Select(Function(r) r("Lastname") & ":" & r("Phone")))
     End Sub
 
     <Fact>

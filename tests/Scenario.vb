@@ -135,8 +135,7 @@ Public Module Scenario
 
     ''' <summary>
     ''' An event (frmREEVENTS): New, the fields typed (date as dd.mm.yyyy), track and Mixed Motos
-    ''' clicked, Save; then the event picked from the edit list, which selects it for the forms
-    ''' that need an event. Returns the event's file name stem (yyyymmdd).
+    ''' clicked, Save; then the event picked (PickEvent). Returns the event's file name stem.
     ''' </summary>
     Public Function NewEvent(ByVal eventDate As String, ByVal name As String, ByVal organisation As String,
                              Optional ByVal trackB As Boolean = False,
@@ -155,6 +154,19 @@ Public Module Scenario
                    f.CheckBox1.Checked = mixedMotos
                    f.chkOpenWithCruiser.Checked = openWithCruiser
                    f.btnSave.PerformClick()
+                   CloseForm(f, f.btnExit)
+               End Sub)
+        Return PickEvent(name)
+    End Function
+
+    ''' <summary>
+    ''' Registrierung > Veranstaltungen: the event picked from the edit list, which selects it for
+    ''' the forms that need an event. Returns the event's file name stem (yyyymmdd).
+    ''' </summary>
+    Public Function PickEvent(ByVal name As String) As String
+        Ui.Run(Sub()
+                   Ui.ClickMenu("EventsToolStripMenuItem")
+                   Dim f = BMX_Race.My.MyProject.Forms.frmREEVENTS
                    f.btnEdit.PerformClick()
                    Dim row = f.cboSelection.Items.IndexOf(name)
                    If row < 0 Then Throw New InvalidOperationException("Event not in the edit list: " & name)

@@ -58,6 +58,24 @@ Public Class StartListTests
     End Sub
 
     ''' <summary>
+    ''' Started again on the saved files and the event picked, Startlisten > Vorläufe finds the
+    ''' event's race classes and counts their riders.
+    ''' </summary>
+    <Fact>
+    Public Sub MotoStartListsAfterARestartFindTheRaceClasses()
+        Program.Start()
+        NewClass("Boys 8", 5, 10)
+        EnterRaceRiders({"Amann", "Bergh"}, 11, Now.Year - 8)
+        NewEvent("01.06.2024", "Std Cup", "Std Club")
+        RegisterRaceRiders({"Amann", "Bergh"}, "Boys 8")
+        Program.Restart()
+        PickEvent("Std Cup")
+        OpenMotoStartLists()
+        Dim cls = EventFileRows("20240601", "CLS.xml")(0)
+        Assert.Equal({"Boys 8", "2"}, {cls.@Class, cls.@NumOfRiders})
+    End Sub
+
+    ''' <summary>
     ''' The race class of 33 riders: its start lists are five heats of 7/7/7/6/6 (runs 1-5), four
     ''' 1/4 finals (401-404), two 1/2 finals (201, 202) and the B and A final (101, 102); the set
     ''' rider starts in heat 1 from slot 1, every slot gets its gates of motos 1-3 from the start
