@@ -167,6 +167,7 @@ Public Class frmMDABOFFICIALS
             TextBox10.Text = ""
             TextBox11.Text = ""
             lblBarCode.Text = ""
+            picBarCode.Image = Nothing
         Catch ex As Exception
             LogError(Err(), formname, "RemoveDataFromTextBox")
             MsgBox("Error while removing datas from textboxes", MsgBoxStyle.Exclamation, "Error")
@@ -426,6 +427,7 @@ Public Class frmMDABOFFICIALS
 
         ' Combo items are added in row order from 0 to limrows, so the selected index is the data
         ' row.
+        If cboSelection.SelectedIndex < 0 Then Exit Sub
         MyXML(dbindex).actrow = cboSelection.SelectedIndex
         EditEntry()
         cboSelection.Visible = False
@@ -537,8 +539,10 @@ Public Class frmMDABOFFICIALS
             ' With no barcode shown the image is Nothing and DrawImage throws, which the catch
             ' reports.
             bc.DrawImage(boi, box)
-            e.Graphics.DrawString(CleanBarcode1(lblBarCode.Text), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, 20, 52)
-            e.Graphics.DrawString("www.racelabels.example", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, 125, 78)
+            Using f1 As New Font("Arial", 12, FontStyle.Bold), f2 As New Font("Arial", 8, FontStyle.Bold)
+                e.Graphics.DrawString(CleanBarcode1(lblBarCode.Text), f1, Brushes.Black, 20, 52)
+                e.Graphics.DrawString("www.racelabels.example", f2, Brushes.Black, 125, 78)
+            End Using
             bc.Dispose()
         Catch ex As Exception
             LogError(Err(), formname, "PrintDocument1_printPage")
