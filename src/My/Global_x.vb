@@ -58,8 +58,8 @@ Namespace My
             SQLString = "INSERT INTO tblerrors (ERR_NUM,ERR_DESC,ERR_PROG_NAME,ERR_PROC_NAME)" & _
                            "VALUES(" & Chr(39) & ErrorString & Chr(39) & _
                                     Chr(44) & Chr(39) & ErrorDescription & Chr(39) & _
-                                    Chr(44) & Chr(39) & ErrorFilename & Chr(39) & _
-                                    Chr(44) & Chr(39) & ActiveModule & Chr(39) & ")"
+                                    Chr(44) & Chr(39) & MyErrorModule & Chr(39) & _
+                                    Chr(44) & Chr(39) & MyErrorSub & Chr(39) & ")"
 
 
         End Sub
@@ -139,6 +139,7 @@ Namespace My
                 Exit Function
             End If
             ReadFile(sIniFile)
+            ReadINIFile = True
 
 
         End Function
@@ -157,6 +158,7 @@ Namespace My
                 LineArray(count) = NextLine
                 count = count + 1
             Loop
+            reader.Close()
 
             ' NOW TAKE EACH LINE AND PARSE FOR THE Information we need from ini file 
 
