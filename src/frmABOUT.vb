@@ -7,8 +7,10 @@ Public Class frmABOUT
         BackColor = _col_administration
         Call InitLanguage()
         ResizeElements()
-        ' The message box is modal, so the text loads only after it is closed.
+        ' In debug builds the path is shown first; the message box is modal, so the text loads only after it is closed.
+#If DEBUG Then
         MsgBox("Application Path: " & AppPath, MsgBoxStyle.Information, "FILEINFO")
+#End If
         Call ShowRTFText()
 
     End Sub
