@@ -586,7 +586,10 @@ Public Class frmAPPLICATION
         If chkClientMode.Checked Then
             bClientMode = True
             MsgBox(lang("Bitte Netzlaufwerk auswählen !", "Please select a network drive !"), vbInformation, "INFO")
-            cdlFolderDialog.ShowDialog()
+            If cdlFolderDialog.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+                chkClientMode.Checked = False
+                Exit Sub
+            End If
             pa = cdlFolderDialog.SelectedPath
             NetworkPath = CleanPath(pa)
             lblClientMode.Text = lang("!! Client Modus auf Netzlaufwerk: ", "!! Client mode on network drive: ") + NetworkPath + " !!"
