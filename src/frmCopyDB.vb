@@ -8,14 +8,13 @@ Public Class frmCopyDB
 
     Private Sub btnCopyNow_Click(sender As Object, e As EventArgs) Handles btnCopyNow.Click
         Dim msg As String
-        ' Every error is skipped and execution continues with the next statement, so a failed copy
-        ' does not stop the message that follows it.
-        On Error Resume Next
+        ' Any error jumps to CopyFailed, so a failed conversion or copy stops the messages that follow it.
+        On Error GoTo CopyFailed
 
         ' The boxes are overwritten with the converted text. On a repeat click the text has no
-        ' dots, CheckDate fails, and the already converted text is kept.
-        txtCopyFrom.Text = CheckDate(txtCopyFrom.Text)
-        txtCopyTo.Text = CheckDate(txtCopyTo.Text)
+        ' dots, so it is not converted again and the already converted text is kept.
+        If InStr(txtCopyFrom.Text, ".") > 0 Then txtCopyFrom.Text = CheckDate(txtCopyFrom.Text)
+        If InStr(txtCopyTo.Text, ".") > 0 Then txtCopyTo.Text = CheckDate(txtCopyTo.Text)
 
         SrcDBReg = CreateRegDB(txtCopyFrom.Text)
         TarDBReg = CreateRegDB(txtCopyTo.Text)
@@ -40,6 +39,9 @@ Public Class frmCopyDB
             End If
         End If
 
+        Exit Sub
+CopyFailed:
+        MsgBox("Copy failed: " & Err.Description, vbOKOnly + vbCritical, "Copy DB")
     End Sub
     ''' <summary>
     ''' Splits the text at dots into day, month and year. Characters after a third dot are dropped.
