@@ -54,12 +54,12 @@ Public Class frmFTPUPLOAD
             '
             ' Be sure to call GetRequestStream once and store the result, each call creates a new upload attempt to the 
             ' server and if you call it twice, you'll get an exception.
-            Dim Stream As System.IO.Stream = reqFTP.GetRequestStream()
-            ' The whole file is held in memory and sent in one write.
-            Stream.Write(fileContents, 0, fileContents.Length)
-            '
-            Stream.Close()
-            Stream.Dispose()
+            Using Stream As System.IO.Stream = reqFTP.GetRequestStream()
+                ' The whole file is held in memory and sent in one write.
+                Stream.Write(fileContents, 0, fileContents.Length)
+                '
+                Stream.Close()
+            End Using
             '
             cboFiles.Text = "--- done ---"
             Info("File " & fname & " was uploaded to FTP Server " & txtFTPServer.Text & " successfully")
