@@ -300,7 +300,7 @@ Public Class frmRACEREPORT
         '
         ' => Listview (!) drucken
         '
-        On Error Resume Next
+        On Error GoTo ErrPrint
 
         '
         ' => druckbuffer loeschen
@@ -328,7 +328,10 @@ Public Class frmRACEREPORT
             .Copies = 1
             .ShowDialog()
             ' A cancelled dialog returns before anything is printed.
-            If pr.Cancel Then Return
+            If pr.Cancel Then
+                .Dispose()
+                Return
+            End If
             Application.DoEvents()
             '
             ' => parameter setzen
@@ -343,6 +346,10 @@ Public Class frmRACEREPORT
             .Dispose()
         End With
         Application.DoEvents()
+        Exit Sub
+ErrPrint:
+        LogError(Err, formname, "PrintList")
+        MsgBox("Error while printing", MsgBoxStyle.Exclamation, "Error")
     End Sub
 
     Private Sub CreatePrintPages()
