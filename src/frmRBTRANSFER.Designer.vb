@@ -248,7 +248,7 @@ Partial Class frmRBTRANSFER
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(164, 20)
         Me.Label7.TabIndex = 228
-        Me.Label7.Text = "1/2 Fin., Nr. 2(#1):"
+        Me.Label7.Text = "1/2 Fin., Nr. 2(#2):"
         '
         'TextBox6
         '
