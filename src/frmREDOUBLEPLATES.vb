@@ -74,7 +74,7 @@ Public Class frmREDOUBLEPLATES
 
     Private Sub PrintList()
 
-        On Error Resume Next
+        Try
         Dim fx As clsListviewPrint
         Dim Text As String
 
@@ -110,6 +110,11 @@ Public Class frmREDOUBLEPLATES
 
         End With
         Application.DoEvents()
+
+        Catch ex As Exception
+            LogError(Err, formname, "PrintList")
+            MsgBox("Error while printing", MsgBoxStyle.Exclamation, "Error")
+        End Try
 
     End Sub
 
@@ -279,6 +284,7 @@ Public Class frmREDOUBLEPLATES
         Dim iCheckDbl As Integer
         Dim sCheck As String
         Dim sDoubles(100, 2) As String
+        Dim bFirstCopied As Boolean
 
         Try
 
@@ -313,6 +319,7 @@ Public Class frmREDOUBLEPLATES
                     For iCurrent = 0 To iCheck - 1
                         'copy first number to string
                         sCheck = sDoubles(iCurrent, 0)
+                        bFirstCopied = False
 
                         'loop through the rest to check for an entry
                         For iCheckDbl = iCurrent + 1 To iCheck
@@ -321,8 +328,9 @@ Public Class frmREDOUBLEPLATES
                             If sCheck = sDoubles(iCheckDbl, 0) Then
 
                                 'find doubles and save to array
-                                If Me.iLimit(iClass) = -1 Then
+                                If Not bFirstCopied Then
                                     'first doublefound, so copy 2 entries
+                                    bFirstCopied = True
                                     Me.iLimit(iClass) += 1
                                     Me.sSNumber(iClass, Me.iLimit(iClass)) = sDoubles(iCurrent, 0)
                                     Me.sRider(iClass, Me.iLimit(iClass)) = sDoubles(iCurrent, 1)
