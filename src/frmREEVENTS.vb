@@ -641,6 +641,7 @@ Public Class frmREEVENTS
     End Sub
 
     Private Sub cboSelection_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSelection.SelectedIndexChanged
+        If cboSelection.SelectedIndex < 0 Then Exit Sub
         ' SelectedIndex equals the data row only because btnEdit_Click adds items for rows 0 to
         ' limrows in order. Adding, removing or filtering items there breaks this mapping.
         MyXML(dbindex).actrow = cboSelection.SelectedIndex
