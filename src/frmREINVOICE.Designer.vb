@@ -42,6 +42,7 @@ Partial Class frmREINVOICE
         Me.rbtPayCash = New System.Windows.Forms.RadioButton()
         Me.rbtPayTransfer = New System.Windows.Forms.RadioButton()
         Me.btnGotoRegistration = New System.Windows.Forms.Button()
+        Me.pnlPayMode = New System.Windows.Forms.Panel()
         Me.grpClubs.SuspendLayout()
         Me.grpRiders.SuspendLayout()
         Me.SuspendLayout()
@@ -242,7 +243,7 @@ Partial Class frmREINVOICE
         'rbtPayCash
         '
         Me.rbtPayCash.AutoSize = True
-        Me.rbtPayCash.Location = New System.Drawing.Point(1259, 105)
+        Me.rbtPayCash.Location = New System.Drawing.Point(0, 0)
         Me.rbtPayCash.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.rbtPayCash.Name = "rbtPayCash"
         Me.rbtPayCash.Size = New System.Drawing.Size(229, 21)
@@ -254,7 +255,7 @@ Partial Class frmREINVOICE
         'rbtPayTransfer
         '
         Me.rbtPayTransfer.AutoSize = True
-        Me.rbtPayTransfer.Location = New System.Drawing.Point(1259, 130)
+        Me.rbtPayTransfer.Location = New System.Drawing.Point(0, 25)
         Me.rbtPayTransfer.Margin = New System.Windows.Forms.Padding(3, 2, 3, 2)
         Me.rbtPayTransfer.Name = "rbtPayTransfer"
         Me.rbtPayTransfer.Size = New System.Drawing.Size(349, 21)
@@ -275,14 +276,22 @@ Partial Class frmREINVOICE
         Me.btnGotoRegistration.Text = "=> Fahrer  Registrierung"
         Me.btnGotoRegistration.UseVisualStyleBackColor = False
         '
+        'pnlPayMode
+        '
+        Me.pnlPayMode.Controls.Add(Me.rbtPayTransfer)
+        Me.pnlPayMode.Controls.Add(Me.rbtPayCash)
+        Me.pnlPayMode.Location = New System.Drawing.Point(1259, 105)
+        Me.pnlPayMode.Name = "pnlPayMode"
+        Me.pnlPayMode.Size = New System.Drawing.Size(352, 48)
+        Me.pnlPayMode.TabIndex = 503
+        '
         'frmREINVOICE
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(1604, 726)
         Me.Controls.Add(Me.btnGotoRegistration)
-        Me.Controls.Add(Me.rbtPayTransfer)
-        Me.Controls.Add(Me.rbtPayCash)
+        Me.Controls.Add(Me.pnlPayMode)
         Me.Controls.Add(Me.ListView1)
         Me.Controls.Add(Me.chkOpen)
         Me.Controls.Add(Me.chkLicence)
@@ -330,4 +339,5 @@ Partial Class frmREINVOICE
     Friend WithEvents rbtPayCash As System.Windows.Forms.RadioButton
     Friend WithEvents rbtPayTransfer As System.Windows.Forms.RadioButton
     Friend WithEvents btnGotoRegistration As System.Windows.Forms.Button
+    Friend WithEvents pnlPayMode As System.Windows.Forms.Panel
 End Class
