@@ -392,7 +392,7 @@ Public Class frmREINVOICE
 
     Private Sub PrintList()
 
-        On Error Resume Next
+        On Error GoTo PrintListError
 
         ' clear printbuffer
         ClearPrintBuffer()
@@ -434,6 +434,11 @@ Public Class frmREINVOICE
         End Using
 
         System.Windows.Forms.Application.DoEvents()
+        Exit Sub
+
+PrintListError:
+        LogError(Err, formname, "PrintList")
+        MsgBox("Error while printing", vbExclamation, "Error")
 
     End Sub
 
