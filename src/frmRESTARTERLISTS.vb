@@ -75,8 +75,8 @@ Public Class frmRESTARTERLISTS
 
     Private Sub PrintList()
 
-        ' With On Error Resume Next, a failing step is skipped and the dialog and print still run.
-        On Error Resume Next
+        ' A failing step is logged and reported, and the remaining steps are not run.
+        Try
         ' The print buffer is cleared and rebuilt so pri_data matches the current rider data
         ' before printing.
         ClearPrintBuffer()
@@ -109,6 +109,10 @@ Public Class frmRESTARTERLISTS
         End Using
 
         Application.DoEvents()
+        Catch ex As Exception
+            LogError(Err, formname, "PrintList")
+            MsgBox("Error while printing", MsgBoxStyle.Exclamation, "Error")
+        End Try
 
     End Sub
 
