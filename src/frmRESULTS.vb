@@ -815,14 +815,16 @@ Public Class frmRESULTS
             With MyXML(dbindex)
 
                 ' Counts on from iStartPositions + 1 for this sub-class only; the stored place is
-                ' again iPlace - 1.
-                iPlace = 1 + iStartPositions
+                ' again place - 1. The slot is the B-final position after the A-final slots.
+                Dim place As Integer
+                place = 1 + iStartPositions
                 For i = 1 To iStartPositions
                     For j = 0 To .limrows
                         If sRelation(rel) = .data(j, 16) And CInt0(.data(j, 45)) = i Then
                             If RiderInClass(rel, subrel, j) = True Then
-                                item = iPlace
-                                iPlace = iPlace + 1
+                                item = place
+                                place = place + 1
+                                iPlace = i + iStartPositions
                                 sRidersData(rel, iPlace) = LeftString(item, 4)
                                 sCSVData(rel, iPlace) = " ;" & item & ";"
                                 item = .data(j, 3)
@@ -899,7 +901,7 @@ Public Class frmRESULTS
                                 MyXML(41).data(idx, 0) = idx
 
                                 MyXML(41).data(idx, 1) = sClasses(rel, subrel)
-                                MyXML(41).data(idx, 2) = iPlace - 1
+                                MyXML(41).data(idx, 2) = place - 1
                                 MyXML(41).data(idx, 3) = .data(j, 2) & " " & .data(j, 1)
                                 MyXML(41).data(idx, 4) = .data(j, 7)
                                 MyXML(41).data(idx, 5) = sRelation(rel)
