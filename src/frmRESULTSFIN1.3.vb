@@ -196,7 +196,8 @@
             For j = i + 1 To iRider
                 If sTn(i) = sTn(j) Then
                     DoubledStartNumbers = True
-                    tb.BackColor = Color.Red
+                    GetTextMan(i + 1).BackColor = Color.Red
+                    GetTextMan(j + 1).BackColor = Color.Red
                 End If
             Next
         Next
@@ -415,6 +416,7 @@
 
 
     Private Sub lblMove1_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles lblMove1.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             'Startposition im Formular
             nStartPos = lblMove1.Location
@@ -453,9 +455,8 @@
             nextStartPos.Y = ClientRectangle.Bottom - _
                              lblMove1.Height
         End If
-        ' The hit test uses the label's top-left corner at its position before this move is
-        ' applied.
-        CheckInPos(lblMove1.Left, lblMove1.Top)
+        ' The hit test uses the label's top-left corner at the new position nextStartPos.
+        CheckInPos(nextStartPos.X, nextStartPos.Y)
         If inFieldIdx > 0 Then
             lblMove1.BackColor = Color.Green
         Else
@@ -554,6 +555,7 @@
     End Sub
 
     Private Sub lblMove2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove2.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             'Startposition im Formular
             nStartPos = lblMove2.Location
@@ -589,7 +591,7 @@
             nextStartPos.Y = ClientRectangle.Bottom - _
                              lblMove2.Height
         End If
-        CheckInPos(lblMove2.Left, lblMove2.Top)
+        CheckInPos(nextStartPos.X, nextStartPos.Y)
         If inFieldIdx > 0 Then
             lblMove2.BackColor = Color.Green
         Else
@@ -619,6 +621,7 @@
     End Sub
 
     Private Sub lblMove3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove3.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             'Startposition im Formular
             nStartPos = lblMove3.Location
