@@ -470,6 +470,7 @@ Partial Public Class frmRESULTSFIN1MM
         Return rc
     End Function
     Private Sub lblMove1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove1.MouseDown
+        inFieldIdx = 0
 
         ' Saves where the label was and the grab point in screen coordinates. Screen coordinates
         ' stay stable while the label moves under the cursor.
@@ -503,9 +504,8 @@ Partial Public Class frmRESULTSFIN1MM
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove1.Height
             End If
 
-            ' The hit test uses the label's top-left corner as it stood before this move is
-            ' applied.
-            Call CheckInPos(lblMove1.Left, lblMove1.Top)
+            ' The hit test uses the label's top-left corner at the new position nNewPos.
+            Call CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 ' Green shows the label is over a place box, and MouseUp would drop it there.
                 lblMove1.BackColor = Color.Green
@@ -527,7 +527,7 @@ Partial Public Class frmRESULTSFIN1MM
         End With
         ' Resets the red and light blue validation colours from EntriesOK as well.
         Call SetBackColors2Orig()
-        ' inFieldIdx still holds the result of the last MouseMove. The value 0 leaves every box
+        ' inFieldIdx holds the result of the last MouseMove of this drag. The value 0 leaves every box
         ' unchanged.
         If inFieldIdx = 1 Then
             txtMan1.Text = lblMove1.Text
@@ -629,6 +629,7 @@ Partial Public Class frmRESULTSFIN1MM
     ''' Same drag handling as lblMove1, for the second label.
     ''' </summary>
     Private Sub lblMove2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove2.MouseDown
+        inFieldIdx = 0
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove2.Location
@@ -657,7 +658,7 @@ Partial Public Class frmRESULTSFIN1MM
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove2.Height
             End If
 
-            Call CheckInPos(lblMove2.Left, lblMove2.Top)
+            Call CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove2.BackColor = Color.Green
             Else
@@ -709,6 +710,7 @@ Partial Public Class frmRESULTSFIN1MM
     ''' Same drag handling as lblMove1, for the third label.
     ''' </summary>
     Private Sub lblMove3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove3.MouseDown
+        inFieldIdx = 0
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove3.Location
@@ -738,7 +740,7 @@ Partial Public Class frmRESULTSFIN1MM
             End If
 
 
-            Call CheckInPos(lblMove3.Left, lblMove3.Top)
+            Call CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove3.BackColor = Color.Green
             Else
