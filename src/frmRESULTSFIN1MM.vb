@@ -12,6 +12,7 @@ Partial Class frmRESULTSFIN1MM
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        lb = lblRemark1
     End Sub
 
     'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
@@ -96,5 +97,5 @@ Partial Class frmRESULTSFIN1MM
     Private nDragPos As Point
     Private inFieldIdx As Integer = 0
 
-    Private lb As Label = lblRemark1
+    Private lb As Label
 End Class
