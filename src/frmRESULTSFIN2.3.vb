@@ -24,7 +24,8 @@ Partial Public Class frmRESULTSFIN2
                 ' Plain string equality, so two empty boxes also count as a duplicate.
                 If sTempSNo(iX) = sTempSNo(iY) Then
                     bDouble = True
-                    txt.BackColor = Color.Red
+                    GetTextMan(iX + 1).BackColor = Color.Red
+                    GetTextMan(iY + 1).BackColor = Color.Red
                 End If
             Next
         Next
@@ -308,6 +309,7 @@ Partial Public Class frmRESULTSFIN2
     End Function
 
     Private Sub lblMove1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove1.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' Remembers where the label sat and where it was grabbed, in screen coordinates, so
             ' that moves are applied as an offset from the grab point.
@@ -340,10 +342,9 @@ Partial Public Class frmRESULTSFIN2
                 p.Y = Me.ClientRectangle.Bottom - lblMove1.Height
             End If
 
-            ' The hit test uses the label's position from before this move is applied (Location is
-            ' set to p only at the end), so the drop target reflects the previous move event. Only
+            ' The hit test uses the new position p, before Location is set to it at the end. Only
             ' the top-left corner is tested, not the pointer.
-            CheckInPos(lblMove1.Left, lblMove1.Top)
+            CheckInPos(p.X, p.Y)
             If inFieldIdx > 0 Then
                 lblMove1.BackColor = Color.Green
             Else
@@ -368,7 +369,7 @@ Partial Public Class frmRESULTSFIN2
         ' Clears the green drag mark and any red or light blue check marks on all boxes before the
         ' drop is written.
         SetBackColors2Orig()
-        ' inFieldIdx is whatever the last move event left; a drop onto a box overwrites that box's
+        ' inFieldIdx is whatever the last move event of this drag left (0 if none); a drop onto a box overwrites that box's
         ' text, and the label itself always returns home first.
         If inFieldIdx = 1 Then
             Me.txtMan1.Text = Me.lblMove1.Text
@@ -449,6 +450,7 @@ Partial Public Class frmRESULTSFIN2
     End Sub
 
     Private Sub lblMove2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove2.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' Same drag logic as label 1. Each label has its own copy of the handlers.
             nStartPos = lblMove2.Location
@@ -480,7 +482,7 @@ Partial Public Class frmRESULTSFIN2
                 p.Y = Me.ClientRectangle.Bottom - lblMove2.Height
             End If
 
-            CheckInPos(lblMove2.Left, lblMove2.Top)
+            CheckInPos(p.X, p.Y)
             If inFieldIdx > 0 Then
                 lblMove2.BackColor = Color.Green
             Else
@@ -526,6 +528,7 @@ Partial Public Class frmRESULTSFIN2
     End Sub
 
     Private Sub lblMove3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove3.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove3.Location
             nDragPos = lblMove3.PointToScreen(New Point(e.X, e.Y))
@@ -556,7 +559,7 @@ Partial Public Class frmRESULTSFIN2
                 p.Y = Me.ClientRectangle.Bottom - lblMove3.Height
             End If
 
-            CheckInPos(lblMove3.Left, lblMove3.Top)
+            CheckInPos(p.X, p.Y)
             If inFieldIdx > 0 Then
                 lblMove3.BackColor = Color.Green
             Else
@@ -601,6 +604,7 @@ Partial Public Class frmRESULTSFIN2
     End Sub
 
     Private Sub lblMove4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove4.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove4.Location
             nDragPos = lblMove4.PointToScreen(New Point(e.X, e.Y))
@@ -631,7 +635,7 @@ Partial Public Class frmRESULTSFIN2
                 p.Y = Me.ClientRectangle.Bottom - lblMove4.Height
             End If
 
-            CheckInPos(lblMove4.Left, lblMove4.Top)
+            CheckInPos(p.X, p.Y)
             If inFieldIdx > 0 Then
                 lblMove4.BackColor = Color.Green
             Else
@@ -676,6 +680,7 @@ Partial Public Class frmRESULTSFIN2
     End Sub
 
     Private Sub lblMove5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove5.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove5.Location
             nDragPos = lblMove5.PointToScreen(New Point(e.X, e.Y))
@@ -706,7 +711,7 @@ Partial Public Class frmRESULTSFIN2
                 p.Y = Me.ClientRectangle.Bottom - lblMove5.Height
             End If
 
-            CheckInPos(lblMove5.Left, lblMove5.Top)
+            CheckInPos(p.X, p.Y)
             If inFieldIdx > 0 Then
                 lblMove5.BackColor = Color.Green
             Else
