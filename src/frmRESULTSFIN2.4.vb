@@ -37,6 +37,7 @@ Partial Public Class frmRESULTSFIN2
 
     Private Sub lblMove6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove6.MouseDown
 
+        inFieldIdx = 0
         If e.Button = System.Windows.Forms.MouseButtons.Left Then
             ' The start point is taken only for the left button, matching the left-button test in
             ' MouseMove, so other buttons never start a drag.
@@ -79,10 +80,9 @@ Partial Public Class frmRESULTSFIN2
                 newPoint.Y = Me.ClientRectangle.Bottom - lblMove6.Height
             End If
 
-            ' This tests the label's Left and Top before newPoint is applied, since Location is
-            ' only set at the end of this handler. So inFieldIdx and the drag colour follow the
-            ' position from the previous move event.
-            CheckInPos(lblMove6.Left, lblMove6.Top) ' Check In Position
+            ' This tests newPoint, the position the label is moved to at the end of this handler.
+            ' So inFieldIdx and the drag colour follow the position shown after this move event.
+            CheckInPos(newPoint.X, newPoint.Y) ' Check In Position
 
             ' Drag Color
             If inFieldIdx > 0 Then
@@ -128,6 +128,7 @@ Partial Public Class frmRESULTSFIN2
 
 
     Private Sub lblMove7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove7.MouseDown
+        inFieldIdx = 0
         If e.Button = System.Windows.Forms.MouseButtons.Left Then
             ' keep label original location
             nStartPos = lblMove7.Location
@@ -169,7 +170,7 @@ Partial Public Class frmRESULTSFIN2
             End If
 
             ' Check In Position
-            CheckInPos(lblMove7.Left, lblMove7.Top)
+            CheckInPos(newPoint.X, newPoint.Y)
 
             ' Drag Color
             If inFieldIdx > 0 Then
@@ -206,6 +207,7 @@ Partial Public Class frmRESULTSFIN2
 #Region "Man8"
 
     Private Sub lblMove8_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove8.MouseDown
+        inFieldIdx = 0
         If e.Button = System.Windows.Forms.MouseButtons.Left Then
             ' keep label original location
             nStartPos = lblMove8.Location
@@ -246,7 +248,7 @@ Partial Public Class frmRESULTSFIN2
             End If
 
             ' Check In Position
-            CheckInPos(lblMove8.Left, lblMove8.Top)
+            CheckInPos(newPoint.X, newPoint.Y)
 
             ' Drag Color
             If inFieldIdx > 0 Then
