@@ -7,6 +7,7 @@ Partial Public Class frmRESULTSFIN2
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        lb = lblRemark1
     End Sub
 
     'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
@@ -93,10 +94,6 @@ Partial Public Class frmRESULTSFIN2
     Private nDragPos As Point
 
     Private inFieldIdx As Integer = 0
-    ''' <summary>
-    ''' Field initialisers run before the constructor body calls InitializeComponent, so lb takes
-    ''' whatever lblRemark1 holds at that moment. A later assignment to lblRemark1 does not change
-    ''' lb.
-    ''' </summary>
-    Private lb As Label = lblRemark1
+
+    Private lb As Label
 End Class
