@@ -29,7 +29,8 @@ Partial Public Class frmRESULTSFIN2MM
             For J = I + 1 To iRider
                 If sStarts(I) = sStarts(J) Then
                     bDoubled = True
-                    txtMan1.BackColor = Color.Red
+                    GetTextMan(I + 1).BackColor = Color.Red
+                    GetTextMan(J + 1).BackColor = Color.Red
                 End If
             Next
         Next
@@ -324,7 +325,7 @@ Partial Public Class frmRESULTSFIN2MM
             End If
 
             ' The hit test uses the label's top-left corner, not the mouse pointer.
-            Call CheckInPos(lblMove1.Left, lblMove1.Top)
+            Call CheckInPos(nNewPos.X, nNewPos.Y)
             If Me.inFieldIdx > 0 Then
                 lblMove1.BackColor = Color.Green
             Else
@@ -341,6 +342,7 @@ Partial Public Class frmRESULTSFIN2MM
     ''' receives its start number, and inFieldIdx 0 changes no box.
     ''' </summary>
     Private Sub lblMove1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove1.MouseUp
+        Call CheckInPos(lblMove1.Left, lblMove1.Top)
         With lblMove1
             .Top = aMovePos(1, 0)
             .Left = aMovePos(1, 1)
@@ -420,6 +422,7 @@ Partial Public Class frmRESULTSFIN2MM
     ''' Same as lblMove1_MouseDown, for lblMove2.
     ''' </summary>
     Private Sub lblMove2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove2.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove2.Location
             nDragPos = lblMove2.PointToScreen(New Point(e.X, e.Y))
@@ -446,7 +449,7 @@ Partial Public Class frmRESULTSFIN2MM
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove2.Height
             End If
 
-            Call CheckInPos(lblMove2.Left, lblMove2.Top)
+            Call CheckInPos(nNewPos.X, nNewPos.Y)
             If Me.inFieldIdx > 0 Then
                 lblMove2.BackColor = Color.Green
             Else
@@ -481,6 +484,7 @@ Partial Public Class frmRESULTSFIN2MM
     ''' Same as lblMove1_MouseDown, for lblMove3.
     ''' </summary>
     Private Sub lblMove3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove3.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove3.Location
             nDragPos = lblMove3.PointToScreen(New Point(e.X, e.Y))
@@ -507,7 +511,7 @@ Partial Public Class frmRESULTSFIN2MM
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove3.Height
             End If
 
-            Call CheckInPos(lblMove3.Left, lblMove3.Top)
+            Call CheckInPos(nNewPos.X, nNewPos.Y)
             If Me.inFieldIdx > 0 Then
                 lblMove3.BackColor = Color.Green
             Else
@@ -542,6 +546,7 @@ Partial Public Class frmRESULTSFIN2MM
     ''' Same as lblMove1_MouseDown, for lblMove4.
     ''' </summary>
     Private Sub lblMove4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove4.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove4.Location
             nDragPos = lblMove4.PointToScreen(New Point(e.X, e.Y))
@@ -568,7 +573,7 @@ Partial Public Class frmRESULTSFIN2MM
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove4.Height
             End If
 
-            Call CheckInPos(lblMove4.Left, lblMove4.Top)
+            Call CheckInPos(nNewPos.X, nNewPos.Y)
             If Me.inFieldIdx > 0 Then
                 lblMove4.BackColor = Color.Green
             Else
@@ -603,6 +608,7 @@ Partial Public Class frmRESULTSFIN2MM
     ''' Same as lblMove1_MouseDown, for lblMove5.
     ''' </summary>
     Private Sub lblMove5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove5.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove5.Location
             nDragPos = lblMove5.PointToScreen(New Point(e.X, e.Y))
@@ -629,7 +635,7 @@ Partial Public Class frmRESULTSFIN2MM
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove5.Height
             End If
 
-            Call CheckInPos(lblMove5.Left, lblMove5.Top)
+            Call CheckInPos(nNewPos.X, nNewPos.Y)
             If Me.inFieldIdx > 0 Then
                 lblMove5.BackColor = Color.Green
             Else
