@@ -54,6 +54,7 @@ Partial Public Class frmRESULTSFIN2MM
     ''' Records the drag anchor; without it the move handler would use the previous drag's start.
     ''' </summary>
     Private Sub lblMove6_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lblMove6.MouseDown
+        inFieldIdx = 0
 
         If e.Button = MouseButtons.Left Then
             nStartPos = lblMove6.Location
@@ -92,9 +93,9 @@ Partial Public Class frmRESULTSFIN2MM
                 nDrag.Y = Me.ClientRectangle.Bottom - lblMove6.Height
             End If
 
-            ' The label's current Left/Top are passed here, before the new location is assigned
+            ' The new Left/Top are passed here, before the location is assigned
             ' below.
-            CheckInPos(lblMove6.Left, lblMove6.Top)
+            CheckInPos(nDrag.X, nDrag.Y)
 
             ' Green when over a place field, orange otherwise.
             If inFieldIdx > 0 Then
@@ -160,6 +161,7 @@ Partial Public Class frmRESULTSFIN2MM
     End Sub
 
     Private Sub lblMove7_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lblMove7.MouseDown
+        inFieldIdx = 0
 
         If e.Button = MouseButtons.Left Then
             nStartPos = lblMove7.Location
@@ -184,7 +186,7 @@ Partial Public Class frmRESULTSFIN2MM
             If nDrag.Y < Me.ClientRectangle.Top Then nDrag.Y = Me.ClientRectangle.Top
             If nDrag.Y + lblMove7.Height > Me.ClientRectangle.Bottom Then nDrag.Y = Me.ClientRectangle.Bottom - lblMove7.Height
 
-            CheckInPos(lblMove7.Left, lblMove7.Top)
+            CheckInPos(nDrag.X, nDrag.Y)
 
             If inFieldIdx > 0 Then
                 lblMove7.BackColor = Drawing.Color.Green
@@ -246,6 +248,7 @@ Partial Public Class frmRESULTSFIN2MM
     End Sub
 
     Private Sub lblMove8_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lblMove8.MouseDown
+        inFieldIdx = 0
 
         If e.Button = MouseButtons.Left Then
             nStartPos = lblMove8.Location
@@ -269,7 +272,7 @@ Partial Public Class frmRESULTSFIN2MM
             If nDrag.Y < Me.ClientRectangle.Top Then nDrag.Y = Me.ClientRectangle.Top
             If nDrag.Y + lblMove8.Height > Me.ClientRectangle.Bottom Then nDrag.Y = Me.ClientRectangle.Bottom - lblMove8.Height
 
-            CheckInPos(lblMove8.Left, lblMove8.Top)
+            CheckInPos(nDrag.X, nDrag.Y)
 
             If inFieldIdx > 0 Then
                 lblMove8.BackColor = Drawing.Color.Green
