@@ -329,7 +329,7 @@ Partial Public Class frmRESULTSFIN4
                 nNewPos.Y = ClientRectangle.Bottom - lblMove1.Height
             ' The hit test uses the label's top-left corner. A drop counts only when that corner
             ' lies inside a box.
-            CheckInPos(lblMove1.Left, lblMove1.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
 
             If (inFieldIdx > 0) Then
                 lblMove1.BackColor = Color.Green
@@ -377,6 +377,7 @@ Partial Public Class frmRESULTSFIN4
         If (inFieldIdx = 8) Then
             txtMan8.Text = lblMove1.Text
         End If
+        inFieldIdx = 0
     End Sub
 
     ''' <summary>
@@ -465,7 +466,7 @@ Partial Public Class frmRESULTSFIN4
             If nNewPos.Y < ClientRectangle.Top Then nNewPos.Y = ClientRectangle.Top
             If nNewPos.Y + lblMove2.Height > ClientRectangle.Bottom Then _
                 nNewPos.Y = ClientRectangle.Bottom - lblMove2.Height
-            CheckInPos(lblMove2.Left, lblMove2.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
 
             If (inFieldIdx > 0) Then
                 lblMove2.BackColor = Color.Green
@@ -510,6 +511,7 @@ Partial Public Class frmRESULTSFIN4
         If (inFieldIdx = 8) Then
             txtMan8.Text = lblMove2.Text
         End If
+        inFieldIdx = 0
     End Sub
 
     Private Sub lblMove3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove3.MouseDown
@@ -531,7 +533,7 @@ Partial Public Class frmRESULTSFIN4
             If nNewPos.Y < ClientRectangle.Top Then nNewPos.Y = ClientRectangle.Top
             If nNewPos.Y + lblMove3.Height > ClientRectangle.Bottom Then _
                 nNewPos.Y = ClientRectangle.Bottom - lblMove3.Height
-            CheckInPos(lblMove3.Left, lblMove3.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
 
             If (inFieldIdx > 0) Then
                 lblMove3.BackColor = Color.Green
@@ -573,6 +575,7 @@ Partial Public Class frmRESULTSFIN4
         If (inFieldIdx = 8) Then
             txtMan8.Text = lblMove3.Text
         End If
+        inFieldIdx = 0
     End Sub
 
     Private Sub lblMove4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove4.MouseDown
@@ -594,7 +597,7 @@ Partial Public Class frmRESULTSFIN4
             If nNewPos.Y < ClientRectangle.Top Then nNewPos.Y = ClientRectangle.Top
             If nNewPos.Y + lblMove4.Height > ClientRectangle.Bottom Then _
                 nNewPos.Y = ClientRectangle.Bottom - lblMove4.Height
-            CheckInPos(lblMove4.Left, lblMove4.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
 
             If (inFieldIdx > 0) Then
                 lblMove4.BackColor = Color.Green
@@ -636,6 +639,7 @@ Partial Public Class frmRESULTSFIN4
         If (inFieldIdx = 8) Then
             txtMan8.Text = lblMove4.Text
         End If
+        inFieldIdx = 0
     End Sub
 
     Private Sub lblMove5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove5.MouseDown
