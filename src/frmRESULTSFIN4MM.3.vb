@@ -38,7 +38,8 @@ Partial Public Class frmRESULTSFIN4MM
             For idx2 = idx + 1 To iRider
                 If sStartNumbers(idx) = sStartNumbers(idx2) Then
                     DoubledStartNumbers = True
-                    txtBox.BackColor = Drawing.Color.Red
+                    GetTextMan(idx + 1).BackColor = Drawing.Color.Red
+                    GetTextMan(idx2 + 1).BackColor = Drawing.Color.Red
                 End If
             Next
         Next
@@ -297,6 +298,7 @@ Partial Public Class frmRESULTSFIN4MM
     ''' MouseMove measures the drag from these two points.
     ''' </summary>
     Private Sub lblMove1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove1.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove1.Location
             nDragPos = lblMove1.PointToScreen(New Point(e.X, e.Y))
@@ -317,9 +319,9 @@ Partial Public Class frmRESULTSFIN4MM
             If nNewLoc.Y < Me.ClientRectangle.Top Then nNewLoc.Y = Me.ClientRectangle.Top
             If nNewLoc.Y + lblMove1.Height > Me.ClientRectangle.Bottom Then nNewLoc.Y = Me.ClientRectangle.Bottom - lblMove1.Height
 
-            ' The hit test uses the label's top-left corner where it stands before nNewLoc is
-            ' applied, so the field index reflects the previous move event.
-            CheckInPos(lblMove1.Left, lblMove1.Top)
+            ' The hit test uses the label's top-left corner at the new position nNewLoc, before it
+            ' is applied below.
+            CheckInPos(nNewLoc.X, nNewLoc.Y)
             If inFieldIdx > 0 Then
                 lblMove1.BackColor = Color.Green
             Else
@@ -408,6 +410,7 @@ Partial Public Class frmRESULTSFIN4MM
     ''' Same drag handling as lblMove1, using lblMove2.
     ''' </summary>
     Private Sub lblMove2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove2.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove2.Location
             nDragPos = lblMove2.PointToScreen(New Point(e.X, e.Y))
@@ -415,8 +418,7 @@ Partial Public Class frmRESULTSFIN4MM
     End Sub
 
     ''' <summary>
-    ''' Same as lblMove1_MouseMove. The field index is tested at lblMove2's position before this
-    ''' move.
+    ''' Same as lblMove1_MouseMove. The field index is tested at lblMove2's new position.
     ''' </summary>
     Private Sub lblMove2_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove2.MouseMove
         If e.Button = Windows.Forms.MouseButtons.Left Then
@@ -429,7 +431,7 @@ Partial Public Class frmRESULTSFIN4MM
             If nNewLoc.Y < Me.ClientRectangle.Top Then nNewLoc.Y = Me.ClientRectangle.Top
             If nNewLoc.Y + lblMove2.Height > Me.ClientRectangle.Bottom Then nNewLoc.Y = Me.ClientRectangle.Bottom - lblMove2.Height
 
-            CheckInPos(lblMove2.Left, lblMove2.Top)
+            CheckInPos(nNewLoc.X, nNewLoc.Y)
             If inFieldIdx > 0 Then
                 lblMove2.BackColor = Color.Green
             Else
@@ -468,6 +470,7 @@ Partial Public Class frmRESULTSFIN4MM
     ''' Same drag handling as lblMove1, using lblMove3.
     ''' </summary>
     Private Sub lblMove3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove3.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove3.Location
             nDragPos = lblMove3.PointToScreen(New Point(e.X, e.Y))
@@ -488,7 +491,7 @@ Partial Public Class frmRESULTSFIN4MM
             If nNewLoc.Y < Me.ClientRectangle.Top Then nNewLoc.Y = Me.ClientRectangle.Top
             If nNewLoc.Y + lblMove3.Height > Me.ClientRectangle.Bottom Then nNewLoc.Y = Me.ClientRectangle.Bottom - lblMove3.Height
 
-            CheckInPos(lblMove3.Left, lblMove3.Top)
+            CheckInPos(nNewLoc.X, nNewLoc.Y)
             If inFieldIdx > 0 Then
                 lblMove3.BackColor = Color.Green
             Else
@@ -527,6 +530,7 @@ Partial Public Class frmRESULTSFIN4MM
     ''' Same drag handling as lblMove1, using lblMove4.
     ''' </summary>
     Private Sub lblMove4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove4.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove4.Location
             nDragPos = lblMove4.PointToScreen(New Point(e.X, e.Y))
@@ -547,7 +551,7 @@ Partial Public Class frmRESULTSFIN4MM
             If nNewLoc.Y < Me.ClientRectangle.Top Then nNewLoc.Y = Me.ClientRectangle.Top
             If nNewLoc.Y + lblMove4.Height > Me.ClientRectangle.Bottom Then nNewLoc.Y = Me.ClientRectangle.Bottom - lblMove4.Height
 
-            CheckInPos(lblMove4.Left, lblMove4.Top)
+            CheckInPos(nNewLoc.X, nNewLoc.Y)
             If inFieldIdx > 0 Then
                 lblMove4.BackColor = Color.Green
             Else
@@ -586,6 +590,7 @@ Partial Public Class frmRESULTSFIN4MM
     ''' Same drag handling as lblMove1, using lblMove5.
     ''' </summary>
     Private Sub lblMove5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove5.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove5.Location
             nDragPos = lblMove5.PointToScreen(New Point(e.X, e.Y))
@@ -606,7 +611,7 @@ Partial Public Class frmRESULTSFIN4MM
             If nNewLoc.Y < Me.ClientRectangle.Top Then nNewLoc.Y = Me.ClientRectangle.Top
             If nNewLoc.Y + lblMove5.Height > Me.ClientRectangle.Bottom Then nNewLoc.Y = Me.ClientRectangle.Bottom - lblMove5.Height
 
-            CheckInPos(lblMove5.Left, lblMove5.Top)
+            CheckInPos(nNewLoc.X, nNewLoc.Y)
             If inFieldIdx > 0 Then
                 lblMove5.BackColor = Color.Green
             Else
