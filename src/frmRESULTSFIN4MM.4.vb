@@ -11,8 +11,8 @@ Partial Public Class frmRESULTSFIN4MM
             .Left = aMovePos(5, 1)
         End With
         SetBackColors2Orig()
-        ' inFieldIdx is not reset here. A release with no move since the last drag uses the box
-        ' from that drag.
+        ' inFieldIdx is reset after the box is filled, so a release with no move since the last
+        ' drag fills no box.
         If inFieldIdx = 1 Then txtMan1.Text = lblMove5.Text
         If inFieldIdx = 2 Then txtMan2.Text = lblMove5.Text
         If inFieldIdx = 3 Then txtMan3.Text = lblMove5.Text
@@ -21,6 +21,7 @@ Partial Public Class frmRESULTSFIN4MM
         If inFieldIdx = 6 Then txtMan6.Text = lblMove5.Text
         If inFieldIdx = 7 Then txtMan7.Text = lblMove5.Text
         If inFieldIdx = 8 Then txtMan8.Text = lblMove5.Text
+        inFieldIdx = 0
     End Sub
 
     Private Sub lblMove6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove6.MouseDown
@@ -48,9 +49,9 @@ Partial Public Class frmRESULTSFIN4MM
             If ptNew.X + lblMove6.Width > Me.ClientRectangle.Right Then ptNew.X = Me.ClientRectangle.Right - lblMove6.Width
             If ptNew.Y < Me.ClientRectangle.Top Then ptNew.Y = Me.ClientRectangle.Top
             If ptNew.Y + lblMove6.Height > Me.ClientRectangle.Bottom Then ptNew.Y = Me.ClientRectangle.Bottom - lblMove6.Height
-            ' The test gets the tag's position from before this move, since ptNew is applied only
+            ' The test uses the new clamped position ptNew, which is applied to the tag only
             ' at the end. The colour below reads inFieldIdx right after this call.
-            CheckInPos(lblMove6.Left, lblMove6.Top)
+            CheckInPos(ptNew.X, ptNew.Y)
             If inFieldIdx > 0 Then
                 lblMove6.BackColor = Color.Green
             Else
@@ -79,6 +80,7 @@ Partial Public Class frmRESULTSFIN4MM
         If inFieldIdx = 6 Then txtMan6.Text = lblMove6.Text
         If inFieldIdx = 7 Then txtMan7.Text = lblMove6.Text
         If inFieldIdx = 8 Then txtMan8.Text = lblMove6.Text
+        inFieldIdx = 0
     End Sub
 
     Private Sub lblMove7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove7.MouseDown
@@ -99,8 +101,8 @@ Partial Public Class frmRESULTSFIN4MM
             If ptNew.X + lblMove7.Width > Me.ClientRectangle.Right Then ptNew.X = Me.ClientRectangle.Right - lblMove7.Width
             If ptNew.Y < Me.ClientRectangle.Top Then ptNew.Y = Me.ClientRectangle.Top
             If ptNew.Y + lblMove7.Height > Me.ClientRectangle.Bottom Then ptNew.Y = Me.ClientRectangle.Bottom - lblMove7.Height
-            ' As for lblMove6, the test uses the position from before this move.
-            CheckInPos(lblMove7.Left, lblMove7.Top)
+            ' As for lblMove6, the test uses the new clamped position.
+            CheckInPos(ptNew.X, ptNew.Y)
             If inFieldIdx > 0 Then
                 lblMove7.BackColor = Color.Green
             Else
@@ -127,6 +129,7 @@ Partial Public Class frmRESULTSFIN4MM
         If inFieldIdx = 6 Then txtMan6.Text = lblMove7.Text
         If inFieldIdx = 7 Then txtMan7.Text = lblMove7.Text
         If inFieldIdx = 8 Then txtMan8.Text = lblMove7.Text
+        inFieldIdx = 0
     End Sub
 
     Private Sub lblMove8_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove8.MouseDown
@@ -147,8 +150,8 @@ Partial Public Class frmRESULTSFIN4MM
             If ptNew.X + lblMove8.Width > Me.ClientRectangle.Right Then ptNew.X = Me.ClientRectangle.Right - lblMove8.Width
             If ptNew.Y < Me.ClientRectangle.Top Then ptNew.Y = Me.ClientRectangle.Top
             If ptNew.Y + lblMove8.Height > Me.ClientRectangle.Bottom Then ptNew.Y = Me.ClientRectangle.Bottom - lblMove8.Height
-            ' As for lblMove6, the test uses the position from before this move.
-            CheckInPos(lblMove8.Left, lblMove8.Top)
+            ' As for lblMove6, the test uses the new clamped position.
+            CheckInPos(ptNew.X, ptNew.Y)
             If inFieldIdx > 0 Then
                 lblMove8.BackColor = Color.Green
             Else
@@ -176,5 +179,6 @@ Partial Public Class frmRESULTSFIN4MM
         If inFieldIdx = 6 Then txtMan6.Text = lblMove8.Text
         If inFieldIdx = 7 Then txtMan7.Text = lblMove8.Text
         If inFieldIdx = 8 Then txtMan8.Text = lblMove8.Text
+        inFieldIdx = 0
     End Sub
 End Class
