@@ -425,9 +425,9 @@ Partial Public Class frmRESULTSMOTOS
                 nTarget.Y = Me.ClientRectangle.Bottom - lblMove1.Height
             End If
 
-            ' Hit test uses the label's top-left corner as it stands before this event's new
-            ' Location is applied.
-            CheckInPos(lblMove1.Left, lblMove1.Top)
+            ' Hit test uses the label's top-left corner at the new position nTarget, before
+            ' Location is set.
+            CheckInPos(nTarget.X, nTarget.Y)
             If inFieldIdx > 0 Then
                 lblMove1.BackColor = Color.Green
             Else
@@ -466,6 +466,7 @@ Partial Public Class frmRESULTSMOTOS
         If inFieldIdx = 6 Then txtMan6.Text = lblMove1.Text
         If inFieldIdx = 7 Then txtMan7.Text = lblMove1.Text
         If inFieldIdx = 8 Then txtMan8.Text = lblMove1.Text
+        inFieldIdx = 0
 
     End Sub
 
@@ -568,7 +569,7 @@ Partial Public Class frmRESULTSMOTOS
             End If
 
 
-            CheckInPos(lblMove2.Left, lblMove2.Top)
+            CheckInPos(nTarget.X, nTarget.Y)
 
             If inFieldIdx > 0 Then
                 lblMove2.BackColor = Color.Green
@@ -599,6 +600,7 @@ Partial Public Class frmRESULTSMOTOS
         If inFieldIdx = 6 Then txtMan6.Text = lblMove2.Text
         If inFieldIdx = 7 Then txtMan7.Text = lblMove2.Text
         If inFieldIdx = 8 Then txtMan8.Text = lblMove2.Text
+        inFieldIdx = 0
 
     End Sub
 
@@ -631,7 +633,7 @@ Partial Public Class frmRESULTSMOTOS
                 nTarget.Y = Me.ClientRectangle.Bottom - lblMove3.Height
             End If
 
-            CheckInPos(lblMove3.Left, lblMove3.Top)
+            CheckInPos(nTarget.X, nTarget.Y)
             If inFieldIdx > 0 Then
                 lblMove3.BackColor = Color.Green
             Else
@@ -663,6 +665,7 @@ Partial Public Class frmRESULTSMOTOS
         If inFieldIdx = 6 Then txtMan6.Text = lblMove3.Text
         If inFieldIdx = 7 Then txtMan7.Text = lblMove3.Text
         If inFieldIdx = 8 Then txtMan8.Text = lblMove3.Text
+        inFieldIdx = 0
 
     End Sub
 
@@ -695,7 +698,7 @@ Partial Public Class frmRESULTSMOTOS
                 nTarget.Y = Me.ClientRectangle.Bottom - lblMove4.Height
             End If
 
-            CheckInPos(lblMove4.Left, lblMove4.Top)
+            CheckInPos(nTarget.X, nTarget.Y)
             If inFieldIdx > 0 Then
                 lblMove4.BackColor = Color.Green
             Else
@@ -726,6 +729,7 @@ Partial Public Class frmRESULTSMOTOS
         If inFieldIdx = 6 Then txtMan6.Text = lblMove4.Text
         If inFieldIdx = 7 Then txtMan7.Text = lblMove4.Text
         If inFieldIdx = 8 Then txtMan8.Text = lblMove4.Text
+        inFieldIdx = 0
     End Sub
 
 #End Region
