@@ -4,6 +4,7 @@ Partial Public Class frmRESULTSMOTOS
     '' # for Drag & Drop
 
     Private Sub lblMove5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove5.MouseDown
+        inFieldIdx = 0
         If e.Button = MouseButtons.Left Then
             nStartPos = lblMove5.Location
             ' Stored in screen coordinates so MouseMove can compare it with later screen points.
@@ -33,9 +34,8 @@ Partial Public Class frmRESULTSMOTOS
             If (nNewPos.Y + lblMove5.Height > Me.ClientRectangle.Bottom) Then
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove5.Height
             End If
-            ' The hit test uses the label position from before this move, because Location is only
-            ' updated below.
-            CheckInPos(lblMove5.Left, lblMove5.Top)
+            ' The hit test uses the new position computed above, before Location is updated below.
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove5.BackColor = Color.Green
             Else
@@ -56,7 +56,7 @@ Partial Public Class frmRESULTSMOTOS
         End With
         SetBackColors2Orig()
 
-        ' inFieldIdx keeps the value from the last MouseMove. Only indexes 1 to 8 copy the tag
+        ' inFieldIdx keeps the value from the last MouseMove of this drag, or 0 if there was none. Only indexes 1 to 8 copy the tag
         ' text into a box.
         If inFieldIdx = 1 Then
             txtMan1.Text = lblMove5.Text
@@ -85,6 +85,7 @@ Partial Public Class frmRESULTSMOTOS
     End Sub
 
     Private Sub lblMove6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove6.MouseDown
+        inFieldIdx = 0
         If e.Button = MouseButtons.Left Then
             ' Overwrites the shared drag state left by any other tag.
             nStartPos = lblMove6.Location
@@ -109,8 +110,8 @@ Partial Public Class frmRESULTSMOTOS
             If (nNewPos.Y + lblMove6.Height > Me.ClientRectangle.Bottom) Then
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove6.Height
             End If
-            ' Tests the position before this move, as lblMove5 does.
-            CheckInPos(lblMove6.Left, lblMove6.Top)
+            ' Tests the new position, as lblMove5 does.
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove6.BackColor = Color.Green
             Else
@@ -157,6 +158,7 @@ Partial Public Class frmRESULTSMOTOS
     End Sub
 
     Private Sub lblMove7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove7.MouseDown
+        inFieldIdx = 0
         If e.Button = MouseButtons.Left Then
             nStartPos = lblMove7.Location
             ' Screen coordinates so the drag offset stays stable while the label moves.
@@ -181,8 +183,8 @@ Partial Public Class frmRESULTSMOTOS
             If (nNewPos.Y + lblMove7.Height > Me.ClientRectangle.Bottom) Then
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove7.Height
             End If
-            ' Tests the position before this move, as lblMove5 does.
-            CheckInPos(lblMove7.Left, lblMove7.Top)
+            ' Tests the new position, as lblMove5 does.
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove7.BackColor = Color.Green
             Else
@@ -227,6 +229,7 @@ Partial Public Class frmRESULTSMOTOS
     End Sub
 
     Private Sub lblMove8_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove8.MouseDown
+        inFieldIdx = 0
         If e.Button = MouseButtons.Left Then
             nStartPos = lblMove8.Location
             ' Screen coordinates so the drag offset stays stable while the label moves.
@@ -251,8 +254,8 @@ Partial Public Class frmRESULTSMOTOS
             If (nNewPos.Y + lblMove8.Height > Me.ClientRectangle.Bottom) Then
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove8.Height
             End If
-            ' Tests the position before this move, as lblMove5 does.
-            CheckInPos(lblMove8.Left, lblMove8.Top)
+            ' Tests the new position, as lblMove5 does.
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove8.BackColor = Color.Green
             Else
