@@ -171,7 +171,7 @@ Private Sub CreateRelationList()
 						Data1 = .data(iRow, iCol)
 						' The comparison is on text, so "13" and "13.0" do not match. If several
 						' cells match, the last row scanned wins.
-						If Data1 = sRun(iIndex) Then			'here is a match between Constant sRun (created from run) and XML Data (perhaps from Moto1 or Moto2)
+						If CInt0(Data1) > 0 AndAlso CStr(CDbl(Data1) + ((iMotoResult - 1) * NumOfMoto1Runs)) = sRun(iIndex) Then			'here is a match between Constant sRun (created from run) and XML Data (perhaps from Moto1 or Moto2)
 							sRelation(iIndex) = .data(iRow, 1)
 							If bDebug Then
 								rtfPrint.Text = rtfPrint.Text & sRelation(iIndex) & vbCrLf
@@ -210,7 +210,7 @@ Private Sub CreateClassList()
 						Data1 = .data(iRow, iCol)
 						' Same match as in the relation list, but empty or zero cells can never
 						' match. The last matching row sets the class.
-						If Data1 = sRun(iIndex) And CInt0(Data1) > 0 Then
+						If CInt0(Data1) > 0 AndAlso CStr(CDbl(Data1) + ((iMotoResult - 1) * NumOfMoto1Runs)) = sRun(iIndex) Then
 							NewClass = .data(iRow, 2)
 							sClass(iIndex, 0) = NewClass
 							If bDebug Then
@@ -236,6 +236,7 @@ End Sub
 Private Sub cboSelection_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSelection.SelectedIndexChanged
 	Dim selection As Integer
 	selection = cboSelection.SelectedIndex
+	If selection < 0 Then Exit Sub
 	ShowClass(selection)
 	ShowRidersData()
 	txtMan1.Focus()
