@@ -4,9 +4,8 @@ Partial Public Class frmRESULTSMOTOSMM
     'Für diesen Bereich
     '-------------------------------------------------------
     Private Sub PrintList()
-        ' Any failing statement is skipped and the next one runs, so a print problem shows no
-        ' message.
-        On Error Resume Next
+        ' A failing statement ends the printout, and the problem is logged and shown to the user.
+        On Error GoTo PrintError
         Dim listing As clsListviewPrint
         Dim title As String
         Dim StartTime As String
@@ -50,6 +49,10 @@ Partial Public Class frmRESULTSMOTOSMM
         ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
         pDlg.Dispose()
         System.Windows.Forms.Application.DoEvents()
+        Exit Sub
+PrintError:
+        LogError(Err, modname, "PrintList")
+        MsgBox("Error while printing", MsgBoxStyle.Exclamation, "Error")
     End Sub
 
     ' mögliches Klassenwechsel
@@ -322,6 +325,7 @@ Partial Public Class frmRESULTSMOTOSMM
         Return iNo
     End Function
     Private Sub lblMove1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove1.MouseDown
+        inFieldIdx = 0
         If e.Button = MouseButtons.Left Then
             ' Screen coordinates are used because the label moves under the cursor, which would
             ' shift the label-relative e.X and e.Y.
@@ -343,9 +347,9 @@ Partial Public Class frmRESULTSMOTOSMM
             If newLocation.Y < Me.ClientRectangle.Top Then newLocation.Y = Me.ClientRectangle.Top
             If newLocation.Y + lblMove1.Height > Me.ClientRectangle.Bottom Then newLocation.Y = Me.ClientRectangle.Bottom - lblMove1.Height
 
-            ' Tested with the label's top-left corner as it stands before newLocation is applied
-            ' below, not with the cursor point.
-            CheckInPos(lblMove1.Left, lblMove1.Top)
+            ' Tested with the label's top-left corner at newLocation, before it is applied below,
+            ' not with the cursor point.
+            CheckInPos(newLocation.X, newLocation.Y)
             If inFieldIdx > 0 Then
                 lblMove1.BackColor = Color.Green
             Else
@@ -437,6 +441,7 @@ Partial Public Class frmRESULTSMOTOSMM
 
 
     Private Sub lblMove2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove2.MouseDown
+        inFieldIdx = 0
         If e.Button = MouseButtons.Left Then
             Me.nStartPos = lblMove2.Location
             Me.nDragPos = lblMove2.PointToScreen(New Point(e.X, e.Y))
@@ -453,7 +458,7 @@ Partial Public Class frmRESULTSMOTOSMM
             If newLocation.Y < Me.ClientRectangle.Top Then newLocation.Y = Me.ClientRectangle.Top
             If newLocation.Y + lblMove2.Height > Me.ClientRectangle.Bottom Then newLocation.Y = Me.ClientRectangle.Bottom - lblMove2.Height
 
-            CheckInPos(lblMove2.Left, lblMove2.Top)
+            CheckInPos(newLocation.X, newLocation.Y)
             If inFieldIdx > 0 Then
                 lblMove2.BackColor = Color.Green
             Else
@@ -482,6 +487,7 @@ Partial Public Class frmRESULTSMOTOSMM
     End Sub
 
     Private Sub lblMove3_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove3.MouseDown
+        inFieldIdx = 0
         If e.Button = MouseButtons.Left Then
             Me.nStartPos = lblMove3.Location
             Me.nDragPos = lblMove3.PointToScreen(New Point(e.X, e.Y))
@@ -498,7 +504,7 @@ Partial Public Class frmRESULTSMOTOSMM
             If newLocation.Y < Me.ClientRectangle.Top Then newLocation.Y = Me.ClientRectangle.Top
             If newLocation.Y + lblMove3.Height > Me.ClientRectangle.Bottom Then newLocation.Y = Me.ClientRectangle.Bottom - lblMove3.Height
 
-            CheckInPos(lblMove3.Left, lblMove3.Top)
+            CheckInPos(newLocation.X, newLocation.Y)
             If inFieldIdx > 0 Then
                 lblMove3.BackColor = Color.Green
             Else
@@ -526,6 +532,7 @@ Partial Public Class frmRESULTSMOTOSMM
     End Sub
 
     Private Sub lblMove4_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove4.MouseDown
+        inFieldIdx = 0
         If e.Button = MouseButtons.Left Then
             Me.nStartPos = lblMove4.Location
             Me.nDragPos = lblMove4.PointToScreen(New Point(e.X, e.Y))
