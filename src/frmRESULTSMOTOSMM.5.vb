@@ -19,9 +19,9 @@ Partial Public Class frmRESULTSMOTOSMM
             If iPos.Y + lblMove4.Height > Me.ClientRectangle.Bottom Then iPos.Y = Me.ClientRectangle.Bottom - lblMove4.Height
 
             '20160324
-            CheckInPos((lblMove4.Left), (lblMove4.Top))
-            ' CheckInPos above gets the label's Left and Top from before this move, and the extra
-            ' parentheses pass them by value. Green marks a valid drop place.
+            CheckInPos(iPos.X, iPos.Y)
+            ' CheckInPos above gets the new position iPos, before Location is set. Green marks a
+            ' valid drop place.
             If inFieldIdx > 0 Then lblMove4.BackColor = Color.Green Else lblMove4.BackColor = Color.Orange
 
             lblMousePos.Text = iPos.X & "/" & iPos.Y & "/" & inFieldIdx
@@ -56,6 +56,7 @@ Partial Public Class frmRESULTSMOTOSMM
     ''' these two points.
     ''' </summary>
     Private Sub lblMove5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove5.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove5.Location
             nDragPos = lblMove5.PointToScreen(New Point(e.X, e.Y))
@@ -77,7 +78,7 @@ Partial Public Class frmRESULTSMOTOSMM
             If iPos.Y + lblMove5.Height > Me.ClientRectangle.Bottom Then iPos.Y = Me.ClientRectangle.Bottom - lblMove5.Height
 
             '20160324
-            CheckInPos((lblMove5.Left), (lblMove5.Top))
+            CheckInPos(iPos.X, iPos.Y)
             If inFieldIdx > 0 Then lblMove5.BackColor = Color.Green Else lblMove5.BackColor = Color.Orange
 
             lblMousePos.Text = iPos.X & "/" & iPos.Y & "/" & inFieldIdx
@@ -104,6 +105,7 @@ Partial Public Class frmRESULTSMOTOSMM
     End Sub
 
     Private Sub lblMove6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove6.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove6.Location
             nDragPos = lblMove6.PointToScreen(New Point(e.X, e.Y))
@@ -125,7 +127,7 @@ Partial Public Class frmRESULTSMOTOSMM
             If iPos.Y + lblMove6.Height > Me.ClientRectangle.Bottom Then iPos.Y = Me.ClientRectangle.Bottom - lblMove6.Height
 
             '20160324
-            CheckInPos((lblMove6.Left), (lblMove6.Top))
+            CheckInPos(iPos.X, iPos.Y)
             If inFieldIdx > 0 Then lblMove6.BackColor = Color.Green Else lblMove6.BackColor = Color.Orange
 
             lblMousePos.Text = iPos.X & "/" & iPos.Y & "/" & inFieldIdx
@@ -152,6 +154,7 @@ Partial Public Class frmRESULTSMOTOSMM
     End Sub
 
     Private Sub lblMove7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove7.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove7.Location
             nDragPos = lblMove7.PointToScreen(New Point(e.X, e.Y))
@@ -173,7 +176,7 @@ Partial Public Class frmRESULTSMOTOSMM
             If iPos.Y + lblMove7.Height > Me.ClientRectangle.Bottom Then iPos.Y = Me.ClientRectangle.Bottom - lblMove7.Height
 
             '20160324
-            CheckInPos((lblMove7.Left), (lblMove7.Top))
+            CheckInPos(iPos.X, iPos.Y)
             If inFieldIdx > 0 Then lblMove7.BackColor = Color.Green Else lblMove7.BackColor = Color.Orange
 
             lblMousePos.Text = iPos.X & "/" & iPos.Y & "/" & inFieldIdx
@@ -200,6 +203,7 @@ Partial Public Class frmRESULTSMOTOSMM
     End Sub
 
     Private Sub lblMove8_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove8.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove8.Location
             nDragPos = lblMove8.PointToScreen(New Point(e.X, e.Y))
@@ -221,7 +225,7 @@ Partial Public Class frmRESULTSMOTOSMM
             If iPos.Y + lblMove8.Height > Me.ClientRectangle.Bottom Then iPos.Y = Me.ClientRectangle.Bottom - lblMove8.Height
 
             '20160324
-            CheckInPos((lblMove8.Left), (lblMove8.Top))
+            CheckInPos(iPos.X, iPos.Y)
             If inFieldIdx > 0 Then lblMove8.BackColor = Color.Green Else lblMove8.BackColor = Color.Orange
 
             lblMousePos.Text = iPos.X & "/" & iPos.Y & "/" & inFieldIdx
@@ -328,7 +332,6 @@ Partial Public Class frmRESULTSMOTOSMM
                             If CInt0(sData(m, 24)) = CInt0(sData(m + 1, 24)) And CInt0(sData(m, 23)) = CInt0(sData(m + 1, 23)) And CInt0(sData(m, 22)) = CInt0(sData(m + 1, 22)) And CInt0(sData(m, 21)) > CInt0(sData(m + 1, 21)) Then RevArray(m)
                         Next
                     Next
-                    StopProgressBar()
                     rtfDebug.Text = "m1," & rtfDebug.Text
                     rtfDebug.Refresh()
                     rtfDebug.Update()
@@ -353,6 +356,7 @@ Partial Public Class frmRESULTSMOTOSMM
                 rtfDebug.Refresh()
                 rtfDebug.Update()
             Next
+            StopProgressBar()
             ' Saving happens once, after every race. An exception in any race jumps to the Catch
             ' before this point, so that run writes nothing to file.
             WriteXML(32)
