@@ -503,10 +503,9 @@ Public Class frmRaceCertificates2
             If CheckBox0.Checked = True Then
                 For i = 1 To 24
                     cb = GetCBClass(i)
-                    ' Only boxes whose text is longer than five characters get checked. The "..."
-                    ' placeholder has three, so empty slots stay unchecked, and class names of
-                    ' five characters or fewer stay unchecked too.
-                    If Len(cb.Text) > 5 Then cb.Checked = True
+                    ' Only boxes that do not show the "..." placeholder get checked, so empty
+                    ' slots stay unchecked.
+                    If cb.Text <> "..." Then cb.Checked = True
                 Next i
             Else
                 For i = 1 To 24
@@ -801,9 +800,9 @@ Public Class frmRaceCertificates2
             'individuell select the classes
             For i = 1 To iLimResultClassIndex 'this is the limit for all classes - could be more than 24
 
-                ' GetCBClass maps every index above 24 to CheckBox1, so classes beyond the 24
-                ' boxes follow CheckBox1's check state.
-                cb = GetCBClass(i)
+                ' Classes beyond the 24 boxes have no box of their own, so they follow the
+                ' "All Classes" box.
+                If i <= 24 Then cb = GetCBClass(i) Else cb = CheckBox0
 
                 ' The place range is inclusive at both ends. When From is larger than To the inner
                 ' loop runs zero times and the class adds no page.
