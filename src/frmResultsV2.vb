@@ -93,7 +93,7 @@ Public Class frmResultsV2
         t1 = langcst(1)
         t2 = langcst(2)
         b = MsgBox(t1, vbYesNo + vbQuestion, t2)
-        Me.Close()
+        If b = vbYes Then Me.Close()
     End Sub
 
     Private Sub CreateHeaders()
@@ -182,7 +182,7 @@ Public Class frmResultsV2
             ' F1
             penbas = False
             ' Only one final column is written. Column 46 comes before 45 and 45 before 44, and
-            ' the first above zero wins. If none is above zero, nothing is added for it.
+            ' the first above zero wins. If none is above zero, an empty field is written for it.
             If CInt0(aResultDatas(idx, rider, 46)) > 0 Then
                 penbas = True
                 If Len(aResultDatas(idx, rider, 49)) > 1 Then
@@ -207,6 +207,7 @@ Public Class frmResultsV2
                     msg = msg & aResultDatas(idx, rider, 44) & ";"
                 End If
             End If
+            If penbas = False Then msg = msg & ";"
 
             'PSUM
             If CInt0(aResultDatas(idx, rider, 51)) > 0 Then
@@ -318,6 +319,7 @@ Public Class frmResultsV2
                     msg = msg & LeftString(aResultDatas(idx, rider, 44), 5)
                 End If
             End If
+            If penbas = False Then msg = msg & Space(5)
 
             'PSUM
             If CInt0(aResultDatas(idx, rider, 51)) > 0 Then
