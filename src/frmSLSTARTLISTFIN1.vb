@@ -828,7 +828,7 @@ Public Class frmSLSTARTLISTFIN1
                         Next
                         ' n2 is 1 plus the number of riders found. For example, 6 riders give n2 =
                         ' 7 and two blank entries, 8 in all.
-                        If n2 < 8 Then
+                        If n2 <= 8 Then
                             For cnt As Integer = n2 To 8
                                 addPrintNL(sRet, "  ", 4)
                                 addPrintNL(sRet, LeftString("--------------------------------------------------------------------------------" & _
