@@ -107,11 +107,11 @@ Public Class frmSLSTARTLISTFIN2
     PrintList()
   End Sub
   ''' <summary>
-  ''' On Error Resume Next lets every failing step here be skipped silently. The print buffers are
+  ''' A failing step here is logged and reported to the user. The print buffers are
   ''' cleared and rebuilt on each call.
   ''' </summary>
   Private Sub PrintList()
-    On Error Resume Next
+    Try
     ClearPrintBuffer()
     CreatePrintPages()
 
@@ -136,6 +136,10 @@ Public Class frmSLSTARTLISTFIN2
       LVP.Print(Nothing)
     End Using
     Application.DoEvents()
+    Catch ex As Exception
+      LogError(Err, modname, "PrintList")
+      MsgBox("Error while printing", vbOKOnly + vbExclamation, "Error")
+    End Try
   End Sub
   Private Sub FindRiders4Run()
     Dim i As Integer
@@ -662,7 +666,7 @@ Public Class frmSLSTARTLISTFIN2
             Next
             ' k starts at 1 for the header rule, so this adds 9 - k empty rows. Example: 6 riders
             ' give k = 7 and two empty rows, so every block has 8 rows.
-            If k < 8 Then
+            If k < 9 Then
               For j = k To 8
                 addPrintNL(prta1, "  ", 4)
                 addPrintNL(prta1, LeftString("----------------------------------------------------------------------------------------------------------------------------------------------------------------", 88), 88) : k = k + 1
