@@ -188,14 +188,13 @@ Public Class frmSLSTARTLISTFIN2MM
                 tmp_org = tmp_org & .data(.actrow, 11)
                 pri_officials = tmp_org
             End With
-            ' CSV Export
-            pri_csv = pri_organisation & ";" & vbNewLine
-            pri_csv = pri_csv & pri_title & ";" & vbNewLine
-
             'Title
             pri_limit = -1
             pri_idx = 0
             pri_title = "STARTLISTE 1/2 FINAL LÄUFE - STARTERS LIST 1/2 FINAL RUNS"
+            ' CSV Export
+            pri_csv = pri_organisation & ";" & vbNewLine
+            pri_csv = pri_csv & pri_title & ";" & vbNewLine
 
             mymoto = True
             ' A maximum of iRelation + 1 keeps SetProgressBar(r) in range, because r stops at
@@ -271,7 +270,7 @@ Public Class frmSLSTARTLISTFIN2MM
                             End If
                         Next
                         pri_data(pri_limit) = tmp_data_total
-                        pri_class(pri_limit) = mClass(r)
+                        pri_class(pri_limit) = MyXML(31).data(r, 2)
                         ' For example, 50 riders give 43 lines on the first page and 7 on the
                         ' second.
                         If f <= 43 Then
@@ -285,7 +284,7 @@ Public Class frmSLSTARTLISTFIN2MM
                         If f > 43 Then
                             pri_limit += 1
                             pri_data(pri_limit) = tmp_data2_total
-                            pri_class(pri_limit) = mClass(r)
+                            pri_class(pri_limit) = MyXML(31).data(r, 2)
                             If f <= 86 Then
                                 pri_datalines(pri_limit) = (f - 43)
                             Else
@@ -365,14 +364,13 @@ Public Class frmSLSTARTLISTFIN2MM
                 tmp_org = tmp_org & .data(.actrow, 11)
                 pri_officials = tmp_org
             End With
-            ' CSV Export
-            pri_csv = pri_organisation & ";" & vbNewLine
-            pri_csv = pri_csv & pri_title & ";" & vbNewLine
-
             'Title
             pri_limit = 0
             pri_idx = 0
             pri_title = "STARTLISTE 1/2 FINAL LÄUFE - STARTERS LIST 1/2 FINAL RUNS"
+            ' CSV Export
+            pri_csv = pri_organisation & ";" & vbNewLine
+            pri_csv = pri_csv & pri_title & ";" & vbNewLine
             ' Must run before the loop so that mRelationOnRun, mClass and iRelationIdx are indexed
             ' by run.
             ActualizeRelationsPerRun()
@@ -545,7 +543,7 @@ Public Class frmSLSTARTLISTFIN2MM
             tmp = lang("ACHTUNG: Alle Ergebnisse der 1/2 Final Läufe werden gelöscht !",
             "ATTENTION: All results of the 1/2 final runs will be deleted !")
             achar = MsgBox(tmp, MsgBoxStyle.Critical + MsgBoxStyle.OkCancel, "Information")
-            If achar Then
+            If achar = MsgBoxResult.Ok Then
                 tmp = lang("Wollen Sie wirklich alle Ergebnisse der 1/2 Final Läufe löschen ?",
                 "Do you really want to delete all results of the 1/2 final runs ?")
                 achar = MsgBox(tmp, MsgBoxStyle.Question + MsgBoxStyle.OkCancel, "Information")
