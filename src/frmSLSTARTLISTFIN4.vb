@@ -962,7 +962,7 @@ Public Class frmSLSTARTLISTFIN4
                         Next
 
                         ' fill up table
-                        If j < 8 Then
+                        If j <= 8 Then
                             ' j also counts the header line. With 5 riders j is 6, so three empty
                             ' rows are added to reach eight slots.
                             For k = j To 8
