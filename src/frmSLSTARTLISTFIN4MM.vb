@@ -180,12 +180,12 @@ Public Class frmSLSTARTLISTFIN4MM
             pri_event_date = MyXML(20).data(MyXML(20).actrow, 1) & "     " & MyXML(20).data(MyXML(20).actrow, 4)
             sLine = "Rennleiter/Race Director: " & MyXML(20).data(MyXML(20).actrow, 13) & "  /  Chief Commisaire: " & MyXML(20).data(MyXML(20).actrow, 11) ' MyXMLName
             pri_officials = sLine
+            pri_title = "STARTLISTE 1/4 FINAL LÄUFE - STARTERS LIST 1/4 FINAL RUNS"
             pri_csv = pri_organisation & ";" & vbCrLf
             pri_csv &= pri_title & ";" & vbCrLf
             ' Starts at -1 so that the first printed relation lands on index 0.
             pri_limit = -1
             pri_idx = 0
-            pri_title = "STARTLISTE 1/4 FINAL LÄUFE - STARTERS LIST 1/4 FINAL RUNS"
             bOut = True
             '
             StartProgressBar(0, iRelation + 1)
@@ -223,7 +223,7 @@ Public Class frmSLSTARTLISTFIN4MM
                         Next moto
                         ' 
                         pri_data(pri_limit) = sPrintline1
-                        pri_class(pri_limit) = mClass(run)
+                        pri_class(pri_limit) = MyXML(31).data(run, 2)
                         '
                         If lin <= 43 Then
                             pri_datalines(pri_limit) = lin
@@ -237,7 +237,7 @@ Public Class frmSLSTARTLISTFIN4MM
                         If lin > 43 Then 'continue with second row
                             pri_limit += 1
                             pri_data(pri_limit) = sPrintline2
-                            pri_class(pri_limit) = mClass(run)
+                            pri_class(pri_limit) = MyXML(31).data(run, 2)
                             If lin <= 86 Then
                                 pri_datalines(pri_limit) = lin - 43
                             Else
@@ -317,11 +317,11 @@ Public Class frmSLSTARTLISTFIN4MM
             pri_event_date = MyXML(20).data(MyXML(20).actrow, 1) & "     " & MyXML(20).data(MyXML(20).actrow, 4)
             iernName = "Rennleiter/Race Director: " & MyXML(20).data(MyXML(20).actrow, 13) & "  /  Chief Commisaire: " & MyXML(20).data(MyXML(20).actrow, 11) ' MyXMLName
             pri_officials = iernName
+            pri_title = "STARTLISTE 1/4 FINAL LÄUFE - STARTERS LIST 1/4 FINAL RUNS"
             pri_csv = pri_organisation & ";" & vbCrLf
             pri_csv &= pri_title & ";" & vbCrLf
             pri_limit = 0
             pri_idx = 0
-            pri_title = "STARTLISTE 1/4 FINAL LÄUFE - STARTERS LIST 1/4 FINAL RUNS"
             Call ActualizeRelationsPerRun()
             With MyXML(32)
                 ' Starts at -1 so that the first page increment lands on index 0.
