@@ -448,7 +448,7 @@ Partial Public Class frmSLSTARTLISTMOTOS
 
                 ' Shows the rider count followed by the minimum, as riders(Min:minimum).
                 Dim sRR As String = LeftString(iClsRiders(iRec), 3) & "(Min:" & _
-                    LeftString(iClsMinRiders(iRec), 1) & ")"
+                    CStr(iClsMinRiders(iRec)) & ")"
                 Call SetLblRidersText(iRec, sRR)
                 Call SetTxtRelationText(iRec, sClsRelation(iRec))
 
