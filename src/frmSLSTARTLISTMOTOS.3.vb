@@ -64,7 +64,7 @@ Partial Public Class frmSLSTARTLISTMOTOS
             bProZeroFrei = True
 
             With MyXML(32)
-                For i = 0 To iRelNum
+                For i = 1 To iRelNum
                     j = -1
                     bGo = True
                     sDatas = sDatas & sRelClass(i, 0) & vbNewLine
