@@ -128,6 +128,7 @@ Partial Public Class frmSLSTARTLISTMOTOS
                     ' Column 19 holds the slot written by WriteArray2DB, so this must run after
                     ' it.
                     sp = .data(i, 19)
+                    sp1 = "" : sp2 = "" : sp3 = ""
                     SetStartPos(sp, sp1, sp2, sp3)
                     ' SetStartPos has replaced sp with the combined text.
                     .data(i, 20) = sp
@@ -372,8 +373,9 @@ Partial Public Class frmSLSTARTLISTMOTOS
 
             For i = 0 To iRidersMax
                 If aRiders(i, 0) > -1 And aRiders(i, 1) > 0 Then
+                    moto = 0 : motopos = 0
                     GetSetPosition(iRunsPerRelation, sTrackType, aRiders(i, 1), moto, motopos)
-                    AddSettedRider(aRiders(i, 0), moto, motopos)
+                    If moto > 0 Then AddSettedRider(aRiders(i, 0), moto, motopos)
                 End If
             Next i
 
@@ -567,7 +569,7 @@ Partial Public Class frmSLSTARTLISTMOTOS
 
     Private Sub PrintList()
 
-        On Error Resume Next
+        Try
 
         'Clear
         ClearPrintBuffer()
@@ -604,6 +606,11 @@ Partial Public Class frmSLSTARTLISTMOTOS
         End Using
 
         Application.DoEvents()
+
+        Catch ex As Exception
+            LogError(Err, formname, "PrintList")
+            MsgBox("Error while printing list", MsgBoxStyle.Exclamation, "Error")
+        End Try
 
     End Sub
 
