@@ -399,10 +399,9 @@ Partial Public Class frmSLSTARTLISTMOTOS
                     For i = 1 To 8
                         'find rider wrapper function, get runid and position in moto in
                         s = s2 + FindRider4Export(MyXML(irdr).data(i1, i2), i)
-                        ' With no rider found, s holds only the run/class prefix. The length test
-                        ' drops those lines, which relies on that prefix staying at 30 characters
-                        ' or less.
-                        If Len(s) > 30 Then
+                        ' With no rider found, s holds only the run/class prefix, and the length
+                        ' test drops those lines.
+                        If Len(s) > Len(s2) Then
                             PrintLine(44, s)
                         End If
                     Next
