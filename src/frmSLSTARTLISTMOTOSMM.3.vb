@@ -283,13 +283,12 @@ Partial Public Class frmSLSTARTLISTMOTOSMM
                     iRelations = iRelations + 1
                     SetRelationClass(rel, cls)
                 Else
-                    ' The class is added to the relation with the highest index, not looked up by
-                    ' code.
+                    ' The class is added to the relation looked up by its code.
                     AddRelationClass(rel, cls)
                 End If
                 ' Any mixed class marks the whole relation as mixed. The flag is only ever set
                 ' here, never cleared.
-                If mix Then aRelationMix(iRelations) = True
+                If mix Then aRelationMix(FindRelationIndex(rel)) = True
             End If
         Catch ex As Exception
             LogError(Err, formname, "AddUniqueRelation")
@@ -299,7 +298,7 @@ Partial Public Class frmSLSTARTLISTMOTOSMM
 
     Private Sub AddRelationClass(ByVal rel As String, ByVal cls As String)
         Try
-            Dim idx As Integer = iRelations
+            Dim idx As Integer = FindRelationIndex(rel)
             If aClassPerRelation(idx, 2) = "" Then
                 ' Slot 0 holds the comma-joined class list for display. Slots 1 to 4 hold single
                 ' classes for FindRidersPerRelation. Once slot 4 is in use, a further class
