@@ -443,7 +443,7 @@ Partial Public Class frmSLSTARTLISTMOTOSMM
 
                         Next
 
-                        If OptStartPositions Then SetStartBlockMoto1(CInt(aRunNumberOnMotos(idx, 1)), aOSP)
+                        If OptStartPositions Then SetStartBlockMoto1(CInt(aRunNumberOnMotos(idx, i)), aOSP)
 
                     End If
 
@@ -486,7 +486,7 @@ Partial Public Class frmSLSTARTLISTMOTOSMM
                             aOSP(j) = t
                         Next
 
-                        If OptStartPositions Then SetStartPosMoto2(CInt(aRunNumberOnMotos(idx, 1)), aOSP)
+                        If OptStartPositions Then SetStartPosMoto2(CInt(aRunNumberOnMotos(idx, i)), aOSP)
 
                     End If
 
@@ -528,7 +528,7 @@ Partial Public Class frmSLSTARTLISTMOTOSMM
                             aOSP(j) = t
                         Next
 
-                        If OptStartPositions Then SetStartPosMoto3(CInt(aRunNumberOnMotos(idx, 1)), aOSP)
+                        If OptStartPositions Then SetStartPosMoto3(CInt(aRunNumberOnMotos(idx, i)), aOSP)
 
                     End If
 
