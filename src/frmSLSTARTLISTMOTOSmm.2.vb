@@ -571,7 +571,7 @@ Partial Public Class frmSLSTARTLISTMOTOSMM
                 '
                 UnCheckAllClasses()
                 '
-                frmFIXDOUBLEPLATES.Show()
+                If bDoublePlates Then frmFIXDOUBLEPLATES.Show()
                 '
             Else
                 Exit Sub
