@@ -12,9 +12,9 @@ Module modDatabase2
     Public Function findFinalTypeForRider(ByVal arow As Integer) As String
         findFinalTypeForRider = ""
         With modXML.MyXML(32)
-            ' Column 40 is tested before 41, so a row with both positive is reported as the A
+            ' Column 42 is tested before 41, so a row with both positive is reported as the A
             ' final.
-            If CInt0(.Data(arow, 40)) > 0 Then
+            If CInt0(.Data(arow, 42)) > 0 Then
                 findFinalTypeForRider = "A - Finale / A final run"
             ElseIf CInt0(.Data(arow, 41)) > 0 Then
                 findFinalTypeForRider = "B - Finale / B final run"
