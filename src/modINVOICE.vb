@@ -42,7 +42,7 @@ Module modINVOICE
         With MyXML(21)
             For row = 0 To .limrows
                 sClub = .data(row, 7)
-                If ClubNotDouble(sClub) Then
+                If ClubNotDouble(If(sClub = "", lang("Kein Verein", "Clubless"), sClub)) Then
                     iIvClub += 1
                     If sClub = "" Then
                         ' A rider without a club is listed under this language-dependent label,
@@ -99,7 +99,7 @@ Module modINVOICE
                         Dim bAdd As Boolean
                         Dim sClasses(4) As String
                         sClub = .data(row, 7)
-                        If sClub = sIvClub(iClub) Then
+                        If If(sClub = "", lang("Kein Verein", "Clubless"), sClub) = sIvClub(iClub) Then
                             ' Locals declared inside a VB loop keep their value from the previous
                             ' pass, so bAdd and the class slots are reset for every row.
                             bAdd = False
