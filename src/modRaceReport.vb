@@ -118,8 +118,8 @@ Module modRaceReport
 
     ''' <summary>
     ''' Appends to the category slots, so CleanClassArrays must run first. Each category holds at
-    ''' most 7 classes. The conditions place each row in one category at most, and rows matching
-    ''' none are skipped.
+    ''' most 7 classes, and further ones are left out. The conditions place each row in one
+    ''' category at most, and rows matching none are skipped.
     ''' </summary>
     Public Sub FillClassArrays()
         Dim cage_u As Integer
@@ -144,7 +144,7 @@ Module modRaceReport
                 c2 = LCase(Left(.data(c, 4), 1))
                 c12 = LCase(Left(.data(c, 12), 1))
                 c13 = LCase(Left(.data(c, 13), 1))
-                If c2 = "j" And c1 = "f" And c3 <> "j" And c12 <> "j" Then
+                If c2 = "j" And c1 = "f" And c3 <> "j" And c12 <> "j" And rra_classidx(1) <= UBound(rra_class, 2) Then
                     rra_class(1, rra_classidx(1)) = cclass
                     ' Example: 5/7 gives "-7", 17/99 gives "17+", 10/12 gives "10-12".
                     If cage_o < 8 Then
@@ -157,7 +157,7 @@ Module modRaceReport
                     rra_classage(1, rra_classidx(1)) = czl
                     rra_classidx(1) = rra_classidx(1) + 1
                 End If
-                If c2 = "j" And c1 = "m" And c3 <> "j" And c12 <> "j" Then
+                If c2 = "j" And c1 = "m" And c3 <> "j" And c12 <> "j" And rra_classidx(2) <= UBound(rra_class, 2) Then
                     rra_class(2, rra_classidx(2)) = cclass
                     If cage_o < 8 Then
                         czl = "-" & cage_u
@@ -169,7 +169,7 @@ Module modRaceReport
                     rra_classage(2, rra_classidx(2)) = czl
                     rra_classidx(2) = rra_classidx(2) + 1
                 End If
-                If c2 = "j" And c12 = "j" And c3 <> "j" Then
+                If c2 = "j" And c12 = "j" And c3 <> "j" And rra_classidx(3) <= UBound(rra_class, 2) Then
                     rra_class(3, rra_classidx(3)) = cclass
                     If cage_o < 8 Then
                         czl = "-" & cage_u
@@ -181,7 +181,7 @@ Module modRaceReport
                     rra_classage(3, rra_classidx(3)) = czl
                     rra_classidx(3) = rra_classidx(3) + 1
                 End If
-                If c2 <> "j" And c12 <> "j" And c3 <> "j" Then
+                If c2 <> "j" And c12 <> "j" And c3 <> "j" And rra_classidx(4) <= UBound(rra_class, 2) Then
                     rra_class(4, rra_classidx(4)) = cclass
                     ' A j in column 13 replaces the age range with the fixed label "0/16".
                     If c13 = "j" Then
@@ -199,7 +199,7 @@ Module modRaceReport
                         rra_classidx(4) = rra_classidx(4) + 1
                     End If
                 End If
-                If c12 <> "j" And c3 = "j" Then
+                If c12 <> "j" And c3 = "j" And rra_classidx(5) <= UBound(rra_class, 2) Then
                     rra_class(5, rra_classidx(5)) = cclass
                     If cage_o <= 6 Then
                         czl = "-" & cage_u
