@@ -40,9 +40,9 @@ Module modStrings
     Function GetYear(ByVal dt As String) As String
         Dim i As Integer = 1900
         If Len(dt) > 4 Then
-            i = CInt(Right(dt, 4))
+            i = CInt_1(Right(dt, 4))
         Else
-            i = CInt(dt)
+            i = CInt_1(dt)
         End If
         If i > 1900 And i < 2013 Then
             GetYear = CStr(i)
