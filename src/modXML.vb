@@ -312,7 +312,7 @@ Module modXML
                 AddDatabaseCell(MyXML(index), "Fin8_8", 50)
 
                 .limrows = -1
-                .form = frmRBRUNS
+                .form = frmRBRUNSMM
 
                 ReadXML(index)
 
@@ -1216,7 +1216,7 @@ Module modXML
     ''' </summary>
     Public Sub ReadXML(ByVal idx As Integer)
         Dim icol As Integer
-        Dim oTextReader As Xml.XmlTextReader
+        Dim oTextReader As Xml.XmlTextReader = Nothing
         Try
             ' Reset first, so a missing or unreadable file leaves the table counted as empty.
             MyXML(idx).limrows = -1
@@ -1254,6 +1254,7 @@ Module modXML
         Catch ex As Exception
             ' A missing file, malformed XML or more rows than maxrows all end here. limrows keeps
             ' the rows counted up to the failure.
+            If oTextReader IsNot Nothing Then oTextReader.Close()
             LogError(Err, "modXML", "ReadXML")
             MsgBox("Error while reading xml file (" & idx & ")", MsgBoxStyle.Exclamation, "Error")
         End Try
@@ -1314,12 +1315,13 @@ Module modXML
                             ' Every column is written, including empty ones, so each header
                             ' appears as an attribute again on the next ReadXML.
                             .WriteAttributeString(MyXML(idx).header(icol), MyXML(idx).data(irow, icol))
+                            MyXML(idx).data(ilimitedrow, icol) = MyXML(idx).data(irow, icol)
                         Next icol
                         .WriteEndElement()
                     End If
                 Next irow
-                ' Only limrows changes here. The rows in data keep their positions, including
-                ' those marked DEL, so the file and the array match again only after ReadXML.
+                ' The kept rows are moved up in data as they are written, so rows 0..limrows
+                ' match the file.
                 MyXML(idx).limrows = ilimitedrow
                 .Close()
             End With
@@ -1360,7 +1362,9 @@ Module modXML
             With MyXML(dbidx)
                 For row = 0 To .limrows
                     ' This is an implicit string-to-integer conversion. An empty cell counts as 0,
-                    ' while a text ID such as "DEL" throws and sends the result to "99999".
+                    ' rows marked "DEL" are skipped, and any other text ID throws and sends the
+                    ' result to "99999".
+                    If .data(row, 0) = "DEL" Then Continue For
                     Dim iValue As Integer = .data(row, 0)
                     If iValue > high Then
                         high = iValue
