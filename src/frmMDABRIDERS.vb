@@ -429,6 +429,7 @@ Public Class frmMDABRIDERS
         End If
     End Sub
     Private Sub cboSelection_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboSelection.SelectedIndexChanged
+        If cboSelection.SelectedIndex < 0 Then Exit Sub
         ' The combo index equals the data row index only because btnEdit_Click adds rows 0 To
         ' limrows in order. The list must be refilled after any sort or reload.
         MyXML(dbindex).actrow = cboSelection.SelectedIndex

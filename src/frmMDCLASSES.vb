@@ -666,6 +666,7 @@ Public Class frmMDCLASSES
     End Sub
 
     Private Sub cboSelection_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cboSelection.SelectedIndexChanged
+        If cboSelection.SelectedIndex < 0 Then Exit Sub
         ' The selected combo index is used directly as the data row.
         MyXML(dbindex).actrow = cboSelection.SelectedIndex
         EditEntry()

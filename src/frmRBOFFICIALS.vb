@@ -495,6 +495,7 @@ Public Class frmRBOFFICIALS
     End Sub
 
     Private Sub cboSelection_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cboSelection.SelectedIndexChanged
+        If Me.cboSelection.SelectedIndex < 0 Then Exit Sub
         ' The combo is filled from row 0 to limrows in order, so its index is the data row. This
         ' holds only while the table is unchanged since the last Edit click.
         MyXML(dbindex).actrow = Me.cboSelection.SelectedIndex

@@ -435,6 +435,7 @@ Public Class frmRBRUNS
     End Sub
 
     Private Sub cboSelection_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles cboSelection.SelectedIndexChanged
+        If cboSelection.SelectedIndex < 0 Then Exit Sub
         ' The combo index is the data row because btnEdit adds one item per row from 0 to
         ' limrows in order.
         MyXML(dbindex).actrow = cboSelection.SelectedIndex

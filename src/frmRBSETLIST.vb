@@ -368,6 +368,7 @@ Public Class frmRBSETLIST
 
 
   Private Sub cboSelection_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboSelection.SelectedIndexChanged
+    If cboSelection.SelectedIndex < 0 Then Exit Sub
     ' The combo index equals the data row, because btnEdit_Click adds items in row order 0 To
     ' limrows.
     MyXML(dbindex).actrow = cboSelection.SelectedIndex

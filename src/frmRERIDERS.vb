@@ -274,6 +274,7 @@ Public Class frmRERIDERS
     End Function
 
     Private Sub cboSelection_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSelection.SelectedIndexChanged
+        If cboSelection.SelectedIndex < 0 Then Exit Sub
         Dim idxregrider As Integer
         Dim registrated As Boolean
         ' CheckForRegistratedRider only sets these on a match, so the defaults must be set here.

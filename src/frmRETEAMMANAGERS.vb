@@ -194,6 +194,7 @@ Public Class frmRETEAMMANAGERS
 
 
     Private Sub cboSelection_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboSelection.SelectedIndexChanged
+        If Me.cboSelection.SelectedIndex < 0 Then Exit Sub
         If bEditList Then
             MyXML(dbindex).actrow = Me.cboSelection.SelectedIndex
             EditEntry()
