@@ -29,9 +29,9 @@ Partial Public Class frmRESULTSFIN1
             If (nNewPos.Y + lblMove3.Height) > Me.ClientRectangle.Bottom Then
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove3.Height
             End If
-            ' The hit test uses the tag's position before this move is applied, so the colour and
-            ' the drop place follow the last drawn position, not nNewPos.
-            CheckInPos(lblMove3.Left, lblMove3.Top)
+            ' The hit test uses the new position nNewPos, so the colour and the drop place follow
+            ' where the tag is drawn.
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove3.BackColor = Color.Green
             Else
@@ -75,6 +75,7 @@ Partial Public Class frmRESULTSFIN1
     ''' these two points.
     ''' </summary>
     Private Sub lblMove4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove4.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove4.Location
             ' Converted to screen coordinates to match the point MouseMove builds.
@@ -101,7 +102,7 @@ Partial Public Class frmRESULTSFIN1
             If (nNewPos.Y + lblMove4.Height) > Me.ClientRectangle.Bottom Then
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove4.Height
             End If
-            CheckInPos(lblMove4.Left, lblMove4.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove4.BackColor = Color.Green
             Else
@@ -135,6 +136,7 @@ Partial Public Class frmRESULTSFIN1
     ''' Same press steps as lblMove4, acting on lblMove5.
     ''' </summary>
     Private Sub lblMove5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove5.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove5.Location
             nDragPos = lblMove5.PointToScreen(New Point(e.X, e.Y))
@@ -160,7 +162,7 @@ Partial Public Class frmRESULTSFIN1
             If (nNewPos.Y + lblMove5.Height) > Me.ClientRectangle.Bottom Then
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove5.Height
             End If
-            CheckInPos(lblMove5.Left, lblMove5.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove5.BackColor = Color.Green
             Else
@@ -194,6 +196,7 @@ Partial Public Class frmRESULTSFIN1
     ''' Same press steps as lblMove4, acting on lblMove6.
     ''' </summary>
     Private Sub lblMove6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove6.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove6.Location
             nDragPos = lblMove6.PointToScreen(New Point(e.X, e.Y))
@@ -219,7 +222,7 @@ Partial Public Class frmRESULTSFIN1
             If (nNewPos.Y + lblMove6.Height) > Me.ClientRectangle.Bottom Then
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove6.Height
             End If
-            CheckInPos(lblMove6.Left, lblMove6.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove6.BackColor = Color.Green
             Else
@@ -253,6 +256,7 @@ Partial Public Class frmRESULTSFIN1
     ''' Same press steps as lblMove4, acting on lblMove7.
     ''' </summary>
     Private Sub lblMove7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove7.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove7.Location
             nDragPos = lblMove7.PointToScreen(New Point(e.X, e.Y))
@@ -278,7 +282,7 @@ Partial Public Class frmRESULTSFIN1
             If (nNewPos.Y + lblMove7.Height) > Me.ClientRectangle.Bottom Then
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove7.Height
             End If
-            CheckInPos(lblMove7.Left, lblMove7.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove7.BackColor = Color.Green
             Else
@@ -312,6 +316,7 @@ Partial Public Class frmRESULTSFIN1
     ''' Same press steps as lblMove4, acting on lblMove8.
     ''' </summary>
     Private Sub lblMove8_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove8.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove8.Location
             nDragPos = lblMove8.PointToScreen(New Point(e.X, e.Y))
@@ -337,7 +342,7 @@ Partial Public Class frmRESULTSFIN1
             If (nNewPos.Y + lblMove8.Height) > Me.ClientRectangle.Bottom Then
                 nNewPos.Y = Me.ClientRectangle.Bottom - lblMove8.Height
             End If
-            CheckInPos(lblMove8.Left, lblMove8.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove8.BackColor = Color.Green
             Else

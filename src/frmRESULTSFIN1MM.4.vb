@@ -39,6 +39,7 @@ Partial Public Class frmRESULTSFIN1MM
     End Sub
 
     Private Sub lblMove4_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove4.MouseDown
+        inFieldIdx = 0
 
         ' Only the left button records a new start. Other buttons leave the previous drag's values
         ' in place.
@@ -74,9 +75,9 @@ Partial Public Class frmRESULTSFIN1MM
                 nNewPos.Y = Me.ClientRectangle.Bottom - Me.lblMove4.Height
             End If
 
-            ' The hit test gets the tag's Left and Top before nNewPos is applied below. It judges
+            ' The hit test gets the new position nNewPos, before it is applied below. It judges
             ' the tag's top-left corner, not the cursor.
-            CheckInPos(lblMove4.Left, lblMove4.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
             ' Green means CheckInPos reported a box (index above 0); orange means none.
             If inFieldIdx > 0 Then
                 lblMove4.BackColor = Color.Green
@@ -138,6 +139,7 @@ Partial Public Class frmRESULTSFIN1MM
     ''' Same drag start as tag 4, storing tag 5's location and the screen point of the press.
     ''' </summary>
     Private Sub lblMove5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove5.MouseDown
+        inFieldIdx = 0
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = Me.lblMove5.Location
@@ -148,7 +150,7 @@ Partial Public Class frmRESULTSFIN1MM
 
     ''' <summary>
     ''' Same move steps as tag 4: offset from the press, clamp to the client area, then hit test on
-    ''' the old Left and Top.
+    ''' the new position.
     ''' </summary>
     Private Sub lblMove5_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove5.MouseMove
 
@@ -169,7 +171,7 @@ Partial Public Class frmRESULTSFIN1MM
                 nNewPos.Y = Me.ClientRectangle.Bottom - Me.lblMove5.Height
             End If
 
-            CheckInPos(lblMove5.Left, lblMove5.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove5.BackColor = Color.Green
             Else
@@ -225,6 +227,7 @@ Partial Public Class frmRESULTSFIN1MM
     ''' Drag start for tag 6. It overwrites the shared start values from any earlier drag.
     ''' </summary>
     Private Sub lblMove6_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove6.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = Me.lblMove6.Location
             nDragPos = Me.lblMove6.PointToScreen(New Point(e.X, e.Y))
@@ -254,7 +257,7 @@ Partial Public Class frmRESULTSFIN1MM
                 nNewPos.Y = Me.ClientRectangle.Bottom - Me.lblMove6.Height
             End If
 
-            CheckInPos(lblMove6.Left, lblMove6.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove6.BackColor = Color.Green
             Else
@@ -309,6 +312,7 @@ Partial Public Class frmRESULTSFIN1MM
     ''' Drag start for tag 7; only the left button counts.
     ''' </summary>
     Private Sub lblMove7_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove7.MouseDown
+        inFieldIdx = 0
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = Me.lblMove7.Location
@@ -339,7 +343,7 @@ Partial Public Class frmRESULTSFIN1MM
                 nNewPos.Y = Me.ClientRectangle.Bottom - Me.lblMove7.Height
             End If
 
-            CheckInPos(lblMove7.Left, lblMove7.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove7.BackColor = Color.Green
             Else
@@ -393,6 +397,7 @@ Partial Public Class frmRESULTSFIN1MM
     ''' Drag start for tag 8; only the left button counts.
     ''' </summary>
     Private Sub lblMove8_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove8.MouseDown
+        inFieldIdx = 0
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
@@ -425,7 +430,7 @@ Partial Public Class frmRESULTSFIN1MM
                 nNewPos.Y = Me.ClientRectangle.Bottom - Me.lblMove8.Height
             End If
 
-            CheckInPos(lblMove8.Left, lblMove8.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
             If inFieldIdx > 0 Then
                 lblMove8.BackColor = Color.Green
             Else

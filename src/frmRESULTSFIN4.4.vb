@@ -27,7 +27,7 @@ Partial Public Class frmRESULTSFIN4
             End If
 
             ' Lage während des Verschiebens ermitteln !
-            CheckInPos(lblMove5.Left, lblMove5.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
             ' Green over a valid slot, orange elsewhere. This is the only drop feedback while
             ' dragging.
             If inFieldIdx > 0 Then
@@ -78,6 +78,7 @@ Partial Public Class frmRESULTSFIN4
         If inFieldIdx = 8 Then
             txtMan8.Text = lblMove5.Text
         End If
+        inFieldIdx = 0
     End Sub
 #End Region
 
@@ -113,7 +114,7 @@ Partial Public Class frmRESULTSFIN4
             End If
 
             ' Lage während des Verschiebens ermitteln !
-            CheckInPos(lblMove6.Left, lblMove6.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
 
             If inFieldIdx > 0 Then
                 lblMove6.BackColor = Color.Green
@@ -161,6 +162,7 @@ Partial Public Class frmRESULTSFIN4
         If inFieldIdx = 8 Then
             txtMan8.Text = lblMove6.Text
         End If
+        inFieldIdx = 0
     End Sub
 #End Region
 
@@ -193,7 +195,7 @@ Partial Public Class frmRESULTSFIN4
             End If
 
             ' Lage während des Verschiebens ermitteln !
-            CheckInPos(lblMove7.Left, lblMove7.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
 
             If inFieldIdx > 0 Then
                 lblMove7.BackColor = Color.Green
@@ -241,6 +243,7 @@ Partial Public Class frmRESULTSFIN4
         If inFieldIdx = 8 Then
             txtMan8.Text = lblMove7.Text
         End If
+        inFieldIdx = 0
     End Sub
 #End Region
 
@@ -273,7 +276,7 @@ Partial Public Class frmRESULTSFIN4
             End If
 
             ' Lage während des Verschiebens ermitteln !
-            CheckInPos(lblMove8.Left, lblMove8.Top)
+            CheckInPos(nNewPos.X, nNewPos.Y)
 
             If inFieldIdx > 0 Then
                 lblMove8.BackColor = Color.Green
@@ -321,6 +324,7 @@ Partial Public Class frmRESULTSFIN4
         If inFieldIdx = 8 Then
             txtMan8.Text = lblMove8.Text
         End If
+        inFieldIdx = 0
 
     End Sub
 #End Region
