@@ -42,6 +42,9 @@ Public Class FinishEntryTests
                    Assert.True(f.txtMan2.Focused)
                    DragPlate(f, 1, 2)
                    Assert.Equal(heat(0), f.txtMan2.Text)
+                   ' A plain click on another plate fills no box.
+                   ClickPlate(f, 3)
+                   Assert.Equal(heat(0), f.txtMan2.Text)
                    f.txtMan3.Focus()
                    f.btnDNF.PerformClick()
                    f.txtMan4.Focus()

@@ -281,6 +281,11 @@ Public Class MixedMotosTests
         rows = MM.RaceRows()
         Assert.All(rows, Sub(r) Assert.Equal(r.@F1APlc, r.@Place))
         Assert.Equal({"1", "2", "3", "4"}, rows.Select(Function(r) r.@Place).Where(Function(p) p <> "").OrderBy(Function(p) p))
+
+        ' The 1/2 final start list opened again: Cancel on the first deletion warning asks nothing more.
+        Dialogs.Answer("Abbrechen", "Cancel")
+        Ui.Run(Sub() BMX_Race.My.MyProject.Forms.frmSLSTARTLISTFIN2MM.Show())
+        Assert.DoesNotContain(Dialogs.Messages, Function(m) m.Contains("Wollen Sie wirklich alle Ergebnisse der 1/2 Final Läufe löschen"))
     End Sub
 
     ''' <summary>A rider's line in the printed lists: start number, name, ..., club, then the run/gate.</summary>

@@ -364,6 +364,13 @@ Public Module RaceScenario
         MouseEvent(lbl, "OnMouseUp", 5, 5)
     End Sub
 
+    ''' <summary>The plate label lblMove&lt;from&gt; pressed and released where it is.</summary>
+    Public Sub ClickPlate(ByVal f As Form, ByVal from As Integer)
+        Dim lbl = Ui.Ctl(Of Label)(f, "lblMove" & from)
+        MouseEvent(lbl, "OnMouseDown", 5, 5)
+        MouseEvent(lbl, "OnMouseUp", 5, 5)
+    End Sub
+
     Private Sub MouseEvent(ByVal c As Control, ByVal handler As String, ByVal x As Integer, ByVal y As Integer)
         GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
     End Sub

@@ -116,6 +116,23 @@ Public Class RegistrationListsTests
         Assert.Contains("Open 11-16 - OK", text)
     End Sub
 
+    <Fact>
+    Public Sub DoublePlatesListsEveryPairOfAClass()
+        RegisteredRace()
+        Scenario.NewRider("Berg", "Lena", "7", Now.Year - 13, female:=True, club:="Radclub Linz")
+        Scenario.NewRider("Lang", "Tim", "12", Now.Year - 14, club:="Radclub Linz")
+        Scenario.Register("Berg", "Open 11-16")
+        Scenario.Register("Lang", "Open 11-16")
+        Dim lists = OpenRegistrationLists()
+        Ui.Run(Sub()
+                   lists.btnCheckPlates.PerformClick()
+                   Dim text = Ui.OpenForm(Of frmREDOUBLEPLATES)().rtfPreView.Text
+                   For Each rider In {"MEIER  Max", "LANG  Tim", "HUBER  Anna", "BERG  Lena"}
+                       Assert.Contains(rider, text)
+                   Next
+               End Sub)
+    End Sub
+
     ' ---------------------------------------------------------------------------------------
     ' Personal plan
     ' ---------------------------------------------------------------------------------------
@@ -221,6 +238,22 @@ Public Class RegistrationListsTests
                    Boxes(invoice.grpClubs)(0).Checked = True
                    invoice.chkAmateurs.Checked = False
                    Assert.Equal({"MEIER Max   >  12.00 ; 8.00 ", "KERN Paul   >  12.00 "}, Boxes(invoice.grpRiders).Select(Function(c) c.Text))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub InvoiceListsTheRidersWithoutAClubUnderOneEntry()
+        RegisteredRace()
+        Scenario.NewRider("Berg", "Lena", "31", Now.Year - 13, female:=True, club:="")
+        Scenario.NewRider("Lang", "Tim", "32", Now.Year - 14, club:="")
+        Scenario.Register("Berg", "Open 11-16")
+        Scenario.Register("Lang", "Open 11-16")
+        Dim invoice = OpenInvoices()
+        Ui.Run(Sub()
+                   Assert.Equal({"BMX Club Wien", "Radclub Linz", "Kein Verein"}, Boxes(invoice.grpClubs).Select(Function(c) c.Text))
+                   Boxes(invoice.grpClubs)(2).Checked = True
+                   invoice.btnUpdateRiders.PerformClick()
+                   Assert.Equal({"BERG Lena", "LANG Tim"}, Boxes(invoice.grpRiders).Select(Function(c) c.Text.Split(">"c)(0).Trim()))
                End Sub)
     End Sub
 
