@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 
 ''' <summary>
 ''' Prints the shared print buffer of modFormatPrint; pri_mode chooses the layout:
-''' 40 certificates, 41 result lists, 32 to 35 and 42 to 44 the pages of clsListviewPrint.2.vb
+''' 40 certificates, 41 result lists, 32 to 35 and 42 to 44 the pages of clsListviewPrint.SpecialPageLayouts.vb
 ''' (SpecialPageCount, DrawSpecialPage), every other mode a table or list, one buffer page
 ''' pri_data(p) per printed page in a fixed-width font. Only the pages chosen in frmPRINTSTART are
 ''' printed (modPRINT: PrintAllPages or PrintPage(n), n counted from 1).
