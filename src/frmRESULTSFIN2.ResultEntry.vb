@@ -41,9 +41,9 @@ Partial Public Class frmRESULTSFIN2
             Dim irow As Integer
             Dim icol As Integer
             Dim sVal As String
-            Dim sPrint As Boolean
+            Dim bPrint As Boolean
 
-            sPrint = True
+            bPrint = True
 
             With MyXML(31)
 
@@ -52,7 +52,7 @@ Partial Public Class frmRESULTSFIN2
                 ' iRun ends as the index of the last run, or -1 when there is none. It bounds the
                 ' loops in CreateRelationList and CreateClassList.
                 iRun = -1
-                If sPrint Then rtfPrint.Text = ""
+                If bPrint Then rtfPrint.Text = ""
 
                 ' Columns 31 and 33 of each row may each hold a run number, and empty or "0"
                 ' values are skipped. Runs are appended in row order, so a combo index is also an
@@ -64,7 +64,7 @@ Partial Public Class frmRESULTSFIN2
                         If Len(sVal) > 0 And sVal <> "0" Then
                             iRun = iRun + 1
                             sRun(iRun) = sVal
-                            If sPrint Then
+                            If bPrint Then
                                 rtfPrint.Text = rtfPrint.Text & sVal & vbCrLf
                             End If
                             cboSelection.Items.Add("    Lauf/Run # " & sVal)
@@ -72,7 +72,7 @@ Partial Public Class frmRESULTSFIN2
                     Next icol
                 Next irow
 
-                If sPrint Then
+                If bPrint Then
                     rtfPrint.Text = rtfPrint.Text & "--- end of create run list ---" & vbCrLf
                 End If
 
@@ -90,9 +90,9 @@ Partial Public Class frmRESULTSFIN2
             Dim icol As Integer
             Dim sVal As String
             Dim iRun As Integer
-            Dim sPrint As Boolean
+            Dim bPrint As Boolean
 
-            sPrint = True
+            bPrint = True
 
             With MyXML(31)
 
@@ -103,7 +103,7 @@ Partial Public Class frmRESULTSFIN2
                             sVal = .data(irow, icol)
                             If sVal = sRun(iRun) Then
                                 sRelation(iRun) = .data(irow, 1)
-                                If sPrint Then
+                                If bPrint Then
                                     rtfPrint.Text = rtfPrint.Text & sRelation(iRun) & vbCrLf
                                 End If
                             End If
@@ -111,7 +111,7 @@ Partial Public Class frmRESULTSFIN2
                     Next irow
                 Next iRun
 
-                If sPrint Then
+                If bPrint Then
                     rtfPrint.Text = rtfPrint.Text & "--- end of create relation list ---" & vbCrLf
                 End If
 
@@ -130,10 +130,10 @@ Partial Public Class frmRESULTSFIN2
             Dim icol As Integer
             Dim sVal As String
             Dim iRun As Integer
-            Dim sPrint As Boolean
+            Dim bPrint As Boolean
             Dim sClassVal As String
 
-            sPrint = True
+            bPrint = True
 
             With MyXML(31)
 
@@ -147,7 +147,7 @@ Partial Public Class frmRESULTSFIN2
                             If sVal = sRun(iRun) And CInt0(sVal) > 0 Then
                                 sClassVal = .data(irow, 2)
                                 sClass(iRun, 0) = sClassVal
-                                If sPrint Then
+                                If bPrint Then
                                     rtfPrint.Text = rtfPrint.Text & sClass(iRun, 0) & vbCrLf
                                 End If
                             End If
@@ -155,7 +155,7 @@ Partial Public Class frmRESULTSFIN2
                     Next irow
                 Next iRun
 
-                If sPrint Then
+                If bPrint Then
                     rtfPrint.Text = rtfPrint.Text & "--- end of create class list ---" & vbCrLf
                 End If
 

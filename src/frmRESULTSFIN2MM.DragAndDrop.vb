@@ -273,8 +273,8 @@ Partial Public Class frmRESULTSFIN2MM
         Dim I As Integer
         ' This local hides the field of the same name, so the field is not touched here.
         Dim sSNo As String
-        Dim bSLength As Boolean
-        bSLength = False
+        Dim bStop As Boolean
+        bStop = False
 
         sSNo = ""
         If Len(lbl.Text) > 5 Then
@@ -282,8 +282,8 @@ Partial Public Class frmRESULTSFIN2MM
                 sTmp = Mid$(lbl.Text, I, 1)
                 ' Once a space has been seen the flag stays True, so everything after it is
                 ' dropped.
-                If sTmp = " " Then bSLength = True
-                If Not bSLength Then sSNo &= sTmp
+                If sTmp = " " Then bStop = True
+                If Not bStop Then sSNo &= sTmp
             Next
         End If
         Return sSNo

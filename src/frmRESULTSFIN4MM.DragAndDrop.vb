@@ -276,16 +276,16 @@ Partial Public Class frmRESULTSFIN4MM
     Private Function GetSNo(ByRef lbl As Label) As String
         Dim sTmp As String
         Dim sTmp2 As String
-        Dim bPosZ As Boolean
+        Dim bStop As Boolean
         Dim idx As Integer
 
         sTmp2 = ""
-        bPosZ = False
+        bStop = False
         If Len(lbl.Text) > 5 Then
             For idx = 1 To Len(lbl.Text)
                 sTmp = Mid(lbl.Text, idx, 1)
-                If sTmp = " " Then bPosZ = True
-                If Not bPosZ Then
+                If sTmp = " " Then bStop = True
+                If Not bStop Then
                     sTmp2 = sTmp2 & sTmp
                 End If
             Next

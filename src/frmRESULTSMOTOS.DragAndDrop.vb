@@ -10,7 +10,7 @@ Partial Public Class frmRESULTSMOTOS
         Dim i As Integer
         Dim myline As String
         Dim srunnumber As String
-        Dim first As String, last As String, club As String, myrunnumber As String
+        Dim sno As String, lname As String, fname As String, fulltext As String
         Dim j As Integer
         Dim scls As String
 
@@ -48,21 +48,21 @@ Partial Public Class frmRESULTSMOTOS
                             ' blank.
                             If ((iMotoResult = 1 AndAlso CInt0(.data(j, 25)) = i)) Then
                                 .data(j, 29) = CStr(i)
-                                first = ""
-                                last = ""
-                                club = ""
-                                myrunnumber = ""
-                                dbGetRiderName(j, first, last, club, myrunnumber)
-                                sname(i) = myrunnumber
+                                sno = ""
+                                lname = ""
+                                fname = ""
+                                fulltext = ""
+                                dbGetRiderName(j, sno, lname, fname, fulltext)
+                                sname(i) = fulltext
                                 Exit For
                             ElseIf (iMotoResult = 2 AndAlso CInt0(.data(j, 25)) = i) Then
                                 .data(j, 30) = CStr(i)
-                                first = ""
-                                last = ""
-                                club = ""
-                                myrunnumber = ""
-                                dbGetRiderName(j, first, last, club, myrunnumber)
-                                sname(i) = myrunnumber
+                                sno = ""
+                                lname = ""
+                                fname = ""
+                                fulltext = ""
+                                dbGetRiderName(j, sno, lname, fname, fulltext)
+                                sname(i) = fulltext
                                 Exit For
                             End If
                         End If

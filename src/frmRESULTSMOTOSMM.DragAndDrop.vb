@@ -8,7 +8,7 @@ Partial Public Class frmRESULTSMOTOSMM
         On Error GoTo PrintError
         Dim listing As clsListviewPrint
         Dim title As String
-        Dim StartTime As String
+        Dim event_info As String
         Dim printername As String = Nothing
         Dim pDlg As frmPRINTSTART
         pri_mode = 33
@@ -18,9 +18,9 @@ Partial Public Class frmRESULTSMOTOSMM
         pri_idx = 0
         With MyXML(20)
             pri_event_date = .data(.actrow, 1)
-            StartTime = .data(.actrow, 4) & lang("    Rennleiter: ", "    Race Director: ") & .data(.actrow, 13)
+            event_info = .data(.actrow, 4) & lang("    Rennleiter: ", "    Race Director: ") & .data(.actrow, 13)
         End With
-        pri_info = StartTime
+        pri_info = event_info
         ' CreatePrintPages sets pri_limit and pri_idx back to 0, so the 60 set above does not
         ' reach the printout.
         CreatePrintPages()
@@ -72,23 +72,22 @@ PrintError:
                 For R As Integer = 0 To 8
                     Riders(R) = ""
                 Next R
-                Dim ssno As String = GetRunNumber(cboSelection.Text)
-                Dim pdfno As String = MyXML(20).data(MyXML(20).actrow, 5)
+                Dim srunnumber As String = GetRunNumber(cboSelection.Text)
                 For m As Integer = 1 To 8
                     For d As Integer = 0 To .limrows
                         ' Only riders of the selected run in column 15 are considered; column 25
                         ' holds the start position compared with m.
-                        If .data(d, 15) = ssno Then
+                        If .data(d, 15) = srunnumber Then
                             ' Moto 1 stores the start position in column 29 and moto 2 in column
                             ' 30; any other iMotoResult lists no rider and changes no data.
                             If iMotoResult = 1 Then
                                 If CInt0(.data(d, 25)) = m Then
                                     .data(d, 29) = m
-                                    Dim Sex = ""
-                                    Dim iNo As String = ""
-                                    Dim abr As String = ""
+                                    Dim sStartNo = ""
+                                    Dim sLastname As String = ""
+                                    Dim sFirstname As String = ""
                                     Dim txt As String = ""
-                                    modDATABASE.dbGetRiderName(d, Sex, iNo, abr, txt)
+                                    modDATABASE.dbGetRiderName(d, sStartNo, sLastname, sFirstname, txt)
                                     Riders(m) = txt
                                     ' The first matching row wins; a second rider with the same
                                     ' position in this run is not listed.
@@ -98,11 +97,11 @@ PrintError:
                                 If iMotoResult = 2 Then
                                     If CInt0(.data(d, 25)) = m Then
                                         .data(d, 30) = m
-                                        Dim Sex = ""
-                                        Dim iNo As String = ""
-                                        Dim abr As String = ""
+                                        Dim sStartNo = ""
+                                        Dim sLastname As String = ""
+                                        Dim sFirstname As String = ""
                                         Dim txt As String = ""
-                                        modDATABASE.dbGetRiderName(d, Sex, iNo, abr, txt)
+                                        modDATABASE.dbGetRiderName(d, sStartNo, sLastname, sFirstname, txt)
                                         Riders(m) = txt
                                         Exit For
                                     End If
@@ -311,7 +310,7 @@ PrintError:
     ''' whole.
     ''' </summary>
     Private Function GetSNo(ByRef lbl As Label) As String
-        Dim iNo As String = ""
+        Dim sStartNo As String = ""
         Dim ch As String
         Dim m As Integer
         Dim toggle As Boolean = False
@@ -319,10 +318,10 @@ PrintError:
             For m = 1 To Len(lbl.Text)
                 ch = Mid(lbl.Text, m, 1)
                 If ch = " " Then toggle = True
-                If Not toggle Then iNo = iNo & ch
+                If Not toggle Then sStartNo = sStartNo & ch
             Next m
         End If
-        Return iNo
+        Return sStartNo
     End Function
     Private Sub lblMove1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove1.MouseDown
         inFieldIdx = 0

@@ -111,12 +111,12 @@ Public Class frmResultsV2
     Private Function FormatCSV(ByVal idx As Integer, ByVal rider As Integer) As String
         Dim msg As String
         Dim msgp As String
-        Dim penbas As Boolean
+        Dim bFinalDone As Boolean
         Dim ipen As Integer
 
         Try
             msg = ""
-            penbas = False
+            bFinalDone = False
             msg = " " & ";" & aResultDatas(idx, rider, 0) & _
                   ";" & aResultDatas(idx, rider, 3) & _
                   ";" & aResultDatas(idx, rider, 1) & " " & aResultDatas(idx, rider, 2) & ";"
@@ -180,34 +180,34 @@ Public Class frmResultsV2
             End If
 
             ' F1
-            penbas = False
+            bFinalDone = False
             ' Only one final column is written. Column 46 comes before 45 and 45 before 44, and
             ' the first above zero wins. If none is above zero, an empty field is written for it.
             If CInt0(aResultDatas(idx, rider, 46)) > 0 Then
-                penbas = True
+                bFinalDone = True
                 If Len(aResultDatas(idx, rider, 49)) > 1 Then
                     msg = msg & aResultDatas(idx, rider, 49) & ";"
                 Else
                     msg = msg & aResultDatas(idx, rider, 46) & ";"
                 End If
             End If
-            If (CInt0(aResultDatas(idx, rider, 45)) > 0) And (penbas = False) Then
-                penbas = True
+            If (CInt0(aResultDatas(idx, rider, 45)) > 0) And (bFinalDone = False) Then
+                bFinalDone = True
                 If Len(aResultDatas(idx, rider, 48)) > 1 Then
                     msg = msg & aResultDatas(idx, rider, 48) & ";"
                 Else
                     msg = msg & aResultDatas(idx, rider, 45) & ";"
                 End If
             End If
-            If (CInt0(aResultDatas(idx, rider, 44)) > 0) And (penbas = False) Then
-                penbas = True
+            If (CInt0(aResultDatas(idx, rider, 44)) > 0) And (bFinalDone = False) Then
+                bFinalDone = True
                 If Len(aResultDatas(idx, rider, 47)) > 1 Then
                     msg = msg & aResultDatas(idx, rider, 47) & ";"
                 Else
                     msg = msg & aResultDatas(idx, rider, 44) & ";"
                 End If
             End If
-            If penbas = False Then msg = msg & ";"
+            If bFinalDone = False Then msg = msg & ";"
 
             'PSUM
             If CInt0(aResultDatas(idx, rider, 51)) > 0 Then
@@ -227,12 +227,12 @@ Public Class frmResultsV2
     ''' </summary>
     Private Function FormatPrint(ByVal idx As Integer, ByVal rider As Integer) As String
         Dim msg As String
-        Dim penbas As Boolean
+        Dim bFinalDone As Boolean
         Dim ipen As Integer
 
         Try
             msg = ""
-            penbas = False
+            bFinalDone = False
             msg = LeftString(aResultDatas(idx, rider, 0), 4) & _
                   LeftString(aResultDatas(idx, rider, 3), 5) & _
                   LeftString(aResultDatas(idx, rider, 1) & " " & aResultDatas(idx, rider, 2), 23) & " "
@@ -294,32 +294,32 @@ Public Class frmResultsV2
             End If
 
             ' F1
-            penbas = False
+            bFinalDone = False
             If CInt0(aResultDatas(idx, rider, 46)) > 0 Then
-                penbas = True
+                bFinalDone = True
                 If Len(aResultDatas(idx, rider, 49)) > 1 Then
                     msg = msg & LeftString(aResultDatas(idx, rider, 49), 5)
                 Else
                     msg = msg & LeftString(aResultDatas(idx, rider, 46), 5)
                 End If
             End If
-            If (CInt0(aResultDatas(idx, rider, 45)) > 0) And (penbas = False) Then
-                penbas = True
+            If (CInt0(aResultDatas(idx, rider, 45)) > 0) And (bFinalDone = False) Then
+                bFinalDone = True
                 If Len(aResultDatas(idx, rider, 48)) > 1 Then
                     msg = msg & LeftString(aResultDatas(idx, rider, 48), 5)
                 Else
                     msg = msg & LeftString(aResultDatas(idx, rider, 45), 5)
                 End If
             End If
-            If (CInt0(aResultDatas(idx, rider, 44)) > 0) And (penbas = False) Then
-                penbas = True
+            If (CInt0(aResultDatas(idx, rider, 44)) > 0) And (bFinalDone = False) Then
+                bFinalDone = True
                 If Len(aResultDatas(idx, rider, 47)) > 1 Then
                     msg = msg & LeftString(aResultDatas(idx, rider, 47), 5)
                 Else
                     msg = msg & LeftString(aResultDatas(idx, rider, 44), 5)
                 End If
             End If
-            If penbas = False Then msg = msg & Space(5)
+            If bFinalDone = False Then msg = msg & Space(5)
 
             'PSUM
             If CInt0(aResultDatas(idx, rider, 51)) > 0 Then
@@ -340,12 +340,12 @@ Public Class frmResultsV2
     ''' </summary>
     Private Function FormatPreview(ByVal idx As Integer) As String
         Dim msg As String
-        Dim penbas As Boolean
+        Dim bFinalDone As Boolean
         Dim ipen As Integer
 
         Try
             msg = ""
-            penbas = False
+            bFinalDone = False
             msg = LeftString(a(idx, 0), 4) & _
                   LeftString(a(idx, 3), 5) & _
                   LeftString(a(idx, 1) & " " & a(idx, 2), 12) & " "
@@ -401,25 +401,25 @@ Public Class frmResultsV2
             End If
 
             ' F1
-            penbas = False
+            bFinalDone = False
             If CInt0(a(idx, 46)) > 0 Then
-                penbas = True
+                bFinalDone = True
                 If Len(a(idx, 49)) > 2 Then
                     msg = msg & LeftString(a(idx, 49), 5)
                 Else
                     msg = msg & LeftString(a(idx, 46), 5)
                 End If
             End If
-            If (CInt0(a(idx, 45)) > 0) And (penbas = False) Then
-                penbas = True
+            If (CInt0(a(idx, 45)) > 0) And (bFinalDone = False) Then
+                bFinalDone = True
                 If Len(a(idx, 48)) > 2 Then
                     msg = msg & LeftString(a(idx, 48), 5)
                 Else
                     msg = msg & LeftString(a(idx, 45), 5)
                 End If
             End If
-            If (CInt0(a(idx, 44)) > 0) And (penbas = False) Then
-                penbas = True
+            If (CInt0(a(idx, 44)) > 0) And (bFinalDone = False) Then
+                bFinalDone = True
                 If Len(a(idx, 47)) > 2 Then
                     msg = msg & LeftString(a(idx, 47), 5)
                 Else
