@@ -738,7 +738,6 @@ Public Class frmSLSTARTLISTFIN1
             Dim sRet As String = ""
             Dim rennX As String
             Dim columnX As String
-            Dim sClX As String
             Dim sRType As String
             Dim sRunTypeText As String
 
@@ -764,9 +763,8 @@ Public Class frmSLSTARTLISTFIN1
                     ' the lower slot, and only then does pri_limit advance. An odd last run fills
                     ' only an upper slot.
                     Call toggle(PrintUpperList)
-                    sClX = sClass(n)
                     pri_csv = ""
-                    rennX = "Lauf Nr./Run No.: " & runno & "    " & sClX
+                    rennX = "Lauf Nr./Run No.: " & runno & "    " & sClass(n)
                     If PrintUpperList = True Then
                         pri_class(pri_limit) = rennX
                         pri_runinfo(pri_limit) = sRunTypeText

@@ -745,12 +745,12 @@ Public Class frmSLSTARTLISTFIN2
     Me.Update()
   End Sub
   Private Sub CleanArray()
-    Dim sCol As Integer
-    Dim sRow As Integer
-    For sCol = 0 To 16
-      ia(sCol, 0) = -1
-      For sRow = 1 To 10
-        ia(sCol, sRow) = 0
+    Dim iCol As Integer
+    Dim iRow As Integer
+    For iCol = 0 To 16
+      ia(iCol, 0) = -1
+      For iRow = 1 To 10
+        ia(iCol, iRow) = 0
       Next
     Next
   End Sub

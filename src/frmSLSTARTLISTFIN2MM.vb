@@ -521,14 +521,14 @@ Public Class frmSLSTARTLISTFIN2MM
     End Sub
 
     Private Sub SetProgressBar(ByVal v As Integer)
-        Dim pText As Integer
+        Dim perc As Integer
         ' v must lie between Minimum and Maximum, or the ProgressBar throws.
         prgBar.Value = v
         ' "/" divides as Double and the result is rounded into the Integer. For example, v = 3 and
         ' Maximum = 8 give 37.5, stored as 38. A Maximum of 0 makes the quotient infinite or NaN,
         ' and the conversion throws.
-        pText = (v / prgBar.Maximum) * 100
-        prgBarText.Text = "Please wait - " & pText & "% of calculation is done !"
+        perc = (v / prgBar.Maximum) * 100
+        prgBarText.Text = "Please wait - " & perc & "% of calculation is done !"
         ' The work runs on the UI thread with no message pump in between, so the repaint is forced
         ' here.
         Me.Update()

@@ -302,8 +302,7 @@ Public Class frmSLSTARTLISTFIN4MM
         Dim sFinal As String
         Dim sFinale As String
         Dim sQFinal As String
-        Dim sStartse3 As String
-        Dim iernName As String
+        Dim sQualified As String
         Dim iFinals As Integer
         Dim sFinals As String
         Dim iRidersInF4 As Integer
@@ -315,8 +314,7 @@ Public Class frmSLSTARTLISTFIN4MM
             '
             pri_organisation = MyXML(20).data(MyXML(20).actrow, 2) ' MyXMLName
             pri_event_date = MyXML(20).data(MyXML(20).actrow, 1) & "     " & MyXML(20).data(MyXML(20).actrow, 4)
-            iernName = "Rennleiter/Race Director: " & MyXML(20).data(MyXML(20).actrow, 13) & "  /  Chief Commisaire: " & MyXML(20).data(MyXML(20).actrow, 11) ' MyXMLName
-            pri_officials = iernName
+            pri_officials = "Rennleiter/Race Director: " & MyXML(20).data(MyXML(20).actrow, 13) & "  /  Chief Commisaire: " & MyXML(20).data(MyXML(20).actrow, 11) ' MyXMLName
             pri_title = "STARTLISTE 1/4 FINAL LÄUFE - STARTERS LIST 1/4 FINAL RUNS"
             pri_csv = pri_organisation & ";" & vbCrLf
             pri_csv &= pri_title & ";" & vbCrLf
@@ -361,8 +359,8 @@ Public Class frmSLSTARTLISTFIN4MM
                         '
                         iRidersInF4 = getNumOfRidersInF4(iRelationIdx(run))
                         iRidersInF2 = getNumOfRidersInF2(iRelationIdx(run))
-                        sStartse3 = CStr(iRidersInF2) & " von " & CStr(iRidersInF4) & " Fahrer qualifizieren sich fürs Finale / " & CStr(iRidersInF2) & " of " & CStr(iRidersInF4) & " riders are qualified for the final runs"
-                        pri_qualified(pri_limit) = sStartse3
+                        sQualified = CStr(iRidersInF2) & " von " & CStr(iRidersInF4) & " Fahrer qualifizieren sich fürs Finale / " & CStr(iRidersInF2) & " of " & CStr(iRidersInF4) & " riders are qualified for the final runs"
+                        pri_qualified(pri_limit) = sQualified
                     End If
                     Rem Zweiter der Serie
                     If run + 1 <= NumOfFin4Runs Then
@@ -387,8 +385,8 @@ Public Class frmSLSTARTLISTFIN4MM
                         '
                         iRidersInF4 = getNumOfRidersInF4(iRelationIdx(run + 1))
                         iRidersInF2 = getNumOfRidersInF2(iRelationIdx(run + 1))
-                        sStartse3 = CStr(iRidersInF2) & " von " & CStr(iRidersInF4) & " Fahrer qualifizieren sich fürs Finale / " & CStr(iRidersInF2) & " of " & CStr(iRidersInF4) & " riders are qualified for the final runs"
-                        pri_qualified1(pri_limit) = sStartse3
+                        sQualified = CStr(iRidersInF2) & " von " & CStr(iRidersInF4) & " Fahrer qualifizieren sich fürs Finale / " & CStr(iRidersInF2) & " of " & CStr(iRidersInF4) & " riders are qualified for the final runs"
+                        pri_qualified1(pri_limit) = sQualified
                     Else
                         pri_class1(pri_limit) = ""
                         pri_run1(pri_limit) = ""
@@ -420,8 +418,8 @@ Public Class frmSLSTARTLISTFIN4MM
                         ' 
                         iRidersInF4 = getNumOfRidersInF4(iRelationIdx(run + 2))
                         iRidersInF2 = getNumOfRidersInF2(iRelationIdx(run + 2))
-                        sStartse3 = CStr(iRidersInF2) & " von " & CStr(iRidersInF4) & " Fahrer qualifizieren sich fürs Finale / " & CStr(iRidersInF2) & " of " & CStr(iRidersInF4) & " riders are qualified for the final runs"
-                        pri_qualified2(pri_limit) = sStartse3
+                        sQualified = CStr(iRidersInF2) & " von " & CStr(iRidersInF4) & " Fahrer qualifizieren sich fürs Finale / " & CStr(iRidersInF2) & " of " & CStr(iRidersInF4) & " riders are qualified for the final runs"
+                        pri_qualified2(pri_limit) = sQualified
                     Else
                         pri_class2(pri_limit) = ""
                         pri_run2(pri_limit) = ""
