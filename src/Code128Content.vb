@@ -40,7 +40,7 @@ Public Class Code128Content
         Dim ints As Integer()
         ' ASCII encoding turns characters above 127 into '?'.
         Dim bytes As Byte() = System.Text.Encoding.ASCII.GetBytes(AsciiData)
-        Dim visible As List(Of Integer)
+        Dim codeValues As List(Of Integer)
         Dim ccs As CodeSet  'Current code set
         Dim checkSum As Integer
 
@@ -53,8 +53,8 @@ Public Class Code128Content
 
         ' Capacity covers the start code, one code per character, the check code and the stop
         ' code. Code set switches can add more.
-        visible = New List(Of Integer)(bytes.Length + 3)
-        visible.Add(Code128Code.StartCodeForCodeSet(ccs))
+        codeValues = New List(Of Integer)(bytes.Length + 3)
+        codeValues.Add(Code128Code.StartCodeForCodeSet(ccs))
 
         ' convert each char into its code
         For chPos As Integer = 0 To bytes.Length - 1
@@ -62,23 +62,23 @@ Public Class Code128Content
             Dim ch As Integer = bytes(chPos)
             ' -1 marks that there is no next character.
             peekAheadAscii = If(bytes.Length > chPos + 1, bytes(chPos + 1), -1)
-            visible.AddRange(
+            codeValues.AddRange(
                 Code128Code.CodesForChar(ch, peekAheadAscii, ccs))
         Next
 
         ' calcul de la somme de contrôle
-        checkSum = visible(0)
+        checkSum = codeValues(0)
         ' The start code has weight 1, and each following code is weighted by its position.
         ' Example: 104, 33, 34 gives 104 + 33 + 2*34 = 205, and 205 mod 103 = 102.
-        For i As Integer = 1 To visible.Count - 1
-            checkSum += i * visible(i)
+        For i As Integer = 1 To codeValues.Count - 1
+            checkSum += i * codeValues(i)
         Next
         ' The check value is in 0..102 and is added after the sum, so neither it nor the stop code
         ' is weighted.
-        visible.Add(checkSum Mod 103)
-        visible.Add(Code128Code.StopCode())
+        codeValues.Add(checkSum Mod 103)
+        codeValues.Add(Code128Code.StopCode())
 
-        ints = visible.ToArray()
+        ints = codeValues.ToArray()
         Return ints
     End Function
 

@@ -374,9 +374,9 @@ Public Class frmRERIDERS
         'select possible classes
         Dim license As String
         Dim ageoffset As Integer
-        Dim clsbyltr As String
+        Dim gen As String
         Dim classflag As Integer = 1
-        Dim idx, age, license2o As Integer
+        Dim idx, age, stepup As Integer
 
         ' All four slots are cleared first so that classes from the previously picked rider cannot
         ' carry over. SetClass only writes text and never ticks a box.
@@ -391,17 +391,17 @@ Public Class frmRERIDERS
         ' This local age hides the form field and is read back from TextBox12, so TextBox12 must
         ' be filled before this runs.
         age = CheckNumber0(TextBox12.Text)
-        license2o = CheckNumber0(TextBox10.Text)
+        stepup = CheckNumber0(TextBox10.Text)
         license = TextBox4.Text
         ' Only the first letter of TextBox8 counts, lowercased: "m" is a boy and "f" is a girl.
         ' Every rule below tests one of the two, so any other value gets no class at all.
-        clsbyltr = Strings.Left(LCase(TextBox8.Text), 1)
+        gen = Strings.Left(LCase(TextBox8.Text), 1)
 
         With MyXML(13)
             For idx = 0 To .limrows
                 ' ageoffset restarts from the rider's age for every class row. The one-year girls'
-                ' adjustment depends on that row's column 5 (first letter "j"), and license2o is
-                ' added after it. Example: age 12, gender "f", column 5 "Ja" and license2o 0 give
+                ' adjustment depends on that row's column 5 (first letter "j"), and stepup is
+                ' added after it. Example: age 12, gender "f", column 5 "Ja" and stepup 0 give
                 ' 11 for that row only.
                 ageoffset = age
 
@@ -409,21 +409,21 @@ Public Class frmRERIDERS
                 If Strings.Left(LCase(.data(idx, 5)), 1) = "j" And Strings.Left(LCase(TextBox8.Text), 1) = "f" Then ageoffset = ageoffset - 1
                 'wenn bonusjahr is nein, dann darf kein bonusjahr dazugerechnent werden !!
 
-                ageoffset = ageoffset + license2o
+                ageoffset = ageoffset + stepup
 
                 'BOYS CLASSES LICENCE & AMATEURS
                 'neu, die klasse wird nur geprüft, wenn die bezeichnung dafür mit M beginnt
-                If isClassAge(idx, ageoffset) And isLicense2o(idx, license) And isBoysClass(idx) And isBoy(clsbyltr) And isNoOpenClass(idx) Then SetClass(classflag, idx)
+                If isClassAge(idx, ageoffset) And isLicense2o(idx, license) And isBoysClass(idx) And isBoy(gen) And isNoOpenClass(idx) Then SetClass(classflag, idx)
                 ' Boys classes are those whose column 8 starts with "m". The girl lines let girls
                 ' be placed in them under the same licence rules as boys.
-                If isClassAge(idx, ageoffset) And isLicense2o(idx, license) And isBoysClass(idx) And isGirl(clsbyltr) And isNoOpenClass(idx) Then SetClass(classflag, idx)
-                If isClassAge(idx, ageoffset) And isLicenseCr(idx, license) And isBoysClass(idx) And isBoy(clsbyltr) And isNoOpenClass(idx) Then SetClass(classflag, idx)
-                If isClassAge(idx, ageoffset) And isLicenseCr(idx, license) And isBoysClass(idx) And isGirl(clsbyltr) And isNoOpenClass(idx) Then SetClass(classflag, idx)
+                If isClassAge(idx, ageoffset) And isLicense2o(idx, license) And isBoysClass(idx) And isGirl(gen) And isNoOpenClass(idx) Then SetClass(classflag, idx)
+                If isClassAge(idx, ageoffset) And isLicenseCr(idx, license) And isBoysClass(idx) And isBoy(gen) And isNoOpenClass(idx) Then SetClass(classflag, idx)
+                If isClassAge(idx, ageoffset) And isLicenseCr(idx, license) And isBoysClass(idx) And isGirl(gen) And isNoOpenClass(idx) Then SetClass(classflag, idx)
 
                 'beispiel! U17-20" mit 16"
-                If isClassAge(idx, ageoffset) And isLicense2o(idx, license) And isBoysClass(idx) And isNoGirlsBonus(idx) And isBoy(clsbyltr) And isNoOpenClass(idx) Then SetClass(classflag, idx)
+                If isClassAge(idx, ageoffset) And isLicense2o(idx, license) And isBoysClass(idx) And isNoGirlsBonus(idx) And isBoy(gen) And isNoOpenClass(idx) Then SetClass(classflag, idx)
                 'beispiel! U18-mädchen   --->  u13 20 mit 16 +1
-                If isClassAge(idx, ageoffset) And isLicense2o(idx, license) And isGirlsClass(idx) And isNoGirlsBonus(idx) And isGirl(clsbyltr) And isNoOpenClass(idx) Then SetClass(classflag, idx)
+                If isClassAge(idx, ageoffset) And isLicense2o(idx, license) And isGirlsClass(idx) And isNoGirlsBonus(idx) And isGirl(gen) And isNoOpenClass(idx) Then SetClass(classflag, idx)
                 '---------------------------------------------------------------------------------------------------
                 'OPEN CLASSES
                 'neu, fahrer wird nur eingestuft, wenn DER FAHRER einen cruiser hat
@@ -432,9 +432,9 @@ Public Class frmRERIDERS
                 'ausnahme: wenn per konfiguration festgelegt ist, dass open class mit cruiser wie bisher
                 '          ansonsten wird open class, wenn license nicht license cr !!!
                 If OpenClassWithCruiser Then
-                    If isClassAge(idx, ageoffset) And isBoysClass(idx) And isBoy(clsbyltr) And isOpenClass(idx) Then SetClass(classflag, idx)
+                    If isClassAge(idx, ageoffset) And isBoysClass(idx) And isBoy(gen) And isOpenClass(idx) Then SetClass(classflag, idx)
                 Else
-                    If isClassAge(idx, ageoffset) And isBoysClass(idx) And isBoy(clsbyltr) And isNoLicenseCr(idx, license) And isOpenClass(idx) Then SetClass(classflag, idx)
+                    If isClassAge(idx, ageoffset) And isBoysClass(idx) And isBoy(gen) And isNoLicenseCr(idx, license) And isOpenClass(idx) Then SetClass(classflag, idx)
                 End If
 
                 '2. Open Classes Girls  (nur girls, egal ob amateur, license2o, licensecr (hat auch cr-az)
@@ -442,24 +442,24 @@ Public Class frmRERIDERS
                 'ausnahme: wenn per konfiguration festgelegt ist, dass open class mit cruiser wie bisher
                 '          ansonsten wird open class, wenn license nicht license cr !!!
                 If OpenClassWithCruiser Then
-                    If isClassAge(idx, ageoffset) And isBoysClass(idx) And isGirl(clsbyltr) And isOpenClass(idx) Then SetClass(classflag, idx)
+                    If isClassAge(idx, ageoffset) And isBoysClass(idx) And isGirl(gen) And isOpenClass(idx) Then SetClass(classflag, idx)
                 Else
-                    If isClassAge(idx, ageoffset) And isBoysClass(idx) And isGirl(clsbyltr) And isNoLicenseCr(idx, license) And isOpenClass(idx) Then SetClass(classflag, idx)
+                    If isClassAge(idx, ageoffset) And isBoysClass(idx) And isGirl(gen) And isNoLicenseCr(idx, license) And isOpenClass(idx) Then SetClass(classflag, idx)
                 End If
 
                 If OpenClassWithCruiser Then
-                    If isClassAge(idx, ageoffset) And isGirlsClass(idx) And isGirl(clsbyltr) And isOpenClass(idx) Then SetClass(classflag, idx)
+                    If isClassAge(idx, ageoffset) And isGirlsClass(idx) And isGirl(gen) And isOpenClass(idx) Then SetClass(classflag, idx)
                 Else
-                    If isClassAge(idx, ageoffset) And isGirlsClass(idx) And isGirl(clsbyltr) And isNoLicenseCr(idx, license) And isOpenClass(idx) Then SetClass(classflag, idx)
+                    If isClassAge(idx, ageoffset) And isGirlsClass(idx) And isGirl(gen) And isNoLicenseCr(idx, license) And isOpenClass(idx) Then SetClass(classflag, idx)
                 End If
                 'Amateur U10-16 11-10-16 and license 16"
 
-                If isClassAge(idx, ageoffset) And isLicenseAm(idx, license) And isBoysClass(idx) And isBoy(clsbyltr) And isNoOpenClass(idx) Then SetClass(classflag, idx)
-                If isClassAge(idx, ageoffset) And isLicenseAm(idx, license) And isBoysClass(idx) And isGirl(clsbyltr) And isNoOpenClass(idx) Then SetClass(classflag, idx)
+                If isClassAge(idx, ageoffset) And isLicenseAm(idx, license) And isBoysClass(idx) And isBoy(gen) And isNoOpenClass(idx) Then SetClass(classflag, idx)
+                If isClassAge(idx, ageoffset) And isLicenseAm(idx, license) And isBoysClass(idx) And isGirl(gen) And isNoOpenClass(idx) Then SetClass(classflag, idx)
 
                 'AMATEUR -16   00
-                If isClassAge(idx, ageoffset) And isLicense16(idx, license) And isBoysClass(idx) And isBoy(clsbyltr) And isNoOpenClass(idx) Then SetClass(classflag, idx)
-                If isClassAge(idx, ageoffset) And isLicense16(idx, license) And isBoysClass(idx) And isGirl(clsbyltr) And isNoOpenClass(idx) Then SetClass(classflag, idx)
+                If isClassAge(idx, ageoffset) And isLicense16(idx, license) And isBoysClass(idx) And isBoy(gen) And isNoOpenClass(idx) Then SetClass(classflag, idx)
+                If isClassAge(idx, ageoffset) And isLicense16(idx, license) And isBoysClass(idx) And isGirl(gen) And isNoOpenClass(idx) Then SetClass(classflag, idx)
             Next
         End With
         '

@@ -1293,12 +1293,12 @@ Module modXML
     ''' </summary>
     Public Sub WriteXML(ByVal idx As Integer)
         Dim icol As Integer, irow As Integer, ilimitedrow As Integer
-        Dim oUT8Encoder As Text.UnicodeEncoding
+        Dim oUnicodeEncoder As Text.UnicodeEncoding
         Dim oTextWriter As Xml.XmlTextWriter
         Try
             ' UnicodeEncoding writes the file as UTF-16.
-            oUT8Encoder = New Text.UnicodeEncoding
-            oTextWriter = New Xml.XmlTextWriter(MyXML(idx).fullname, oUT8Encoder)
+            oUnicodeEncoder = New Text.UnicodeEncoding
+            oTextWriter = New Xml.XmlTextWriter(MyXML(idx).fullname, oUnicodeEncoder)
             ilimitedrow = -1
             With oTextWriter
                 .Formatting = Xml.Formatting.Indented
