@@ -293,6 +293,7 @@ Partial Public Class frmRESULTSFIN2MM
     ''' Only the left button records the drag anchor. MouseMove likewise ignores other buttons.
     ''' </summary>
     Private Sub lblMove1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove1.MouseDown
+        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove1.Location
             nDragPos = lblMove1.PointToScreen(New Point(e.X, e.Y))
@@ -342,7 +343,6 @@ Partial Public Class frmRESULTSFIN2MM
     ''' receives its start number, and inFieldIdx 0 changes no box.
     ''' </summary>
     Private Sub lblMove1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove1.MouseUp
-        Call CheckInPos(lblMove1.Left, lblMove1.Top)
         With lblMove1
             .Top = aMovePos(1, 0)
             .Left = aMovePos(1, 1)

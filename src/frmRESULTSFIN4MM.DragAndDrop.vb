@@ -590,7 +590,6 @@ Partial Public Class frmRESULTSFIN4MM
     ''' Same drag handling as lblMove1, using lblMove5.
     ''' </summary>
     Private Sub lblMove5_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblMove5.MouseDown
-        inFieldIdx = 0
         If e.Button = Windows.Forms.MouseButtons.Left Then
             nStartPos = lblMove5.Location
             nDragPos = lblMove5.PointToScreen(New Point(e.X, e.Y))
