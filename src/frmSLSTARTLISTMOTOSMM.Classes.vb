@@ -571,8 +571,6 @@ Partial Public Class frmSLSTARTLISTMOTOSMM
                 '
                 UnCheckAllClasses()
                 '
-                If bDoublePlates Then frmFIXDOUBLEPLATES.Show()
-                '
             Else
                 Exit Sub
             End If
