@@ -23,6 +23,7 @@ Public Class frmSLSTARTLISTFIN1MM
     Dim iRelationIdx(999) As Integer
     Dim mClass(999) As String
     Dim mRelationOnRun(999) As String
+    Dim mClassOnRun(999) As String
     Dim mRunTypeOnRun(999) As String
 
     Dim iRidersInF1(999) As Integer
@@ -443,8 +444,8 @@ Public Class frmSLSTARTLISTFIN1MM
 
             pri_title = "STARTLISTE FINAL LÄUFE - STARTERS LIST FINAL RUNS"
 
-            ' Must run before the loop, because mRelationOnRun, mClass and mRunTypeOnRun are
-            ' filled by run offset only here.
+            ' Must run before the loop, because mRelationOnRun, mClassOnRun and mRunTypeOnRun
+            ' are filled by run offset only here.
             Call ActualizeRelationsPerRun()
 
             With MyXML(dbindex)
@@ -468,7 +469,7 @@ Public Class frmSLSTARTLISTFIN1MM
 
                     If run <= NumOfFin1Runs Then
                         rel = mRelationOnRun(run)
-                        cls = mClass(run)
+                        cls = mClassOnRun(run)
                         dline = ""
                         ' Each run gets eight start positions. The run is addressed as 100 +
                         ' offset, e.g. 101.
@@ -502,7 +503,7 @@ Public Class frmSLSTARTLISTFIN1MM
 
                     If (run + 1) <= NumOfFin1Runs Then
                         rel = mRelationOnRun(run + 1)
-                        cls = mClass(run + 1)
+                        cls = mClassOnRun(run + 1)
                         dline = ""
                         For i = 1 To 8
                             startnr = CStr(100 + run + 1) & "/" & CStr(i)
@@ -541,7 +542,7 @@ Public Class frmSLSTARTLISTFIN1MM
 
                     If (run + 2) <= NumOfFin1Runs Then
                         rel = mRelationOnRun(run + 2)
-                        cls = mClass(run + 2)
+                        cls = mClassOnRun(run + 2)
                         dline = ""
                         For i = 1 To 8
                             startnr = CStr(100 + run + 2) & "/" & CStr(i)
@@ -1048,10 +1049,7 @@ Public Class frmSLSTARTLISTFIN1MM
                         ' Catch.
                         idx = run - 100
                         mRelationOnRun(idx) = .data(row, 16)
-                        ' mClass is reindexed here by run offset, replacing the per-relation
-                        ' values from CreateRelationList. CreatePrintPages reads it this way,
-                        ' CreatePrintPagesHangOut by relation index.
-                        mClass(idx) = .data(row, 17)
+                        mClassOnRun(idx) = .data(row, 17)
                         mRunTypeOnRun(idx) = type
                         iRelationIdx(idx) = GetRelationIdx(.data(row, 16))
                     End If

@@ -288,6 +288,39 @@ Public Class MixedMotosTests
         Assert.DoesNotContain(Dialogs.Messages, Function(m) m.Contains("Wollen Sie wirklich alle Ergebnisse der 1/2 Final Läufe löschen"))
     End Sub
 
+    ''' <summary>
+    ''' Two classes in the finals: the hang-out list of the final start lists, printed after the
+    ''' detail list, still names each class (before, the detail list left the A final's class on
+    ''' the second class).
+    ''' </summary>
+    <Fact>
+    Public Sub FinalHangOutListPrintedAfterTheDetailListNamesEachClass()
+        MM.NewRace()
+        NewClass("Girls 10", 5, 99, female:=True, minRiders:=3)
+        Dim girls = {"Albers", "Berger", "Conrad", "Dietz", "Engel", "Fink", "Gerber", "Horn"}
+        For i = 0 To girls.Length - 1
+            NewRider(girls(i), "Tom", CStr(21 + i), Now.Year - 10, female:=True)
+            Register(girls(i), "Girls 10")
+        Next
+        MM.CreateStartLists()
+        Dim motos = MM.OpenMotoResults()
+        EnterAllMotosAsShown(motos)
+        Ui.Run(Sub() motos.btnGotoStartlistsF4.PerformClick())
+        Ui.Run(Sub() OpenForm(Of frmSLSTARTLISTFIN4MM)().btnRegisterResultsF4.PerformClick())
+        Dim res4 = OpenForm(Of frmRESULTSFIN4MM)()
+        EnterAllRunsAsShown(res4)
+        Ui.Run(Sub() res4.btnGotoStartlistsF2.PerformClick())
+        Ui.Run(Sub() OpenForm(Of frmSLSTARTLISTFIN2MM)().btnRegisterResultsF2.PerformClick())
+        Dim res2 = OpenForm(Of frmRESULTSFIN2MM)()
+        EnterAllRunsAsShown(res2)
+        Ui.Run(Sub() res2.btnGotoStartlistsF1.PerformClick())
+
+        Dim sl1 = OpenForm(Of frmSLSTARTLISTFIN1MM)()
+        Dim lists = PrintLists(sl1.btnPrintDetail, sl1.btnPrintHangOut)
+        Assert.Contains(MM.RaceClass, lists(1))
+        Assert.Contains("Girls 10", lists(1))
+    End Sub
+
     ''' <summary>A rider's line in the printed lists: start number, name, ..., club, then the run/gate.</summary>
     Private Shared Function Rider(ByVal r As XElement) As String
         Return r.@StartNo & "\s+" & r.@Lastname & " Tom .*BMX Club\s+"
