@@ -215,6 +215,23 @@ Partial Public Class frmSLSTARTLISTMOTOS
 
     End Sub
 
+    Private Sub FindFreeSlot(ByRef moto As Integer, ByRef slot As Integer)
+
+        Dim i As Integer
+
+        ' moto stays 0 when no moto has an empty slot within its capacity.
+        For moto = 1 To iRunsPerRelation
+            For i = 1 To aMotos(moto, 1)
+                If aMotoIdx(moto, i) = -1 Then
+                    slot = i
+                    Exit Sub
+                End If
+            Next i
+        Next moto
+        moto = 0
+
+    End Sub
+
     Private Sub FindFreeRider(ByRef idx As Integer)
 
         Dim my As Integer = -1
@@ -306,6 +323,7 @@ Partial Public Class frmSLSTARTLISTMOTOS
     Private Sub StoreRandomRiders()
 
         Dim moto As Integer = 0
+        Dim slot As Integer
         Dim i As Integer
 
         Dim LapCnt As Integer = 0
@@ -337,7 +355,14 @@ Partial Public Class frmSLSTARTLISTMOTOS
                         AddSettedRider(aRiders(i, 0), moto, aMotos(moto, 2) + 1)
                     Else
                         FindFreeMoto(moto)
-                        AddSettedRider(aRiders(i, 0), moto, aMotos(moto, 2) + 1)
+                        If moto > 0 Then
+                            AddSettedRider(aRiders(i, 0), moto, aMotos(moto, 2) + 1)
+                        Else
+                            ' Every moto is filled up to its capacity by its highest slot: the
+                            ' rider takes the first empty slot below a set rider.
+                            FindFreeSlot(moto, slot)
+                            AddSettedRider(aRiders(i, 0), moto, slot)
+                        End If
                     End If
 
                 End If

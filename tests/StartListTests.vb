@@ -78,12 +78,16 @@ Public Class StartListTests
     ''' <summary>
     ''' The race class of 33 riders: its start lists are five heats of 7/7/7/6/6 (runs 1-5), four
     ''' 1/4 finals (401-404), two 1/2 finals (201, 202) and the B and A final (101, 102); the set
-    ''' rider starts in heat 1 from slot 1, every slot gets its gates of motos 1-3 from the start
-    ''' positions table, and Exportieren writes the start lists to Export\20240701RACE.csv.
+    ''' rider starts in heat 1 from slot 1 and a second one (Bauer) in heat 2 from slot 7, the
+    ''' riders drawn after him fill the slots below, every slot gets its gates of motos 1-3 from the
+    ''' start positions table, and Exportieren writes the start lists to Export\20240701RACE.csv.
     ''' </summary>
     <Fact>
     Public Sub MotoStartListsPlaceTheSetRiderAndTheGatesAndAreExported()
         BuildRace(RaceStep.Registered)
+        ' A second set rider on the last slot of heat 2 fills that heat up to its highest slot.
+        EnterSetListRow(5, "A", 2, {0, 7})
+        SetRiderSetPosition("Bauer", 2)
         Dim f = OpenMotoStartLists()
         Dim cls = RaceEventRows("CLS.xml")(0)
         Assert.Equal({RaceClassName, "33", "3"}, {cls.@Class, cls.@NumOfRiders, cls.@MinRiders})
@@ -104,6 +108,8 @@ Public Class StartListTests
         Assert.Equal({7, 7, 7, 6, 6}, {"1", "2", "3", "4", "5"}.Select(Function(h) race.Where(Function(r) r.@MotoRunNo = h).Count()).ToArray())
         Dim setRider = RaceFileRow(RacePlate(RaceSetRider))
         Assert.Equal({"1", "1", "1 - 8 - 4"}, {setRider.@MotoRunNo, setRider.@MotoPos, setRider.@StartPos})
+        Dim bauer = RaceFileRow(RacePlate("Bauer"))
+        Assert.Equal({"2", "7"}, {bauer.@MotoRunNo, bauer.@MotoPos})
         Dim gates = {"1 - 8 - 4", "2 - 7 - 5", "3 - 6 - 3", "4 - 5 - 6", "5 - 4 - 2", "6 - 3 - 7", "7 - 2 - 1"}
         Assert.All(race, Sub(r) Assert.Equal(gates(CInt(r.@MotoPos) - 1), r.@StartPos))
 
